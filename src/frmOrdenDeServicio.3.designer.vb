@@ -1,0 +1,62 @@
+Partial Class frmOrdenDeServicio
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTotalDeRefacciones As System.Windows.Forms.Label
+    Friend WithEvents lblRefacciones As System.Windows.Forms.Label
+    Friend WithEvents lblTotalDeOrden As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalDeImpuestos As System.Windows.Forms.Label
+    Friend WithEvents lblImpuesto As System.Windows.Forms.Label
+    Friend WithEvents lblSubtotalDeOrden As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents numKilometraje As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblKilometraje As System.Windows.Forms.Label
+    Friend WithEvents lblLleno As System.Windows.Forms.Label
+    Friend WithEvents lblVacio As System.Windows.Forms.Label
+    Friend WithEvents prgrsGasolina As System.Windows.Forms.TrackBar
+    Friend WithEvents lblGasolina As System.Windows.Forms.Label
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel15 As System.Windows.Forms.Panel
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents picImagen As System.Windows.Forms.PictureBox
+    Friend WithEvents lblSaldoDeOrden As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalDePagos As System.Windows.Forms.Label
+    Friend WithEvents lblPagos As System.Windows.Forms.Label
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdAgregarImagen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdEliminarImagen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents lvImagenes As System.Windows.Forms.ListView
+    Friend WithEvents lblNombreDeCliente As System.Windows.Forms.Label
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents lblPctjeGasolina As System.Windows.Forms.Label
+    Friend WithEvents txtObservaciones As System.Windows.Forms.TextBox
+    Friend WithEvents cboVerClientes As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdCerrar As System.Windows.Forms.Button
+    Friend WithEvents dtpFechaProxServicio As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblFechaProxServicio As System.Windows.Forms.Label
+    Friend WithEvents cboSigServicioEn As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSigServicioEn As System.Windows.Forms.Label
+    Friend WithEvents chkSeguimientoCte As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFechaCierre As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaDeCierre As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtPlantillaID As System.Windows.Forms.TextBox
+    Friend WithEvents lblPlantillaID As System.Windows.Forms.Label
+    Friend WithEvents cboMarca As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdPVPlantillas As System.Windows.Forms.Button
+    Friend WithEvents cmdGuardarServComoPlantilla As System.Windows.Forms.Button
+    Friend WithEvents txtNombrePlantilla As System.Windows.Forms.TextBox
+    Friend WithEvents cmdAgregarRefaccion As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdAgregarManoDeObra As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdQuitarRecurso As System.Windows.Forms.ToolStripButton
+
+End Class

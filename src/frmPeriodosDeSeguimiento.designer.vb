@@ -1,0 +1,187 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmPeriodosDeSeguimiento
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPeriodosDeSeguimiento))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.pnlToolBar = New System.Windows.Forms.Panel()
+        Me.tlsToolBar = New System.Windows.Forms.ToolStrip()
+        Me.cmdNuevo = New System.Windows.Forms.ToolStripButton()
+        Me.cmdEditar = New System.Windows.Forms.ToolStripButton()
+        Me.cmdBorrar = New System.Windows.Forms.ToolStripButton()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.cmdCerrar = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.pnlToolBar.SuspendLayout()
+        Me.tlsToolBar.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'pnlToolBar
+        '
+        Me.pnlToolBar.BackColor = System.Drawing.Color.Gainsboro
+        Me.pnlToolBar.Controls.Add(Me.tlsToolBar)
+        Me.pnlToolBar.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlToolBar.Location = New System.Drawing.Point(0, 0)
+        Me.pnlToolBar.Name = "pnlToolBar"
+        Me.pnlToolBar.Size = New System.Drawing.Size(611, 26)
+        Me.pnlToolBar.TabIndex = 17
+        '
+        'tlsToolBar
+        '
+        Me.tlsToolBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdNuevo, Me.cmdEditar, Me.cmdBorrar})
+        Me.tlsToolBar.Location = New System.Drawing.Point(0, 0)
+        Me.tlsToolBar.Name = "tlsToolBar"
+        Me.tlsToolBar.Size = New System.Drawing.Size(611, 25)
+        Me.tlsToolBar.TabIndex = 0
+        Me.tlsToolBar.Text = "ToolStrip1"
+        '
+        'cmdNuevo
+        '
+        Me.cmdNuevo.ForeColor = System.Drawing.Color.Black
+        Me.cmdNuevo.Image = CType(resources.GetObject("cmdNuevo.Image"), System.Drawing.Image)
+        Me.cmdNuevo.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.cmdNuevo.Name = "cmdNuevo"
+        Me.cmdNuevo.Size = New System.Drawing.Size(62, 22)
+        Me.cmdNuevo.Text = "&Nuevo"
+        '
+        'cmdEditar
+        '
+        Me.cmdEditar.Enabled = False
+        Me.cmdEditar.ForeColor = System.Drawing.Color.Black
+        Me.cmdEditar.Image = CType(resources.GetObject("cmdEditar.Image"), System.Drawing.Image)
+        Me.cmdEditar.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.cmdEditar.Name = "cmdEditar"
+        Me.cmdEditar.Size = New System.Drawing.Size(57, 22)
+        Me.cmdEditar.Text = "&Editar"
+        '
+        'cmdBorrar
+        '
+        Me.cmdBorrar.Enabled = False
+        Me.cmdBorrar.ForeColor = System.Drawing.Color.Black
+        Me.cmdBorrar.Image = CType(resources.GetObject("cmdBorrar.Image"), System.Drawing.Image)
+        Me.cmdBorrar.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.cmdBorrar.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.cmdBorrar.Name = "cmdBorrar"
+        Me.cmdBorrar.Size = New System.Drawing.Size(56, 22)
+        Me.cmdBorrar.Text = "&Borrar"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.cmdCerrar)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel2.Location = New System.Drawing.Point(0, 241)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(611, 39)
+        Me.Panel2.TabIndex = 0
+        '
+        'cmdCerrar
+        '
+        Me.cmdCerrar.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCerrar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdCerrar.Location = New System.Drawing.Point(529, 6)
+        Me.cmdCerrar.Name = "cmdCerrar"
+        Me.cmdCerrar.Size = New System.Drawing.Size(73, 25)
+        Me.cmdCerrar.TabIndex = 0
+        Me.cmdCerrar.Text = "&Cerrar"
+        Me.cmdCerrar.UseVisualStyleBackColor = True
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.DataGridView1)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(0, 26)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(611, 215)
+        Me.Panel1.TabIndex = 20
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AllowUserToOrderColumns = True
+        Me.DataGridView1.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DataGridView1.GridColor = System.Drawing.Color.White
+        Me.DataGridView1.Location = New System.Drawing.Point(0, 0)
+        Me.DataGridView1.MultiSelect = False
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.RowHeadersVisible = False
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(146, Byte), Integer), CType(CType(177, Byte), Integer), CType(CType(226, Byte), Integer))
+        Me.DataGridView1.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DataGridView1.ShowEditingIcon = False
+        Me.DataGridView1.Size = New System.Drawing.Size(611, 215)
+        Me.DataGridView1.StandardTab = True
+        Me.DataGridView1.TabIndex = 0
+        '
+        'frmPeriodosDeSeguimiento
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCerrar
+        Me.ClientSize = New System.Drawing.Size(611, 280)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.pnlToolBar)
+        Me.Controls.Add(Me.Panel2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmPeriodosDeSeguimiento"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Periodos de Seguimiento"
+        Me.pnlToolBar.ResumeLayout(False)
+        Me.pnlToolBar.PerformLayout()
+        Me.tlsToolBar.ResumeLayout(False)
+        Me.tlsToolBar.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents pnlToolBar As Panel
+    Friend WithEvents tlsToolBar As ToolStrip
+    Friend WithEvents cmdNuevo As ToolStripButton
+    Friend WithEvents cmdEditar As ToolStripButton
+    Friend WithEvents cmdBorrar As ToolStripButton
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents cmdCerrar As Button
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents DataGridView1 As DataGridView
+End Class
