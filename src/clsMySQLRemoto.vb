@@ -1,11 +1,11 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Connection to the remote licence database. Server, database and credentials are compile-time
-''' constants, so changing them requires rebuilding.
+''' Connection to the remote licence database. Its server is the ServidorLicencias setting; database
+''' and credentials are compile-time constants.
 ''' </summary>
 Public Class clsMySQLRemoto
     'Definición de las constantes de conexxión a la BD
-    Const strServidor As String = "203.0.113.10"   'Servidor ubicado en la matriz
+    ReadOnly strServidor As String = My.MySettings.Default.ServidorLicencias   'Servidor ubicado en la matriz
     Const strBase As String = "licenciasAdminStore"
     Const strUsuario As String = "dbuser"
     Const strPass As String = "PASSWORD_PLACEHOLDER"

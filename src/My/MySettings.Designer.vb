@@ -11,5 +11,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ' Host of the remote licence database (clsMySQLRemoto).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>
+        Public ReadOnly Property ServidorLicencias() As String
+            Get
+                Return CType(Me("ServidorLicencias"), String)
+            End Get
+        End Property
     End Class
 End Namespace
