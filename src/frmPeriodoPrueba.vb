@@ -83,12 +83,6 @@ Public Class frmPeriodoPrueba
 
     End Sub
 
-    Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-
-        Me.Close()
-
-    End Sub
-
     ' The activation form shows these two values read-only, so the single quote it refuses is
     ' refused here as well.
     Private Sub txtUsuario_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUsuario.KeyDown, txtCorreo.KeyDown
