@@ -37,7 +37,10 @@ fi
 # The program's user (README): csm / csm on localhost:3306.
 mysql -e "CREATE USER IF NOT EXISTS 'csm'@'localhost' IDENTIFIED BY 'csm'; GRANT ALL PRIVILEGES ON *.* TO 'csm'@'localhost'; FLUSH PRIVILEGES;"
 
-if [ -f db/carservicemanager.sql ] && ! mysql -e "USE carservicemanager" 2>/dev/null; then
-    mysql < db/carservicemanager.sql
+# The schema: db/carservicemanager.sql, then the routines of each area (db/*.sql).
+if ! mysql -e "USE carservicemanager" 2>/dev/null; then
+    for archivo in db/carservicemanager.sql $(ls db/*.sql | grep -v /carservicemanager.sql); do
+        mysql < $archivo
+    done
 fi
 echo "setup: MariaDB running, user csm ready"

@@ -1,11 +1,14 @@
 ''' <summary>
-''' The local MariaDB that scripts/setup.sh prepares (user csm). Writes the program's connection
-''' settings so that every New clsConexionABaseDeDatos without arguments reaches it too.
+''' The local MariaDB that scripts/setup.sh prepares (user csm), database carservicemanager or the one
+''' named by CSM_BD. Writes the program's connection settings so that every New
+''' clsConexionABaseDeDatos without arguments reaches it too. The tests share it, so they run one at
+''' a time.
 ''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Public Module BaseDeDatosDePrueba
     Public Const Servidor As String = "localhost"
     Public Const Puerto As String = "3306"
-    Public Const Base As String = "carservicemanager"
+    Public ReadOnly Base As String = If(Environment.GetEnvironmentVariable("CSM_BD"), "carservicemanager")
     Public Const Usuario As String = "csm"
     Public Const Clave As String = "csm"
 
