@@ -15,20 +15,20 @@ CREATE TABLE IF NOT EXISTS Setup (
     SetupID                 VARCHAR(10) NOT NULL,
     Nombre                  VARCHAR(100),
     Email                   VARCHAR(100),
-    RegContribuyente        VARCHAR(20),
+    RegContribuyente        VARCHAR(100),
     Contacto                VARCHAR(100),
     Direccion1              VARCHAR(150),
     Direccion2              VARCHAR(150),
     Ciudad                  VARCHAR(60),
     Estado                  VARCHAR(60),
-    CodigoPostal            VARCHAR(10),
+    CodigoPostal            VARCHAR(50),
     Pais                    VARCHAR(60),
-    Telefono1               VARCHAR(30),
-    Telefono2               VARCHAR(30),
+    Telefono1               VARCHAR(50),
+    Telefono2               VARCHAR(50),
     SMTP_ActivarSeguimiento VARCHAR(5),
     SMTP_Email              VARCHAR(100),
     SMTP_Password           VARCHAR(100),
-    SMTP_TipoDeCuenta       VARCHAR(30),
+    SMTP_TipoDeCuenta       VARCHAR(100),
     SMTP_Puerto             VARCHAR(10),
     IMP_Nombre              VARCHAR(20),
     IMP_Porcentaje          DECIMAL(10,4),
@@ -1156,6 +1156,8 @@ SELECT H.LoteID, H.TipoDeLote, H.Fecha, H.Status, H.Manejo, H.DeAlmacen, H.AAlma
        INNER JOIN TransInventarioDet D ON H.LoteID = D.LoteID
  WHERE H.TipoDeLote = 'SA';
 
+-- A transfer line is its step-one row (from AlmacenID/LocalizacionID to AAlmacenID/ALocalizacionID),
+-- as frmTransferDeInventario shows it; its step-two counterpart is not listed again.
 CREATE OR REPLACE VIEW vwrptTransferencias AS
 SELECT H.LoteID, H.TipoDeLote, H.Fecha, H.Status, H.Manejo, H.DeAlmacen, H.AAlmacen,
        D.Referencia, D.ArticuloID, D.Descripcion, D.AlmacenID, D.AAlmacenID, D.LocalizacionID,
@@ -1163,7 +1165,7 @@ SELECT H.LoteID, H.TipoDeLote, H.Fecha, H.Status, H.Manejo, H.DeAlmacen, H.AAlma
        D.Importe, D.StatusPartida, D.TipoDeTransaccion
   FROM TransInventarioHdr H
        INNER JOIN TransInventarioDet D ON H.LoteID = D.LoteID
- WHERE H.TipoDeLote = 'TR';
+ WHERE H.TipoDeLote = 'TR' AND D.TipoDeTransaccion = 'Transfer_Paso1';
 
 -- Stock by warehouse and location, valued at the article's cost.
 CREATE OR REPLACE VIEW vwrptExistenciasInventario AS
@@ -1177,16 +1179,20 @@ SELECT E.AlmacenID, AL.Nombre AS NombreAlmacen, E.LocalizacionID,
        LEFT JOIN Localizaciones L ON E.AlmacenID = L.AlmacenID AND E.LocalizacionID = L.LocalizacionID;
 
 -- Parts taken out of stock: each line of an applied exit lot (service orders, invoices and
--- manual exits), dated so the period is chosen by filtering on Fecha.
+-- manual exits), less the parts returned from a service order (its applied entry lots, made by
+-- spCrearEntradaDeInventario, with the quantity negative), dated so the period is chosen by
+-- filtering on Fecha.
 CREATE OR REPLACE VIEW vwrptConsumoRefacxPeriodo AS
 SELECT A.CategoriaID, CA.Descripcion AS Categoria, D.ArticuloID, A.Descripcion,
        D.UnidadDeMedidaID, H.Fecha, DATE_FORMAT(H.Fecha, '%Y-%m') AS Periodo, H.LoteID,
-       D.Referencia, D.Cantidad, D.CostoUnitario, D.Cantidad * D.CostoUnitario AS Importe
+       D.Referencia, IF(H.TipoDeLote = 'EN', -D.Cantidad, D.Cantidad) AS Cantidad, D.CostoUnitario,
+       IF(H.TipoDeLote = 'EN', -D.Cantidad, D.Cantidad) * D.CostoUnitario AS Importe
   FROM TransInventarioHdr H
        INNER JOIN TransInventarioDet D ON H.LoteID = D.LoteID
        LEFT JOIN Articulos A ON D.ArticuloID = A.ArticuloID
        LEFT JOIN CategoriasDeArticulos CA ON A.CategoriaID = CA.CategoriaID
- WHERE H.TipoDeLote = 'SA' AND H.Status = 'Aplicado';
+ WHERE H.Status = 'Aplicado'
+   AND (H.TipoDeLote = 'SA' OR (H.TipoDeLote = 'EN' AND H.Observaciones LIKE 'Orden de Servicio %'));
 
 -- Per article: quantities in and out through applied lots, last movement dates and stock.
 CREATE OR REPLACE VIEW vwrptCirculacionRefacciones AS

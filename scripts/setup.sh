@@ -28,6 +28,11 @@ for programa in mysqldump mysql; do
     printf '#!/bin/bash\n# Wrapper for CarService Manager: Windows paths in the arguments become Unix paths.\nexec /usr/bin/%s "${@//\\\\//}"\n' $programa > /usr/bin/$programa.exe
     chmod +x /usr/bin/$programa.exe
 done
+# Images of articles and orders go to C:\Users\Public\ImagenesCSM: under Mono, a folder of that
+# name in the program's folder (the README's start folder).
+mkdir -p "src/bin/Debug/net48/C:/Users/Public/ImagenesCSM/Ordenes" "src/bin/Debug/net48/C:/Users/Public/ImagenesCSM/Articulos"
+# The program's working folder for them is "/usr/bin\" as it is written.
+[ -e '/usr/bin\' ] || ln -s bin '/usr/bin\'
 
 if ! mysqladmin ping >/dev/null 2>&1; then
     service mariadb start >/dev/null || (mysqld_safe >/dev/null 2>&1 &)

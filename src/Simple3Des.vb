@@ -31,13 +31,21 @@ Public NotInheritable Class Simple3Des
         Return Convert.ToBase64String(ms.ToArray)
     End Function
 
+    ''' <summary>
+    ''' A text that isn't Base64 or whose length isn't whole blocks throws CryptographicException
+    ''' too (Mono throws ArgumentException for the latter), as callers catch only that.
+    ''' </summary>
     Public Function DecryptData(ByVal encryptedtext As String) As String
-        Dim encryptedBytes() As Byte = Convert.FromBase64String(encryptedtext)
-        Dim ms As New System.IO.MemoryStream
-        Dim decStream As New CryptoStream(ms, TripleDes.CreateDecryptor(), CryptoStreamMode.Write)
-        decStream.Write(encryptedBytes, 0, encryptedBytes.Length)
-        decStream.FlushFinalBlock()
-        Return Encoding.Unicode.GetString(ms.ToArray)
+        Try
+            Dim encryptedBytes() As Byte = Convert.FromBase64String(encryptedtext)
+            Dim ms As New System.IO.MemoryStream
+            Dim decStream As New CryptoStream(ms, TripleDes.CreateDecryptor(), CryptoStreamMode.Write)
+            decStream.Write(encryptedBytes, 0, encryptedBytes.Length)
+            decStream.FlushFinalBlock()
+            Return Encoding.Unicode.GetString(ms.ToArray)
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is ArgumentException
+            Throw New CryptographicException(ex.Message, ex)
+        End Try
     End Function
 
 End Class

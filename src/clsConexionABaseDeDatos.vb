@@ -63,6 +63,11 @@ Public Class clsConexionABaseDeDatos
         Return strPass
     End Function
 
+    Public Function getBaseDeDatos() As String
+        LeerConfiguracion()
+        Return strBase
+    End Function
+
     Public ReadOnly Property Puerto As String
         Get
             LeerConfiguracion()
@@ -138,16 +143,12 @@ Public Class clsConexionABaseDeDatos
         Return ConsultarUnDato(strConsulta, New List(Of MySqlParameter) From {parametro})
     End Function
 
-    ''' <summary>
-    ''' The value passes through CInt, so fractions are rounded to the nearest even whole number
-    ''' before being returned as Double.
-    ''' </summary>
     Public Function ConsultarUnDatoNumerico(strConsulta As String) As Double
-        Dim dblValor As Integer = 0
+        Dim dblValor As Double = 0
         Try
             reader = NuevoComando(strConsulta, Nothing).ExecuteReader
             While reader.Read
-                dblValor = CInt(reader("dato"))
+                dblValor = CDbl(reader("dato"))
             End While
         Catch ex As Exception
         End Try

@@ -54,7 +54,7 @@ Public Class clsExportar
         ' Each value goes through ArgumentoLinea, so spaces or quotes in the host, user,
         ' password or path stay inside one argument. The file name carries only the day, so a
         ' second backup on the same day writes over the first.
-        strParam = ArgumentoLinea("-h" & objSql.getServidor) & " " & ArgumentoLinea("-P" & objSql.Puerto) & " " & ArgumentoLinea("-u" & objSql.getUsuario) & " " & ArgumentoLinea("-p" & objSql.getPassword) & "  --opt --routines  --databases carservicemanager -r " & ArgumentoLinea(strRutaRespaldo & "\" & "RespaldoCSM_" & Now.ToString("ddMMyyy") & ".sql")
+        strParam = ArgumentoLinea("-h" & objSql.getServidor) & " " & ArgumentoLinea("-P" & objSql.Puerto) & " " & ArgumentoLinea("-u" & objSql.getUsuario) & " " & ArgumentoLinea("-p" & objSql.getPassword) & "  --opt --routines  --databases " & ArgumentoLinea(objSql.getBaseDeDatos) & " -r " & ArgumentoLinea(strRutaRespaldo & "\" & "RespaldoCSM_" & Now.ToString("ddMMyyy") & ".sql")
         Try
             Dim proceso As New Process
             proceso.StartInfo.UseShellExecute = False

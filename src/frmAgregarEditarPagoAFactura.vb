@@ -110,6 +110,10 @@ Public Class frmAgregarEditarPagoAFactura
       Exit Sub
     End If
 
+    ' The invoice already shown is not read again: Mono validates every field once more when the
+    ' dialog closes, and reading it again would put the amount to apply back to 0.
+    If Trim(txtNoDeFactura.Text) = strUltimaFacturaEncontrada Then Exit Sub
+
     If ExisteFacturaHdr(Trim(txtNoDeFactura.Text)) Then
       Dim objFactura As clsFactura
       objFactura = ObtenerDatosDeFacturaHdr(Trim(txtNoDeFactura.Text))

@@ -447,6 +447,7 @@ Public Class frmAgregarEditarRefaccionOS
     Private Sub cmdCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         strResultado = "Cancelar"
         blnCerrarPantalla = True
+        Me.Close()
     End Sub
 
     Private Sub frmAgregarEditarRefaccionOS_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing

@@ -36,6 +36,7 @@ Public Class frmAgregarImagen
         Else
             blnCerrarPantalla = True
             strResultado = "Aceptar"
+            Me.Close()
         End If
     End Sub
 
@@ -48,6 +49,7 @@ Public Class frmAgregarImagen
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         strResultado = "Cancelar"
         blnCerrarPantalla = True
+        Me.Close()
     End Sub
 
     Private Sub txtTituloDeImagen_KeyDown(sender As Object, e As KeyEventArgs) Handles txtTituloDeImagen.KeyDown

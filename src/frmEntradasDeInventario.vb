@@ -646,9 +646,9 @@ Public Class frmEntradasDeInventario
         fmr.numCantidad.Value = dblCantidad
         fmr.txtUnidadDeMedida.Text = strUnidadDeMedidaID
         fmr.lblNombreDeUnidadDeMedida.Text = modInventarios.fnDescripcionDeUnidadDeMedida(strUnidadDeMedidaID)
-        ' The "yyyy-MM-dd" string from FechaConFormatoMySQL is converted to a Date when assigned
-        ' to Value, so FechaTrans must be in the layout that function expects.
-        fmr.dtpFecha.Value = FechaConFormatoMySQL(strFechaTrans)
+        ' FechaTrans is "dd/MM/yyyy" text for lines added here, or the Date of a loaded line;
+        ' CDate reads both with the regional setting, as GrabarDatosDetalleTransaccion does.
+        fmr.dtpFecha.Value = CDate(strFechaTrans)
         fmr.numCostoUnitario.Value = dblCostoUnitario
         fmr.numImporte.Value = dblImporte
         fmr.ShowDialog()
@@ -663,9 +663,8 @@ Public Class frmEntradasDeInventario
             objDGR.Cells("LocalizacionID").Value = fmr.txtLocalizacion.Text
             objDGR.Cells("Cantidad").Value = fmr.numCantidad.Value
             objDGR.Cells("UnidadDeMedidaID").Value = fmr.txtUnidadDeMedida.Text
-            ' Stored as "MM/dd/yyyy" text, the layout FechaConFormatoMySQL reads when the line is
-            ' edited again.
-            objDGR.Cells("FechaTrans").Value = Format(fmr.dtpFecha.Value, "MM/dd/yyyy")
+            ' Stored as "dd/MM/yyyy" text, as cmdAgregarArticulo_Click stores it.
+            objDGR.Cells("FechaTrans").Value = Format(fmr.dtpFecha.Value, "dd/MM/yyyy")
             objDGR.Cells("CostoUnitario").Value = fmr.numCostoUnitario.Value
             objDGR.Cells("Importe").Value = fmr.numImporte.Value
             blnHayCambiosPedientesDeGrabar = True

@@ -103,7 +103,7 @@ Public Class frmFactura
 .DiasCredito = Me.numDiasDeCredito.Value,
 .SubTotal = Convert.ToDecimal(Me.numSubTotal.Text),
 .PctjeDescuento = Convert.ToDecimal(Me.numDescuento.Text),
-.ImporteDescuento = Me.numDesc.Value,
+.ImporteDescuento = Convert.ToDecimal(Me.lblImporteDeDesc.Text),
 .SubTotalConDesc = Convert.ToDecimal(Me.numSubtotalConDescto.Text),
 .Impuesto = Convert.ToDecimal(Me.numImpuesto.Text),
 .PctjeImpuesto = Convert.ToDecimal(Me.numPctjeImpuesto.Text),
@@ -274,8 +274,7 @@ fila("Cantidad"),
 fila("UnidadMedidaID"),
 fila("CostoUnitario"),
 fila("PrecioUnitario"),
-fila("Importe"),
-fila("SetupID"))
+fila("Importe"))
             Next
         End If
     End Sub

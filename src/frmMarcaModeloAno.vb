@@ -182,7 +182,6 @@ Public Class frmMarcaModeloAno
                 .Columns(intCont).Width = IIf(intCont = 0, 100, 150)
             Next
             .Columns(0).HeaderText = ""
-            .Columns(0).Width = 0
             .Columns(0).HeaderText = "MarcaID"
             .Columns(0).Visible = False
             .Columns(1).HeaderText = ""
@@ -202,18 +201,14 @@ Public Class frmMarcaModeloAno
             ' AnoInicial and 4 is AnoFinal. The SELECT column order in RefrescarGridModelos and in
             ' this method must stay MarcaID, ModeloID, Modelo, AnoInicial, AnoFinal, or edits,
             ' deletes and the year range will read the wrong fields.
-            .Columns(0).Width = 0
             .Columns(0).HeaderText = "MarcaID"
             .Columns(0).Visible = False
-            .Columns(1).Width = 0
             .Columns(1).HeaderText = "MarcaID"
             .Columns(1).Visible = False
             .Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             .Columns(2).HeaderText = "Modelo"
-            .Columns(3).Width = 0
             .Columns(3).HeaderText = "Año Inicial"
             .Columns(3).Visible = False
-            .Columns(4).Width = 0
             .Columns(4).HeaderText = "Año Final"
             .Columns(4).Visible = False
         End With

@@ -605,7 +605,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         ' This query has no Order by, so the row order is whatever the view returns.
-        modReportes.MostrarReporte(New rptAntigSaldosCliente, "Antiguedad de Saldos de Clientes", "Select * From vwrptantiguedadsaldosclientes", "vwrptAntigSaldosClientes", "14")
+        modReportes.MostrarReporte(New rptAntigSaldosCliente, "Antiguedad de Saldos de Clientes", "Select * From vwrptantiguedadsaldosclientes", "vwrptAntigSaldosClientes", "13")
 
     End Sub
 
@@ -1065,7 +1065,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         ' This is the only report sorted newest first.
-        modReportes.MostrarReporte(New rptIngresosEgresos, "Ingresos vs Egresos", "Select * From vwrptIngresosEgresos Order by Fecha desc", "vwrptIngresosEgresos", "12")
+        modReportes.MostrarReporte(New rptIngresosEgresos, "Ingresos vs Egresos", "Select * From vwrptIngresosEgresos Order by Fecha desc", "vwrptIngresosEgresos", "15")
 
     End Sub
 
@@ -1076,7 +1076,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         ' This query has no Order by, so the rows come in the order the view returns them.
-        modReportes.MostrarReporte(New rptAntigSaldosProveedor, "Antiguedad de Saldos con Proveedores", "Select * From vwrptantiguedadsaldosproveedores", "vwrptAntiguedadSaldosProveedores", "12")
+        modReportes.MostrarReporte(New rptAntigSaldosProveedor, "Antiguedad de Saldos con Proveedores", "Select * From vwrptantiguedadsaldosproveedores", "vwrptAntiguedadSaldosProveedores", "16")
 
     End Sub
 
@@ -1086,7 +1086,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
 
-        modReportes.MostrarReporte(New rptEstadoCuentaCliente, "Estado de Cuenta de Clientes", "Select * From vwrptEstadoDeCuentaCliente", "vwrptEstadoDeCuentaCliente", "12")
+        modReportes.MostrarReporte(New rptEstadoCuentaCliente, "Estado de Cuenta de Clientes", "Select * From vwrptEstadoDeCuentaCliente", "vwrptEstadoDeCuentaCliente", "17")
 
     End Sub
 
@@ -1095,7 +1095,7 @@ Public Class frmMarcoDeTrabajo
         If modUsuarios.UsuarioTieneAccesoA(modDatosDeSesion.strUsuarioDeSesion, "753") = 0 Then
             Exit Sub
         End If
-        modReportes.MostrarReporte(New rptEstadoCuentaProveedor, "Estado de Cuenta de Proveedores", "Select * From vwrptestadodecuentaproveedores", "vwrptEstadoDeCuentaProveedores", "12")
+        modReportes.MostrarReporte(New rptEstadoCuentaProveedor, "Estado de Cuenta de Proveedores", "Select * From vwrptestadodecuentaproveedores", "vwrptEstadoDeCuentaProveedores", "18")
 
     End Sub
 

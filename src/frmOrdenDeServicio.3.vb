@@ -329,6 +329,7 @@ Partial Public Class frmOrdenDeServicio
                "Mensaje")
 
         txtPlantillaID.Text = Trim(strNumPlantilla)
+        strUltPlantillaEncontrada = txtPlantillaID.Text
         cmdGuardarServComoPlantilla.Enabled = False
         ' The order now carries a new template ID, so it is flagged as having unsaved changes.
         blnHayCambiosPedientesDeGrabar = True

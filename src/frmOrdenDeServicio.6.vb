@@ -68,6 +68,7 @@ Partial Public Class frmOrdenDeServicio
             'Modificar el Status de la Orden
             CambiarElStatusDeLaOrdenDeServicioACerrada(txtOrdenDeServicio.Text.Trim)
             cboStatus.Text = "Cerrada"
+            strUltOrdenDeServicioEncontrada = ""
             txtOrdenDeServicio_Validated(sender, e)
             HabilitarDeshabilitarOrdenEnStatus("Cerrada")
             MsgBox("La Orden de Servicio ha sido cerrada", MsgBoxStyle.Information, "Información")
@@ -117,6 +118,7 @@ Partial Public Class frmOrdenDeServicio
         ' Same sequence as closing: combo box, reload through the Validated handler, then control
         ' locking for the new status.
         cboStatus.Text = "Facturada"
+        strUltOrdenDeServicioEncontrada = ""
         txtOrdenDeServicio_Validated(sender, e)
         HabilitarDeshabilitarOrdenEnStatus("Facturada")
         MsgBox("La Orden de Servicio ha sido facturada" & Trim(txtFacturaID.Text), MsgBoxStyle.Information, "Información")

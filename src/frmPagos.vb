@@ -197,6 +197,7 @@ Public Class frmPagos
         ' the amounts and the grid below.
         cboTipo.Text = pagoActual.TipoAplicacion
         txtLoteAnticipo.Text = pagoActual.AnticipoID
+        strUltimoAnticipoEncontrado = pagoActual.AnticipoID
         dtpFechaAnticipo.Text = CStr(pagoActual.FechaAnticipo)
         numImporteAnticipo.Value = pagoActual.ImporteAnticipo
         numSaldoDeAnticipo.Value = pagoActual.SaldoAnticipo
@@ -223,7 +224,7 @@ Public Class frmPagos
         For Each objPagoDet As ClsPagos.ClsPagosDet In listaDetalles
             'Pasado al grid los datos del objeto
             dgvDetalleDePagos.Rows.Add(objPagoDet.LineaID, objPagoDet.NoFactura, objPagoDet.Refer, objPagoDet.FechaFactura, _
-            objPagoDet.ImporteFactura, objPagoDet.SaldoFactura, objPagoDet.ImportePagar, objPagoDet.SetupID)
+            objPagoDet.ImporteFactura, objPagoDet.SaldoFactura, objPagoDet.ImportePagar)
         Next
 
         ActualizarTotales()
@@ -827,6 +828,10 @@ Public Class frmPagos
             strUltimoAnticipoEncontrado = ""
             Exit Sub
         End If
+
+        ' The advance already shown is not read again: Mono validates every field once more when
+        ' the screen closes, and its current balance would then fail the amount of an applied lot.
+        If Trim(txtLoteAnticipo.Text) = strUltimoAnticipoEncontrado Then Exit Sub
 
         'Existe anticipo? 
         If modAnticipos.ExisteAnticipo(txtLoteAnticipo.Text) = True Then

@@ -205,7 +205,7 @@ Public Class frmPagosAProveedores
     Private Sub CargarGridConDetalleDePago(detalles As List(Of ClsPagosAProveedor.ClsPagosProvDet))
         Me.dgvDetalleDePagos.Rows.Clear()
         For Each detFactura As ClsPagosAProveedor.ClsPagosProvDet In detalles
-            Me.dgvDetalleDePagos.Rows.Add(detFactura.LineaID, detFactura.NoFactura, detFactura.Refer, detFactura.FechaFactura, detFactura.ImporteFactura, detFactura.SaldoFactura, detFactura.ImportePagar, detFactura.SetupID)
+            Me.dgvDetalleDePagos.Rows.Add(detFactura.LineaID, detFactura.NoFactura, detFactura.Refer, detFactura.FechaFactura, detFactura.ImporteFactura, detFactura.SaldoFactura, detFactura.ImportePagar)
         Next
         ActualizarTotales()
     End Sub
@@ -728,7 +728,7 @@ Public Class frmPagosAProveedores
     Private Sub cmdBorrar_Click(sender As Object, e As EventArgs) Handles cmdBorrar.Click
         ' Deletion is permanent and happens only after a Yes.
         If MsgBox("El registro se eliminará permanentemente ¿desea continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje") = MsgBoxResult.Yes Then
-            modPagos.BorrarPago(Me.txtLoteDePago.Text)
+            modPagosAProveedores.BorrarPagoProveedor(Me.txtLoteDePago.Text)
             LimpiarPantalla()
             HabilitarBarraDeHerramientasPara("Nuevo")
             Me.dtpFecha.Focus()
@@ -938,7 +938,9 @@ Public Class frmPagosAProveedores
         'Si el importe del pago es Anticipo y el importe a aplicar es superior
         'al saldo del Anticipo
 
-        If Me.cboTipo.Text = "Anticipo" And Me.numImporteDePago.Value > Math.Round(Me.numSaldoDeAnticipo.Value, 2) Then
+        ' Only while the amount can be typed: Mono validates disabled fields too when the form
+        ' closes, and an applied lot shows the advance's balance after it was applied.
+        If Me.numImporteDePago.Enabled And Me.cboTipo.Text = "Anticipo" And Me.numImporteDePago.Value > Math.Round(Me.numSaldoDeAnticipo.Value, 2) Then
             MsgBox("El importe a aplicar no puede ser mayor que el saldo del Anticipo, revisar", MsgBoxStyle.Exclamation, "Aviso")
             Me.numImporteDePago.Value = dblUltimoImporteAAplicar
             e.Cancel = True

@@ -88,6 +88,9 @@ Public Class frmPasivos
             MsgBox("Los datos han sido guardados", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Mensaje")
             blnHayCambiosPedientesDeGrabar = False
         End If
+        ' Reloaded so the grid's lines carry the numbers they were stored under, and a later save
+        ' rewrites them instead of adding them again.
+        MostrarDetalleDeGridPasivo()
         HabilitarPantalla("En Captura")
     End Sub
 

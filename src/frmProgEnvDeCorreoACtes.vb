@@ -91,9 +91,10 @@ Public Class frmProgEnvDeCorreoACtes
             .FechaEspecifica = dtpFechaEspecifica.Value
             .OpcionCumpleCliente = radCumpleanosDeCte.Checked
 
-            ' Every row shown in the grid is added to the detail list, whatever its Selec. cell
-            ' holds. Which customers are shown depends on the two view radio buttons.
+            ' Only the rows shown in the grid with their Selec. cell ticked are added to the
+            ' detail list. Which customers are shown depends on the two view radio buttons.
             For Each row As DataGridViewRow In dgvClientesSeleccionados.Rows
+                If row.Cells(0).Value <> True Then Continue For
                 Dim bufCliente As New clsCorreosAClientes.ClsCorreosAClientesDetalle
                 bufCliente.LoteEnvioID = txtLoteDeEnvio.Text
                 bufCliente.ClienteID = CStr(row.Cells("ClienteID").Value)
@@ -161,7 +162,7 @@ Public Class frmProgEnvDeCorreoACtes
                 strNombreDeCliente = CStr(fila.Item("Nombre"))
                 strFechaDeNacimiento = CStr(fila.Item("FechaDeNacimiento"))
                 strStatusEnvio = CStr(fila.Item("Enviado"))
-                dgvClientesSeleccionados.Rows.Add(strSeleccionado, strClienteID, strNombreDeCliente, strFechaDeNacimiento, strStatusEnvio)
+                dgvClientesSeleccionados.Rows.Add(strSeleccionado, strClienteID, strNombreDeCliente)
             Next
         End If
     End Sub

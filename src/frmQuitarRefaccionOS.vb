@@ -91,11 +91,13 @@ Public Class frmQuitarRefaccionOS
         End If
         blnCerrarPantalla = True
         strResultado = "Aceptar"
+        Me.Close()
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         strResultado = "Cancelar"
         blnCerrarPantalla = True
+        Me.Close()
     End Sub
 
     ''' <summary>

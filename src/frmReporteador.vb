@@ -333,6 +333,9 @@ Public Class frmReporteador
             liCriterio = Nothing
         Next
 
+        ' Under Mono the view reports the new row twice (at AddNew and at EndEdit) and the grid
+        ' shows an empty second row for it, so the list is read again.
+        Call CargarDatosADataSet()
     End Sub
 
     Private Sub InsertarDetalleDePLantilla(strReporteID As String, strPlatillaID As String,
@@ -407,14 +410,14 @@ Public Class frmReporteador
             ' Clearing DataSource first forces the grid to rebind to the new view.
             .DataSource = Nothing
 
-            .DataSource = objDataView
-
             ' Columns are bound by position to the designer columns: 0 is the name, 1 is
             ' PlantillaID and 2 is ReporteID. cmdCargarPlantilla and BorrarPlantillaDeReporte read
             ' the cells by these same indexes.
             .Columns(0).DataPropertyName = "NombrePlantilla"
             .Columns(1).DataPropertyName = "PlantillaID"
             .Columns(2).DataPropertyName = "ReporteID"
+
+            .DataSource = objDataView
         End With
     End Sub
 

@@ -216,11 +216,13 @@ Public Class frmSecuenciasDeSeguimiento
 
   Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
     GuardarCambios()
+    Me.Close()
   End Sub
 
   Private Sub cmdCancelar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
     ' Lets the Closing handler allow a close without saving.
     blnCerrarPantalla = True
+    Me.Close()
   End Sub
 
   ''' <summary>

@@ -50,6 +50,17 @@ Public Class frmUsuarios
 
             .AutoGenerateColumns = True
             .DataSource = objDataView
+        End With
+        HabilitarDesabilitarPantalla()
+
+    End Sub
+
+    ''' <summary>
+    ''' Mono builds the columns again each time the grid binds (a new data source in RefrescarGrid,
+    ''' a new handle), so their settings are applied after every binding.
+    ''' </summary>
+    Private Sub dgvUsuarios_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles dgvUsuarios.DataBindingComplete
+        With dgvUsuarios
             For i As Integer = 0 To .ColumnCount - 1
                 Dim intSize As Integer = IIf(i = 0, 100, 150)
                 .Columns(i).Width = intSize
@@ -64,8 +75,6 @@ Public Class frmUsuarios
 
 
         End With
-        HabilitarDesabilitarPantalla()
-
     End Sub
 
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click

@@ -200,7 +200,7 @@ Public Class frmVehiculos
                 strFechaDeIngreso = CStr(row("FechaDeIngreso"))
                 strStatus = CStr(row("Status"))
                 strNombre = CStr(row("Nombre"))
-                dgvOrdenesDeServicio.Rows.Add(StrOrdenDeServicioID, strFechaDeIngreso, strStatus, strNombre, strPlacas)
+                dgvOrdenesDeServicio.Rows.Add(StrOrdenDeServicioID, strFechaDeIngreso, strStatus, strNombre)
             Next row
 
         End If

@@ -176,6 +176,7 @@ Public Class frmVistaPreviaDeCorreo
     End Sub
     Private Sub dgvListaDeCampos_SelectionChanged(sender As Object, e As EventArgs) Handles dgvListaDeCampos.SelectionChanged
 
+        If dgvListaDeCampos.CurrentRow Is Nothing Then Exit Sub
         ArmarCorreoConVariables()
 
     End Sub

@@ -16,8 +16,8 @@ Public Class rptCirculacionRefacciones
             .AddField("UnidadDeMedidaID", FieldValueType.StringField)
             .AddField("Entradas", FieldValueType.NumberField)
             .AddField("Salidas", FieldValueType.NumberField)
-            .AddField("UltimaEntrada", FieldValueType.DateField)
-            .AddField("UltimaSalida", FieldValueType.DateField)
+            .AddField("UltimaEntrada", FieldValueType.DateTimeField)
+            .AddField("UltimaSalida", FieldValueType.DateTimeField)
             .AddField("Existencia", FieldValueType.NumberField)
         End With
     End Sub

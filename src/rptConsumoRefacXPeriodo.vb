@@ -16,7 +16,7 @@ Public Class rptConsumoRefacXPeriodo
             .AddField("ArticuloID", FieldValueType.StringField)
             .AddField("Descripcion", FieldValueType.StringField)
             .AddField("UnidadDeMedidaID", FieldValueType.StringField)
-            .AddField("Fecha", FieldValueType.DateField)
+            .AddField("Fecha", FieldValueType.DateTimeField)
             .AddField("Periodo", FieldValueType.StringField)
             .AddField("LoteID", FieldValueType.StringField)
             .AddField("Referencia", FieldValueType.StringField)

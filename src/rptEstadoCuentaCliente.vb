@@ -12,7 +12,7 @@ Public Class rptEstadoCuentaCliente
         With AddTable("vwrptEstadoDeCuentaCliente")
             .AddField("ClienteID", FieldValueType.StringField)
             .AddField("Nombre", FieldValueType.StringField)
-            .AddField("Fecha", FieldValueType.DateField)
+            .AddField("Fecha", FieldValueType.DateTimeField)
             .AddField("Movimiento", FieldValueType.StringField)
             .AddField("Documento", FieldValueType.StringField)
             .AddField("Referencia", FieldValueType.StringField)

@@ -12,7 +12,7 @@ Public Class rptEstadoCuentaProveedor
         With AddTable("vwrptEstadoDeCuentaProveedores")
             .AddField("ProveedorID", FieldValueType.StringField)
             .AddField("Nombre", FieldValueType.StringField)
-            .AddField("Fecha", FieldValueType.DateField)
+            .AddField("Fecha", FieldValueType.DateTimeField)
             .AddField("Movimiento", FieldValueType.StringField)
             .AddField("Documento", FieldValueType.StringField)
             .AddField("Referencia", FieldValueType.StringField)

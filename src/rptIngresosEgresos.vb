@@ -11,7 +11,7 @@ Public Class rptIngresosEgresos
 
     Public Sub New()
         With AddTable("vwrptIngresosEgresos")
-            .AddField("Fecha", FieldValueType.DateField)
+            .AddField("Fecha", FieldValueType.DateTimeField)
             .AddField("Tipo", FieldValueType.StringField)
             .AddField("Concepto", FieldValueType.StringField)
             .AddField("Documento", FieldValueType.StringField)

@@ -11,7 +11,7 @@ Public Class rptOrdenServicioCli
     Public Sub New()
         With AddTable("vwrptordenserviciocli")
             .AddField("OrdenDeServicioID", FieldValueType.StringField)
-            .AddField("FechaDeIngreso", FieldValueType.DateField)
+            .AddField("FechaDeIngreso", FieldValueType.DateTimeField)
             .AddField("Status", FieldValueType.StringField)
             .AddField("ClienteID", FieldValueType.StringField)
             .AddField("Nombre", FieldValueType.StringField)

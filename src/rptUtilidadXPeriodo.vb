@@ -11,7 +11,7 @@ Public Class rptUtilidadXPeriodo
     Public Sub New()
         With AddTable("vwrptUtilidadXPeriodo")
             .AddField("OrdenDeServicioID", FieldValueType.StringField)
-            .AddField("FechaDeCierre", FieldValueType.DateField)
+            .AddField("FechaDeCierre", FieldValueType.DateTimeField)
             .AddField("Periodo", FieldValueType.StringField)
             .AddField("Status", FieldValueType.StringField)
             .AddField("ClienteID", FieldValueType.StringField)
