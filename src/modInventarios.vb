@@ -129,9 +129,8 @@ Module modInventarios
         lstParametros.Add(New MySql.Data.MySqlClient.MySqlParameter("@ArticuloID", parArticulo))
         Dim dblExistencia As Decimal
         If objSql.ConectarBD Then
-            ' Convert.ToDecimal turns Nothing into 0, but throws on DBNull or text that is not a
-            ' number.
-            dblExistencia = Convert.ToDecimal(objSql.ConsultarUnDato(strSQL, lstParametros))
+            ' Val turns the empty text of a place with no stock into 0.
+            dblExistencia = Val(objSql.ConsultarUnDato(strSQL, lstParametros))
             objSql.CerrarBD()
         End If
         Return dblExistencia

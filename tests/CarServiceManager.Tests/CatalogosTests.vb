@@ -312,6 +312,7 @@ Public Class CatalogosTests
                                                                    Dim captura As frmAgregarEditarUnidadDeMedida = f
                                                                    captura.txtUnidadDeMedidaID.Text = "PRBU"
                                                                    Evento(captura.txtUnidadDeMedidaID, "OnValidated")
+                                                                   captura.txtDescripcion.Focus()
                                                                    captura.txtDescripcion.Text = "Caja"
                                                                    captura.cmdAceptar.PerformClick()
                                                                End Sub)
@@ -344,9 +345,12 @@ Public Class CatalogosTests
         Dim vistos = Responder(Sub() forma.cmdNuevo.PerformClick(), alAbrir:=Sub(f)
                                                                                 Dim captura As frmCapturaCategoriaArt = f
                                                                                 captura.txtCategoriaID.Text = "PRB"
+                                                                                captura.txtDescripcion.Focus()
                                                                                 captura.txtDescripcion.Text = "Frenos"
                                                                                 captura.cmdAceptar.PerformClick()
                                                                                 captura.txtCategoriaID.Text = "PRBC"
+                                                                                captura.numPctjeUtilidad.Focus()
+                                                                                captura.txtDescripcion.Text = "Frenos"
                                                                                 captura.numPctjeUtilidad.Value = 40
                                                                                 captura.cmdAceptar.PerformClick()
                                                                             End Sub)
