@@ -16,7 +16,9 @@ Public Class CatalogosTests
     ''' </summary>
     Private Shared Function Responder(accion As Action, Optional respuesta As DialogResult = DialogResult.Yes, Optional alAbrir As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
-        Dim atendidas As New List(Of Form)
+        ' Forms left open by earlier tests are not this action's.
+        Dim atendidas As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim propias = atendidas.Count
         Dim reloj As New Timer With {.Interval = 100}
         AddHandler reloj.Tick, Sub()
                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not atendidas.Contains(x)).ToList
@@ -37,7 +39,7 @@ Public Class CatalogosTests
             accion()
         Finally
             reloj.Dispose()
-            atendidas.ForEach(Sub(f) f.Dispose())
+            atendidas.Skip(propias).ToList.ForEach(Sub(f) f.Dispose())
         End Try
         Return vistos
     End Function
@@ -158,9 +160,10 @@ Public Class CatalogosTests
     <Fact>
     Public Sub VehiculosAltaPlacasRepetidasBusquedaConOrdenesYBaja()
         Inicio()
-        Ejecutar("PRB7001", "Delete From OrdenesDeServicioHdr Where OrdenDeServicioID = 'PRBVEH'", "Delete From Vehiculos Where Placas = @k",
-                 "Delete From Clientes Where ClienteID = 'PRBVEH'", "Delete From Modelos Where MarcaID = 'PRBVEH'", "Delete From Marcas Where MarcaID = 'PRBVEH'",
-                 "Insert Into Clientes (ClienteID, Nombre) Values ('PRBVEH', 'Cliente del vehículo')")
+        Dim limpiar = {"Delete From OrdenesDeServicioHdr Where OrdenDeServicioID = 'PRBVEH'", "Delete From Vehiculos Where Placas = @k",
+                       "Delete From Clientes Where ClienteID = 'PRBVEH'", "Delete From Modelos Where MarcaID = 'PRBVEH'", "Delete From Marcas Where MarcaID = 'PRBVEH'"}
+        Ejecutar("PRB7001", limpiar)
+        Ejecutar("", "Insert Into Clientes (ClienteID, Nombre) Values ('PRBVEH', 'Cliente del vehículo')")
         AgregarMarca(New clsMarca With {.MarcaID = "PRBVEH", .Marca = "PRB MARCA", .Status = "A"})
         AgregarModelo(New clsModelo With {.MarcaID = "PRBVEH", .ModeloID = "PRBVEH", .Modelo = "PRB MODELO", .AnoInicial = "2019", .AnoFinal = "2021", .Status = "A"})
 
@@ -194,12 +197,14 @@ Public Class CatalogosTests
         Assert.Equal({SeBorra}, Responder(Sub() forma.cmdBorrar.PerformClick()))
         Assert.False(ExisteVehiculo(strVehiculoID))
         Responder(Sub() forma.Close(), DialogResult.No)
+        Ejecutar("PRB7001", limpiar)
     End Sub
 
     <Fact>
     Public Sub MarcasYModelosConSusAnosYBajasEnOrden()
         Inicio()
-        Ejecutar("PRB MARCA MM", "Delete From Modelos Where MarcaID In (Select MarcaID From Marcas Where Marca = @k)", "Delete From Marcas Where Marca = @k")
+        Dim limpiar = {"Delete From Modelos Where MarcaID In (Select MarcaID From Marcas Where Marca = @k)", "Delete From Marcas Where Marca = @k"}
+        Ejecutar("PRB MARCA MM", limpiar)
         Dim forma As New frmMarcaModeloAno
         forma.Show()
         Dim vistos = Responder(Sub() forma.cmdAgregarMarca.PerformClick(), alAbrir:=Sub(f)
@@ -239,6 +244,7 @@ Public Class CatalogosTests
         Assert.DoesNotContain("PRB MARCA MM", forma.dgvMarcas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString))
         Assert.True(ExisteMarca(strMarcaID))
         forma.Close()
+        Ejecutar("PRB MARCA MM", limpiar)
     End Sub
 
     <Fact>
@@ -376,10 +382,11 @@ Public Class CatalogosTests
     <Fact>
     Public Sub ArticulosDesdeSusListasConImagenesYExistencias()
         Inicio()
-        Ejecutar("PRBA", "Delete From ExistenciasDeInventarios Where AlmacenID = @k", "Delete From ArticulosImg Where ArticuloID Like 'PRBA%'",
-                 "Delete From Articulos Where CategoriaID = @k", "Delete From CategoriasDeArticulos Where CategoriaID = @k",
-                 "Delete From UnidadesDeMedida Where UnidadDeMedidaID = @k", "Delete From Localizaciones Where AlmacenID = @k",
-                 "Delete From Almacenes Where AlmacenID = @k", "Insert Into Localizaciones (AlmacenID, LocalizacionID, Descripcion) Values (@k, 'L1', 'Anaquel 1')")
+        Dim limpiar = {"Delete From ExistenciasDeInventarios Where AlmacenID = @k", "Delete From ArticulosImg Where ArticuloID Like 'PRBA%'",
+                       "Delete From Articulos Where CategoriaID = @k", "Delete From CategoriasDeArticulos Where CategoriaID = @k",
+                       "Delete From UnidadesDeMedida Where UnidadDeMedidaID = @k", "Delete From Localizaciones Where AlmacenID = @k", "Delete From Almacenes Where AlmacenID = @k"}
+        Ejecutar("PRBA", limpiar)
+        Ejecutar("PRBA", "Insert Into Localizaciones (AlmacenID, LocalizacionID, Descripcion) Values (@k, 'L1', 'Anaquel 1')")
         AgregarCategoria(New clsCategoria With {.CategoriaID = "PRBA", .Descripcion = "Frenos de prueba", .PorcentajeUT = 50})
         AgregarUnidadDeMedida(New ClsUnidadDeMedida With {.UnidadID = "PRBA", .Descripcion = "Pieza"})
         AgregarAlmacen(New clsAlmacen("PRBA", "Almacén de prueba", "Activo"))
@@ -423,12 +430,14 @@ Public Class CatalogosTests
         Responder(Sub() forma.cmdBorrar.PerformClick())
         Assert.False(ExisteArticulo("PRBA000001"))
         Responder(Sub() forma.Close(), DialogResult.No)
+        Ejecutar("PRBA", limpiar)
     End Sub
 
     <Fact>
     Public Sub AlmacenConLocalizacionesQueSeRenombranYBorran()
         Inicio()
-        Ejecutar("PRBW", "Delete From Localizaciones Where AlmacenID = @k", "Delete From Almacenes Where AlmacenID = @k")
+        Dim limpiar = {"Delete From Localizaciones Where AlmacenID = @k", "Delete From Almacenes Where AlmacenID = @k"}
+        Ejecutar("PRBW", limpiar)
         Dim forma As New frmAlmacenes
         forma.Show()
         Assert.Equal({"Datos incompletos, revisar"}, Responder(Sub() forma.cmdGuardar.PerformClick()))
@@ -461,6 +470,7 @@ Public Class CatalogosTests
         forma.cmdBorrarRecurso.PerformClick()
         Assert.False(ExisteLocalizacion("PRBW", "L1"))
         Responder(Sub() forma.Close(), DialogResult.No)
+        Ejecutar("PRBW", limpiar)
     End Sub
 
 End Class
