@@ -37,17 +37,6 @@ Public Class CxCTests
     End Function
 
     ''' <summary>
-    ''' Picks the row whose first cell is strValor in a look-up list.
-    ''' </summary>
-    Private Shared Sub Elegir(f As Form, strValor As String)
-        Dim pv As frmListaDePV = f
-        For Each fila As DataGridViewRow In pv.DataGridView1.Rows
-            fila.Selected = (fila.Cells(0).Value.ToString = strValor)
-        Next
-        pv.cmdSeleccionar.PerformClick()
-    End Sub
-
-    ''' <summary>
     ''' Client c (10% discount, 30 days of credit) without earlier documents, and article c1 (cost
     ''' 60) with 10 in stock at warehouse cA, location L.
     ''' </summary>

@@ -6,47 +6,6 @@
 Public Class InventariosTests
 
     ''' <summary>
-    ''' Runs accion while a timer answers each message box with respuesta and hands each other modal
-    ''' form to alAbrir (posted, so that a list the dialog opens is answered too). Returns the boxes'
-    ''' texts.
-    ''' </summary>
-    Private Shared Function Responder(accion As Action, Optional respuesta As DialogResult = DialogResult.OK, Optional alAbrir As Action(Of Form) = Nothing) As List(Of String)
-        Dim vistos As New List(Of String)
-        Dim atendidas As New HashSet(Of Form)
-        Dim reloj As New Timer With {.Interval = 150}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not atendidas.Contains(x)).ToList
-                                       atendidas.Add(f)
-                                       Dim texto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       If texto IsNot Nothing Then
-                                           vistos.Add(texto.GetValue(f))
-                                           f.DialogResult = respuesta
-                                       Else
-                                           If alAbrir Is Nothing Then f.Close() Else f.BeginInvoke(Sub() alAbrir(f))
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return vistos
-    End Function
-
-    ''' <summary>
-    ''' Picks the row whose first cell is strValor in a look-up list.
-    ''' </summary>
-    Private Shared Sub Elegir(f As Form, strValor As String)
-        Dim pv As frmListaDePV = f
-        For Each fila As DataGridViewRow In pv.DataGridView1.Rows
-            fila.Selected = (fila.Cells(0).Value.ToString = strValor)
-        Next
-        pv.cmdSeleccionar.PerformClick()
-    End Sub
-
-    ''' <summary>
     ''' Articles c1 (cost 10) and c2 (cost 20), warehouses cA and cB with location L, and stock of c1
     ''' in cA/L.
     ''' </summary>

@@ -6,44 +6,6 @@
 Public Class OrdenesTests
 
     ''' <summary>
-    ''' Runs accion while a timer answers each message box with respuesta and hands each other modal
-    ''' form to alAbrir (posted, so that a list the dialog opens is answered too). Returns the boxes'
-    ''' texts.
-    ''' </summary>
-    Private Shared Function Responder(accion As Action, Optional respuesta As DialogResult = DialogResult.OK, Optional alAbrir As Action(Of Form) = Nothing) As List(Of String)
-        Dim vistos As New List(Of String)
-        Dim atendidas As New HashSet(Of Form)
-        Dim reloj As New Timer With {.Interval = 150}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not atendidas.Contains(x)).ToList
-                                       atendidas.Add(f)
-                                       Dim texto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       If texto IsNot Nothing Then
-                                           vistos.Add(texto.GetValue(f))
-                                           f.DialogResult = respuesta
-                                       Else
-                                           If alAbrir Is Nothing Then f.Close() Else f.BeginInvoke(Sub() alAbrir(f))
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return vistos
-    End Function
-
-    Private Shared Sub Elegir(f As Form, strValor As String)
-        Dim pv As frmListaDePV = f
-        For Each fila As DataGridViewRow In pv.DataGridView1.Rows
-            fila.Selected = (fila.Cells(0).Value.ToString = strValor)
-        Next
-        pv.cmdSeleccionar.PerformClick()
-    End Sub
-
-    ''' <summary>
     ''' Client c (10% discount), vehicles cP and cQ of brand and model c (2015), articles c1 (cost 80,
     ''' price 120) and c2 (100, 150) with 10 of each in warehouse c, location L, labour c (350),
     ''' mechanic c and follow-up period c (30 days).
