@@ -66,7 +66,7 @@ Public Class frmPermisosAUsuarios
         strNombre = rw("Nombre")
         ' Values go in column order: tick, Modulo, Tipo, Codigo (hidden, holds ElementoID),
         ' Nombre.
-        dgvPermisos.Rows.Add(Seleccionado, Modulo, Tipo, ElementoID, strNombre)
+        dgvPermisos.Rows.Add(CBool(Seleccionado), Modulo, Tipo, ElementoID, strNombre)
         blnHayCambiosPedientesDeGrabar = True
       Next
 
@@ -138,9 +138,8 @@ Public Class frmPermisosAUsuarios
     ' Recorre cada elemento del grid
     ' para seleccionarlo
     For i = 0 To dgvPermisos.RowCount - 1
-      ' A string, to match the values the query loads and the "True" test in
-      ' dgvPermisos_CellClick.
-      dgvPermisos.Rows(i).Cells(0).Value = "True"
+      ' A Boolean, as the grid fill loads and dgvPermisos_CellClick tests.
+      dgvPermisos.Rows(i).Cells(0).Value = True
     Next i
 
   End Sub
@@ -151,7 +150,7 @@ Public Class frmPermisosAUsuarios
     ' Recorre cada elemento del grid
     ' para deseleccionarlo
     For i = 0 To dgvPermisos.RowCount - 1
-      dgvPermisos.Rows(i).Cells(0).Value = "False"
+      dgvPermisos.Rows(i).Cells(0).Value = False
     Next i
 
   End Sub
@@ -270,10 +269,10 @@ Public Class frmPermisosAUsuarios
     ' Si hay un click en la columna 0
     ' Entonces modifico el valor de la casilla
     If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
-      If dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "True" Then
-        dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "False"
+      If dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = True Then
+        dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = False
       Else
-        dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "True"
+        dgvPermisos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = True
       End If
     End If
     ' Activa el indicador de cmbio  pendiente de gabar

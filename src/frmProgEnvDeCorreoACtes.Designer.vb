@@ -371,6 +371,7 @@ Partial Class frmProgEnvDeCorreoACtes
         '
         Me.ImagenID.HeaderText = "Selec."
         Me.ImagenID.Name = "ImagenID"
+        Me.ImagenID.ReadOnly = True
         Me.ImagenID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.ImagenID.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.ImagenID.Width = 70

@@ -162,7 +162,7 @@ Public Class frmProgEnvDeCorreoACtes
                 strNombreDeCliente = CStr(fila.Item("Nombre"))
                 strFechaDeNacimiento = CStr(fila.Item("FechaDeNacimiento"))
                 strStatusEnvio = CStr(fila.Item("Enviado"))
-                dgvClientesSeleccionados.Rows.Add(strSeleccionado, strClienteID, strNombreDeCliente)
+                dgvClientesSeleccionados.Rows.Add(CBool(strSeleccionado), strClienteID, strNombreDeCliente)
             Next
         End If
     End Sub
@@ -326,7 +326,6 @@ Public Class frmProgEnvDeCorreoACtes
 
         If dgvClientesSeleccionados.RowCount > 0 Then
             For inti = 0 To dgvClientesSeleccionados.RowCount - 1
-                ' Cell values are compared late-bound, so the string "True" counts as checked.
                 ' Only rows currently shown in the grid are examined, and the loop stops at the
                 ' first ticked one.
                 If dgvClientesSeleccionados.Rows(inti).Cells(0).Value = True Then
@@ -425,12 +424,12 @@ Public Class frmProgEnvDeCorreoACtes
         If Trim(cboStatus.Text) = "En Captura" Then
             ' A RowIndex of -1 is a header click and is ignored.
             If e.ColumnIndex = 0 And e.RowIndex >= 0 Then
-                ' The Selec. column holds the strings "True" and "False", not Booleans. Select
-                ' All, Deselect All and the grid fill all write the same strings.
-                If dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = "True" Then
-                    dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = "False"
+                ' The Selec. column holds Booleans. Select All, Deselect All and the grid fill
+                ' all write the same.
+                If dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = True Then
+                    dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = False
                 Else
-                    dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = "True"
+                    dgvClientesSeleccionados.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = True
                 End If
                 blnHayCambiosPedientesDeGrabar = True
             End If
@@ -537,10 +536,10 @@ Public Class frmProgEnvDeCorreoACtes
     Private Sub cmdSeleccionarTodo_Click(sender As Object, e As EventArgs) Handles cmdSeleccionarTodo.Click
         Dim intI As Integer
 
-        ' Writes the same "True" strings CellClick uses. The pending-changes flag is left as it
+        ' Writes the same Booleans CellClick uses. The pending-changes flag is left as it
         ' was.
         For intI = 0 To dgvClientesSeleccionados.RowCount - 1
-            dgvClientesSeleccionados.Rows.Item(intI).Cells(0).Value = "True"
+            dgvClientesSeleccionados.Rows.Item(intI).Cells(0).Value = True
         Next
 
     End Sub
@@ -549,7 +548,7 @@ Public Class frmProgEnvDeCorreoACtes
         Dim intI As Integer
 
         For intI = 0 To dgvClientesSeleccionados.RowCount - 1
-            dgvClientesSeleccionados.Rows.Item(intI).Cells(0).Value = "False"
+            dgvClientesSeleccionados.Rows.Item(intI).Cells(0).Value = False
         Next
 
     End Sub

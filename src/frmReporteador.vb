@@ -422,8 +422,8 @@ Public Class frmReporteador
     End Sub
 
     ''' <summary>
-    ''' The header and its details are deleted by PlantillaID alone, without ReporteID. The grid row
-    ''' is then removed locally instead of reloading.
+    ''' The header and its details are deleted by PlantillaID alone, without ReporteID. The grid is
+    ''' then reloaded.
     ''' </summary>
     Private Sub BorrarPlantillaDeReporte()
         Dim strPlantillaID As String
@@ -436,7 +436,7 @@ Public Class frmReporteador
 
             objSql.CerrarBD()
         End If
-        dgvSelPlantilla.Rows.Remove(dgvSelPlantilla.SelectedRows(0))
+        Call CargarDatosADataSet()
 
     End Sub
 #End Region

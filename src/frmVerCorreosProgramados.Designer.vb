@@ -206,6 +206,7 @@ Private Sub InitializeComponent()
         '
         'txtDeFecha
         '
+        Me.txtDeFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtDeFecha.Enabled = False
         Me.txtDeFecha.Name = "txtDeFecha"
         Me.txtDeFecha.Size = New System.Drawing.Size(100, 25)
@@ -221,6 +222,7 @@ Private Sub InitializeComponent()
         '
         'txtAFecha
         '
+        Me.txtAFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtAFecha.Enabled = False
         Me.txtAFecha.Name = "txtAFecha"
         Me.txtAFecha.Size = New System.Drawing.Size(100, 25)
@@ -249,6 +251,7 @@ Private Sub InitializeComponent()
         '
         'txtValorABuscar
         '
+        Me.txtValorABuscar.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtValorABuscar.Enabled = False
         Me.txtValorABuscar.MaxLength = 200
         Me.txtValorABuscar.Name = "txtValorABuscar"

@@ -184,6 +184,7 @@ Partial Class uctlCuentasPorCobrar
         '
         'txtDeFecha
         '
+        Me.txtDeFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtDeFecha.Enabled = False
         Me.txtDeFecha.Name = "txtDeFecha"
         Me.txtDeFecha.Size = New System.Drawing.Size(100, 25)
@@ -199,6 +200,7 @@ Partial Class uctlCuentasPorCobrar
         '
         'txtAFecha
         '
+        Me.txtAFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtAFecha.Enabled = False
         Me.txtAFecha.Name = "txtAFecha"
         Me.txtAFecha.Size = New System.Drawing.Size(100, 25)
@@ -227,6 +229,7 @@ Partial Class uctlCuentasPorCobrar
         '
         'txtValorABuscar
         '
+        Me.txtValorABuscar.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtValorABuscar.Enabled = False
         Me.txtValorABuscar.Name = "txtValorABuscar"
         Me.txtValorABuscar.Size = New System.Drawing.Size(100, 25)

@@ -130,6 +130,7 @@ Partial Class uctlCuentasPorPagar
         '
         'txtDeFecha
         '
+        Me.txtDeFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtDeFecha.Enabled = False
         Me.txtDeFecha.Name = "txtDeFecha"
         Me.txtDeFecha.Size = New System.Drawing.Size(100, 25)
@@ -145,6 +146,7 @@ Partial Class uctlCuentasPorPagar
         '
         'txtAFecha
         '
+        Me.txtAFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtAFecha.Enabled = False
         Me.txtAFecha.Name = "txtAFecha"
         Me.txtAFecha.Size = New System.Drawing.Size(100, 25)
@@ -173,6 +175,7 @@ Partial Class uctlCuentasPorPagar
         '
         'txtValorABuscar
         '
+        Me.txtValorABuscar.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtValorABuscar.Enabled = False
         Me.txtValorABuscar.Name = "txtValorABuscar"
         Me.txtValorABuscar.Size = New System.Drawing.Size(100, 23)

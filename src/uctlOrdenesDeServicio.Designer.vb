@@ -118,6 +118,7 @@ Partial Class uctlOrdenesDeServicio
         '
         'txtDeFecha
         '
+        Me.txtDeFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtDeFecha.Enabled = False
         Me.txtDeFecha.Name = "txtDeFecha"
         Me.txtDeFecha.Size = New System.Drawing.Size(100, 25)
@@ -133,6 +134,7 @@ Partial Class uctlOrdenesDeServicio
         '
         'txtAFecha
         '
+        Me.txtAFecha.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtAFecha.Enabled = False
         Me.txtAFecha.Name = "txtAFecha"
         Me.txtAFecha.Size = New System.Drawing.Size(100, 25)
@@ -161,6 +163,7 @@ Partial Class uctlOrdenesDeServicio
         '
         'txtValorABuscar
         '
+        Me.txtValorABuscar.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.txtValorABuscar.Enabled = False
         Me.txtValorABuscar.Name = "txtValorABuscar"
         Me.txtValorABuscar.Size = New System.Drawing.Size(100, 25)

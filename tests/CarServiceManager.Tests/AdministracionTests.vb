@@ -232,9 +232,12 @@ Public Class AdministracionTests
                                                                         End Sub)
         Assert.Equal("Usuario de Permisos", permisos.txtNombreDeUsario.Text)
         For Each fila As DataGridViewRow In permisos.dgvPermisos.Rows
-            If fila.Cells("Codigo").Value = "501" Or fila.Cells("Codigo").Value = "403" Then fila.Cells(0).Value = "True"
+            If fila.Cells("Codigo").Value = "501" Or fila.Cells("Codigo").Value = "403" Then fila.Cells(0).Value = True
         Next
         Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() permisos.cmdGuardar.PerformClick()))
+        ' Read again, the saved rights, and no other, show ticked in the check box column.
+        permisos.cmdCancelar.PerformClick()
+        Assert.Equal({"403", "501"}, permisos.dgvPermisos.Rows.Cast(Of DataGridViewRow).Where(Function(r) True.Equals(r.Cells(0).FormattedValue)).Select(Function(r) r.Cells("Codigo").Value.ToString))
 
         Dim previo = ModLicenciamiento.Licencia.UsNumber
         ModLicenciamiento.Licencia.UsNumber = 100
@@ -259,7 +262,7 @@ Public Class AdministracionTests
 
         ' Unticked and saved again, the right is gone.
         strUsuarioDeSesion = "ADMIN"
-        permisos.dgvPermisos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Codigo").Value = "501").Cells(0).Value = "False"
+        permisos.dgvPermisos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Codigo").Value = "501").Cells(0).Value = False
         Responder(Sub() permisos.cmdGuardar.PerformClick())
         Assert.Equal({"No se tiene derecho de acceso"}, Responder(Sub() Assert.False(UsuarioTieneAccesoA("PRUEBAPER", "501"))))
         Assert.True(UsuarioTieneAccesoA("PRUEBAPER", "403"))

@@ -310,11 +310,12 @@ CALL spAplicarTransferenciaDeInventarios('§T');".Replace("§", c))
         ' Cancelled name: nothing is saved.
         Assert.Empty(Responder(Sub() r.cmdGrabarPlantilla.PerformClick(), Sub(f) DirectCast(f, frmNombrePlantilla).cmdCancelar.PerformClick()))
         Assert.Empty(Plantillas(r))
-        Assert.Equal({"La plantilla ha sido guardada"}, Responder(Sub() r.cmdGrabarPlantilla.PerformClick(), Sub(f)
-                                                                                                                 Dim nombre As frmNombrePlantilla = f
-                                                                                                                 nombre.txtNombreDePlantilla.Text = "Mis clientes"
-                                                                                                                 nombre.cmdAceptar.PerformClick()
-                                                                                                             End Sub))
+        Dim Nombrar = Function(strNombre As String) Sub(f As Form)
+                                                            Dim nombre As frmNombrePlantilla = f
+                                                            nombre.txtNombreDePlantilla.Text = strNombre
+                                                            nombre.cmdAceptar.PerformClick()
+                                                        End Sub
+        Assert.Equal({"La plantilla ha sido guardada"}, Responder(Sub() r.cmdGrabarPlantilla.PerformClick(), Nombrar("Mis clientes")))
         Assert.Equal({"Mis clientes"}, Plantillas(r))
         r.Close()
 
@@ -332,8 +333,19 @@ CALL spAplicarTransferenciaDeInventarios('§T');".Replace("§", c))
         r = Reporteador(id, New rptClientes, "vwrptClientes")
         Responder(Sub() r.cmdCargarPlantilla.PerformClick())
         Assert.Equal("{vwrptClientes.DiasDeCredito} >= 10 And {vwrptClientes.DiasDeCredito} <= 30", VerEnPantalla(r).Formula)
+
+        ' With a second template beside it, deleting the first leaves the second listed, and it loads.
+        r.cmdLimpiarPlantilla.PerformClick()
+        Criterio(r, "ClienteID", "Igual a", Sub() r.txtString.Text = "C2")
+        Responder(Sub() r.cmdGrabarPlantilla.PerformClick(), Nombrar("Otros clientes"))
         r.TabControl1.SelectedIndex = 0
+        r.dgvSelPlantilla.CurrentCell = r.dgvSelPlantilla.Rows(0).Cells(0)
         Assert.Equal({"La plantilla se elimnará permantentemente, ¿desea continuar?"}, Responder(Sub() r.cmdEliminarPlantilla.PerformClick()))
+        Assert.Equal({"Otros clientes"}, Plantillas(r))
+        Responder(Sub() r.cmdCargarPlantilla.PerformClick())
+        Assert.Equal("{vwrptClientes.ClienteID} = 'C2'", VerEnPantalla(r).Formula)
+        r.TabControl1.SelectedIndex = 0
+        Responder(Sub() r.cmdEliminarPlantilla.PerformClick())
         Assert.Empty(Plantillas(r))
         r.Close()
         Dim objSql = Conexion()

@@ -188,9 +188,13 @@ Public Class SeguimientoTests
         lote.cboSecDeSeguimiento.SelectedValue = s
         lote.dtpFechaEspecifica.Value = Today.AddDays(5)
         For Each fila As DataGridViewRow In lote.dgvClientesSeleccionados.Rows
-            If fila.Cells(1).Value = c & "1" OrElse fila.Cells(1).Value = c & "2" Then fila.Cells(0).Value = "True"
+            If fila.Cells(1).Value = c & "1" OrElse fila.Cells(1).Value = c & "2" Then fila.Cells(0).Value = True
         Next
         Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() lote.cmdGuardar.PerformClick()))
+        ' Read again, the saved clients show ticked in the check box column.
+        lote.radVerCtesSelecc.Checked = True
+        lote.radVerTodosLosCtes.Checked = True
+        Assert.Equal({c & "1", c & "2"}, lote.dgvClientesSeleccionados.Rows.Cast(Of DataGridViewRow).Where(Function(r) True.Equals(r.Cells(0).FormattedValue)).Select(Function(r) r.Cells(1).Value.ToString))
         Assert.Equal(2, Responder(Sub() lote.cmdProgramarEnvio.PerformClick()).Count)
         Dim l = lote.txtLoteDeEnvio.Text
         Assert.Equal("Programado", lote.cboStatus.Text)
