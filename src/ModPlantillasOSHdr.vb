@@ -198,6 +198,7 @@ Module ModPlantillasOSHdr
                 End If
 
                 Return datosPlantillaOS
+            Else : objSql.CerrarBD()
             End If
         End If
 
