@@ -63,11 +63,13 @@ Public Class clsExportar
             proceso.StartInfo.Arguments = strParam
             proceso.StartInfo.CreateNoWindow = True
             proceso.Start()
-            ' Blocks the calling thread until mysqldump exits. The exit code is not read.
+            ' Blocks the calling thread until mysqldump exits. A non-zero exit code is raised as an error.
             proceso.WaitForExit()
+            Dim codigo As Integer = proceso.ExitCode
             proceso.Close()
+            If codigo <> 0 Then Throw New Exception("mysqldump terminó con el código " & codigo)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -123,19 +125,30 @@ Public Class clsExportar
             proceso.StartInfo.RedirectStandardInput = True
             proceso.Start()
             Dim entrada As IO.StreamWriter = proceso.StandardInput
-            Using archivo As IO.FileStream = IO.File.OpenRead(strRutaArchivo)
-                ' Copies raw bytes to the base stream, so the file's encoding reaches mysql
-                ' untouched instead of being re-encoded by the StreamWriter.
-                archivo.CopyTo(entrada.BaseStream)
-            End Using
-            entrada.Flush()
+            Try
+                Using archivo As IO.FileStream = IO.File.OpenRead(strRutaArchivo)
+                    ' Copies raw bytes to the base stream, so the file's encoding reaches mysql
+                    ' untouched instead of being re-encoded by the StreamWriter.
+                    archivo.CopyTo(entrada.BaseStream)
+                End Using
+                entrada.Flush()
+            Catch
+                Try
+                    entrada.Close()
+                Finally
+                    proceso.Close()
+                End Try
+                Throw
+            End Try
             ' Closing standard input lets mysql see the end of the script and exit. Without
             ' it, WaitForExit would not return.
             entrada.Close()
             proceso.WaitForExit()
+            Dim codigo As Integer = proceso.ExitCode
             proceso.Close()
+            If codigo <> 0 Then Throw New Exception("mysql terminó con el código " & codigo)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

@@ -27,7 +27,11 @@ Public Class frmBarraRespaldos
         ' Forces a repaint now, because no paint happens while the synchronous backup runs.
         prBarra.Refresh()
 
-        objRespaldos.RealizarRespaldos(strRutaRespaldo, strRutaMysql)
+        Try
+            objRespaldos.RealizarRespaldos(strRutaRespaldo, strRutaMysql)
+        Catch ex As Exception
+            MessageBox.Show("Error " + ex.Message, "Mensaje - CarService Manager", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         prBarra.Value = 100
 

@@ -44,7 +44,12 @@ Public Class frmExportarImportarBD
         lblRecuperandoRespaldo.Visible = True
 
         objExportar = New clsExportar(objSql)
-        objExportar.RealizarRecuperacionBD(strRuta)
+        Dim strMensaje As String = "Proceso Finalizado"
+        Try
+            objExportar.RealizarRecuperacionBD(strRuta)
+        Catch ex As Exception
+            strMensaje = "Error " + ex.Message
+        End Try
 
         Cursor.Current = Cursors.Default
 
@@ -52,7 +57,7 @@ Public Class frmExportarImportarBD
         cmdCerrar.Enabled = True
         lblRecuperandoRespaldo.Visible = False
 
-        MessageBox.Show("Proceso Finalizado", "Mensaje - Sistema", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        MessageBox.Show(strMensaje, "Mensaje - Sistema", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
 
     End Sub
