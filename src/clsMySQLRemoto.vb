@@ -68,7 +68,7 @@ Public Class clsMySQLRemoto
             End While
         Catch ex As Exception
         End Try
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         comando.Dispose()
         Return strValor
 
@@ -89,7 +89,7 @@ Public Class clsMySQLRemoto
             End While
         Catch ex As Exception
         End Try
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         comando.Dispose()
         Return dblValor
     End Function
