@@ -168,6 +168,9 @@ Public Class frmAgregarEditarCorreoElectronico
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         GuardarDatos()
+        If blnCerrarPantalla Then
+            blnOpcion = True
+        End If
         Me.Close()
     End Sub
 
