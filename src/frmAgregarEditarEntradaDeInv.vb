@@ -57,9 +57,15 @@ Public Class frmAgregarEditarEntradaDeInv
     '4. Al ingresar cantidad y costo unitario se calcula el importe
     Sub CalcularImporteTotal()
         ' No rounding happens here; 1.25 × 1.25 stores 1.5625 even though two decimals are shown.
-        ' A product above the 99,999,999 Maximum, such as 10,000 × 10,000, makes the Value setter
-        ' throw.
-        numImporte.Value = numCantidad.Value * numCostoUnitario.Value
+        ' A product above the 99,999,999 Maximum, such as 10,000 × 10,000, is refused and the
+        ' quantity is reset to zero.
+        Dim decImporte As Decimal = numCantidad.Value * numCostoUnitario.Value
+        If decImporte > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
+        numImporte.Value = decImporte
     End Sub
 
     '3.2. Al presionar F3 (Consulta de Punto de Venta) para sugerir codigos del Articulo
