@@ -50,14 +50,14 @@ Public Class frmAgregarEditarOtrosGtosPOS
             If txtDescripcion.Text = "" Or numCantidad.Value = 0 Then
                 ' The answer to this box is ignored; the dialog stays open whichever button is
                 ' pressed.
-                MsgBox("Datos Incompletos, revisar", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Aviso")
+                MsgBox("Datos Incompletos, revisar", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "Aviso")
                 blnCerrarPantalla = False
                 Exit Sub
             End If
         Else
             If PantallaOrigen = "frmOrdenDeServicio" Then
                 If txtDescripcion.Text = "" Or numCantidad.Value = 0 Or numCostoUnitario.Value = 0 Then
-                    MsgBox("Datos Incompletos, revisar", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Aviso")
+                    MsgBox("Datos Incompletos, revisar", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "Aviso")
                     blnCerrarPantalla = False
                     Exit Sub
                 End If
