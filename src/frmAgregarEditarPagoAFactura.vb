@@ -63,6 +63,7 @@ Public Class frmAgregarEditarPagoAFactura
     oPVFacturas.NombreDeConsulta = "Facturas del Cliente con Saldo "
     oPVFacturas.ShowDialog()
     txtNoDeFactura.Text = oPVFacturas.ValorDeRetorno
+    oPVFacturas.Dispose()
     ' Runs the lookup at once instead of waiting for focus to leave the box. An empty return
     ' clears the invoice fields.
     txtNoDeFactura_Validated(sender, e)
@@ -86,6 +87,7 @@ Public Class frmAgregarEditarPagoAFactura
             numImpDeFactura.Value = CDec(dblImpDeFacturaEnGrid)
             numSaldoDeFactura.Value = CDec(dblSaldoDeFacturaEnGrid)
             numImporteAAplicar.Value = CDec(dblImporteAAplicarEnGrid)
+            dblUltimoImporteAAplicar = dblImporteAAplicarEnGrid
             strUltimaFacturaEncontrada = txtNoDeFactura.Text
         End If
   End Sub
@@ -122,6 +124,7 @@ Public Class frmAgregarEditarPagoAFactura
       numImpDeFactura.Value = objFactura.Total
       numSaldoDeFactura.Value = objFactura.Saldo
       numImporteAAplicar.Value = 0
+      dblUltimoImporteAAplicar = 0
       strUltimaFacturaEncontrada = objFactura.FacturaID
       blnHayCambiosPedientesDeGrabar = True
     Else
