@@ -48,6 +48,7 @@ Public Class frmAgregarEditarPagoFactProv
         numImpDeFactura.Value = 0
         numSaldoDeFactura.Value = 0
         numImporteAAplicar.Value = 0
+        dblUltimoImporteAAplicar = 0
 
     End Sub
 
@@ -99,6 +100,7 @@ Public Class frmAgregarEditarPagoFactProv
             numImpDeFactura.Value = dblImpDeFacturaEnGrid
             numSaldoDeFactura.Value = dblSaldoDeFacturaEnGrid
             numImporteAAplicar.Value = dblImporteAAplicarEnGrid
+            dblUltimoImporteAAplicar = dblImporteAAplicarEnGrid
             strUltimaFacturaEncontrada = txtNoDeFactura.Text
         End If
 
@@ -144,6 +146,7 @@ Public Class frmAgregarEditarPagoFactProv
             numImpDeFactura.Value = clsPV.Total
             numSaldoDeFactura.Value = clsPV.Saldo
             numImporteAAplicar.Value = 0
+            dblUltimoImporteAAplicar = 0
             ' Kept so that a later failed lookup can restore this number.
             strUltimaFacturaEncontrada = clsPV.NoPAsivo
             blnHayCambiosPedientesDeGrabar = True
