@@ -280,6 +280,14 @@ Public Class frmAgregarEditarPartidaFactura
 
         'Si el almacen existe quiere decir que lo encontro en la BD
         If modAlmacen.ExisteAlmacen(txtAlmacen.Text) Then
+            If Trim(txtAlmacen.Text) <> strUltAlmacenEncontrado Then
+                txtLocalizacion.Text = ""
+                lblNombreLocalizacion.Text = ""
+                strUltLocalizacionEncontrada = ""
+                numExistencia.Value = 0
+                numCantidad.Value = 0
+                numImporte.Value = 0
+            End If
             strUltAlmacenEncontrado = Trim(txtAlmacen.Text)
             lblNombreAlmacen.Text = modAlmacen.fnDescripcionDeAlmacen(Trim(strUltAlmacenEncontrado))
             blnHayCambiosPedientesDeGrabar = True
