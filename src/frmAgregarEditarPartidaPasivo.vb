@@ -214,9 +214,11 @@ Public Class frmAgregarEditarPartidaPasivo
                 ' Nothing and the box ends empty.
                 txtArticuloID.Text = strUltArticuloEncontrado
 
-                numPrecioU.Value = 0
+                If Trim(txtArticuloID.Text) = "" Then
+                    numPrecioU.Value = 0
 
-                deshabilitarControlesArticulo(False)
+                    deshabilitarControlesArticulo(False)
+                End If
 
             End If
         End If
@@ -360,6 +362,11 @@ Public Class frmAgregarEditarPartidaPasivo
                 strUltAlmacenEncontrado = Trim(txtAlmacen.Text)
                 lblNombreAlmacen.Text = modAlmacen.fnDescripcionDeAlmacen(Trim(strUltAlmacenEncontrado))
                 blnHayCambiosPedientesDeGrabar = True
+                If Trim(txtLocalizacion.Text) <> "" AndAlso Not modLocalizaciones.ExisteLocalizacion(txtAlmacen.Text, txtLocalizacion.Text) Then
+                    txtLocalizacion.Text = ""
+                    lblNombreLocalizacion.Text = ""
+                    strUltLocalizacionEncontrada = ""
+                End If
 
             Else
                 MsgBox("Almacen no existe", vbOKOnly + vbExclamation, "Aviso")
