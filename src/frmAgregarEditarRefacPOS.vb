@@ -11,7 +11,7 @@ Public Class frmAgregarEditarRefacPOS
         ' An empty code or a zero quantity is rejected, and the form stays open.
         If txtArticuloID.Text = "" Or numCantidad.Value = 0 Then
             blnCerrarPantalla = False
-            MsgBox("Datos Incompletos, revisar", vbCritical + vbOKCancel + vbQuestion, "Aviso")
+            MsgBox("Datos Incompletos, revisar", vbCritical, "Aviso")
         Else
             blnCerrarPantalla = True
             strResultado = "Aceptar"
