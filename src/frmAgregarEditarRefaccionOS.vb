@@ -172,7 +172,9 @@ Public Class frmAgregarEditarRefaccionOS
             ' NumericUpDown rejects values outside Minimum (0 by default) and Maximum
             ' (999,999,999), so a cost or price outside that range throws here.
             numCostoUnitario.Value = objArticulo.Costo
-            numPrecioUntario.Value = objArticulo.Precio
+            If Trim(txtArticuloID.Text) <> Trim(strUltArticuloEncontrado) Then
+                numPrecioUntario.Value = objArticulo.Precio
+            End If
 
             ' If the connection fails, the unit name label keeps its previous text.
             If objSql.ConectarBD = True Then
@@ -341,6 +343,13 @@ Public Class frmAgregarEditarRefaccionOS
             Exit Sub
         End If
 
+        'Si se cambio la localización, se limpian las cantidades
+        If Trim(txtLocalizacion.Text) <> Trim(strUltLocalizacionEncontrada) Then
+            numCantidad.Value = 0
+            numImporte.Value = 0
+            numExistencia.Value = 0
+        End If
+
         'Verificar que la localización exista
         If ExisteLocalizacion(txtAlmacen.Text, txtLocalizacion.Text) Then
 
@@ -401,6 +410,7 @@ Public Class frmAgregarEditarRefaccionOS
         Else
             ' Answering No puts the price back to the unit cost.
             numPrecioUntario.Value = numCostoUnitario.Value
+            numImporte.Value = numCantidad.Value * numPrecioUntario.Value
         End If
     End Sub
 
