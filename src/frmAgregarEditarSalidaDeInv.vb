@@ -131,9 +131,13 @@ Public Class frmAgregarEditarSalidaDeInv
 
         If ExisteArticulo(txtArticuloID.Text) Then
             With ObtenerDatosDeArticulo(txtArticuloID.Text)
-                txtDescripcion.Text = .Descripcion
+                If Trim(txtArticuloID.Text) <> Trim(strUltArticuloEncontrado) Then
+                    txtDescripcion.Text = .Descripcion
+                End If
                 txtUnidadDeMedida.Text = .UnidadDeMedidaID
-                numCostoUnitario.Value = .Costo
+                If Trim(txtArticuloID.Text) <> Trim(strUltArticuloEncontrado) Then
+                    numCostoUnitario.Value = .Costo
+                End If
 
                 ' If the connection fails the name label keeps its previous text.
                 If objSql.ConectarBD() Then
@@ -202,6 +206,11 @@ Public Class frmAgregarEditarSalidaDeInv
                                                         & " And LocalizacionID = '" & TextoSql(Trim(txtLocalizacion.Text)) & "'"))
 
                 objSql.CerrarBD()
+            End If
+
+            If numCantidad.Value > numExistencia.Value Then
+                numCantidad.Value = 0
+                numImporte.Value = 0
             End If
 
             strUltLocalizacionEncontrada = txtLocalizacion.Text
