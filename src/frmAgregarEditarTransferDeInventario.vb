@@ -158,6 +158,7 @@ Public Class frmAgregarEditarTransferDeInventario
                 ' If the connection fails, only the article description changes. Unit, stock and
                 ' cost keep their previous values.
                 If objSql.ConectarBD Then
+                  Try
 
                     Me.txtUnidadDeMedida.Text = _
                     objSql.ConsultarUnDato("Select UnidadDeMedidaID as Dato" & _
@@ -183,7 +184,11 @@ Public Class frmAgregarEditarTransferDeInventario
                     ' boxes, and a zero cost later blocks Aceptar.
                     Me.numCostoUnitario.Value = CType(CostoUnitarioDeArticulo(Me.txtArticuloID.Text), Decimal)
 
+                  Catch ex As ArgumentOutOfRangeException
+                    MsgBox("Existencia o costo fuera de rango, revisar", MsgBoxStyle.Exclamation, "Aviso")
+                  Finally
                     objSql.CerrarBD()
+                  End Try
 
                 End If
 
