@@ -40,8 +40,8 @@ Public Class frmAlmacenes
 
 
     ''' <summary>
-    ''' This method does no validation of its own. The Guardar and Nuevo paths call
-    ''' DatosValidosAlmacen first, and the closing handlers call it without that check.
+    ''' This method does no validation of its own. The Guardar, Nuevo and Closing paths call
+    ''' DatosValidosAlmacen first; FormClosing calls it without that check.
     ''' </summary>
     Private Sub GuardarCambios()
 
@@ -122,7 +122,7 @@ Public Class frmAlmacenes
 
     Private Sub frmAlmacenes_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        If blnHayCambiosPedientesDeGrabar Then
+        If blnHayCambiosPedientesDeGrabar And Not e.Cancel Then
             If MsgBox("¿Desea guardar los cambios pendientes?", vbQuestion + vbYesNo, "Mensaje") = vbYes Then
                 GuardarCambios()
             End If
@@ -234,6 +234,7 @@ Public Class frmAlmacenes
             blnHayCambiosPedientesDeGrabar = False
         Else
             LimpiarPantalla()
+            blnHayCambiosPedientesDeGrabar = False
         End If
 
         txtAlmacenID.Focus()
@@ -371,10 +372,16 @@ Public Class frmAlmacenes
     Private Sub frmAlmacenes_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         ' Closing is raised before FormClosing, so clearing the flag here on either answer stops
-        ' the FormClosing handler from asking the same question a second time.
+        ' the FormClosing handler from asking the same question a second time. A close cancelled
+        ' for incomplete data keeps the flag, and FormClosing skips a cancelled close.
         If blnHayCambiosPedientesDeGrabar Then
             If MsgBox("¿Desea guardar los cambios pendientes?", vbQuestion + vbYesNo, "Mensaje") = vbYes Then
-                GuardarCambios()
+                If DatosValidosAlmacen() Then
+                    GuardarCambios()
+                Else
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 blnHayCambiosPedientesDeGrabar = False
             Else
                 blnHayCambiosPedientesDeGrabar = False
