@@ -187,7 +187,7 @@ Public Class frmArticulos
         Try
             ' The image is disposed before the reference is dropped. Any exception is ignored, and
             ' when one occurs the file may remain on disk.
-            picImagen.Image.Dispose()
+            If picImagen.Image IsNot Nothing Then picImagen.Image.Dispose()
             picImagen.Image = Nothing
             File.Delete("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(strARchivo))
         Catch ex As Exception
@@ -228,8 +228,11 @@ Public Class frmArticulos
             If dgvImagenes.RowCount > 0 Then
                 Dim ubicArchivo As FileStream
                 ubicArchivo = New FileStream("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(strarchivoImagenDeOS), FileMode.Open, FileAccess.Read)
-                picImagen.Image = Image.FromStream(ubicArchivo)
-                ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+                Try
+                    picImagen.Image = Image.FromStream(ubicArchivo)
+                Finally
+                    ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+                End Try
             Else
                 picImagen.Image = Nothing
                 picImagen.Refresh()
@@ -245,9 +248,13 @@ Public Class frmArticulos
 
     Private Sub frmArticulos_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If blnHayCambiosPedientesDeGrabar Then
-            ' Yes saves with no further check. No closes and drops the edits.
+            ' Yes saves when the data is valid and otherwise keeps the form open. No closes and drops the edits.
             If MsgBox("¿Desea guardar los cambios pendientes?", vbQuestion + vbYesNo, "Mensaje") = vbYes Then
-                GuardarCambios()
+                If DatosValidosDeArticulo() Then
+                    GuardarCambios()
+                Else
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -309,11 +316,11 @@ Public Class frmArticulos
         blnHayCambiosPedientesDeGrabar = True
     End Sub
 
-    Private Sub numPrecio_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub numPrecio_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numPrecio.ValueChanged
         blnHayCambiosPedientesDeGrabar = True
     End Sub
 
-    Private Sub numMinimo_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub numMinimo_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numMinimo.ValueChanged
         blnHayCambiosPedientesDeGrabar = True
     End Sub
 
@@ -522,6 +529,7 @@ Public Class frmArticulos
         If MsgBox("El registro se eliminará permanentemente ¿desea continuar?", vbYesNo + vbQuestion, "Mensaje") = vbYes Then
             BorrarArticulo(txtArticuloID.Text)
             LimpiarPantalla()
+            LLenarDetalleDeImagenesDeArticulo(txtArticuloID.Text)
             txtDescripcion.Focus()
             blnHayCambiosPedientesDeGrabar = False
             cmdBorrar.Enabled = False
@@ -766,10 +774,10 @@ Public Class frmArticulos
     Private Sub numCosto_ValueChanged_2(sender As System.Object, e As System.EventArgs) Handles numCosto.ValueChanged
         If chkPctjeUtilidad.Checked = True Then
             ' Recalculates only with the markup checkbox ticked. With it clear, a cost change
-            ' leaves both the price and the pending flag untouched.
+            ' leaves the price untouched.
             numPrecio.Value = numCosto.Value + ((numCosto.Value * numPctjeUtilidad.Value) / 100)
-            blnHayCambiosPedientesDeGrabar = True
         End If
+        blnHayCambiosPedientesDeGrabar = True
     End Sub
 
     Private Sub cmdAgregarImagen_Click(sender As System.Object, e As System.EventArgs) Handles cmdAgregarImagen.Click
@@ -811,7 +819,7 @@ Public Class frmArticulos
 
             ' Str puts a leading space before positive numbers, hence the Trim. Example: key A10,
             ' number 4 and a .png source give A10_4.png in the Articulos folder.
-            strNuevoNombreArchivoFisicoDeImagen = "C:\Users\Public\ImagenesCSM\Articulos\" & txtArticuloID.Text & "_" & Trim(Str(intSigNumDeImagenDeOS)) & Trim(strExtensionDeImagenDeOS)
+            strNuevoNombreArchivoFisicoDeImagen = "C:\Users\Public\ImagenesCSM\Articulos\" & Trim(txtArticuloID.Text) & "_" & Trim(Str(intSigNumDeImagenDeOS)) & Trim(strExtensionDeImagenDeOS)
             ' Overwrite is on, so an existing file with the same name is replaced.
             File.Copy(strArchivoOrigen, strNuevoNombreArchivoFisicoDeImagen, True)  'Good, copiala y retornala
             strTituloDeImagen = frmAgregarImagenDeOS.txtTituloDeImagen.Text
@@ -901,6 +909,7 @@ Public Class frmArticulos
     End Sub
 
     Private Sub numMaximo_ValueChanged_2(sender As System.Object, e As System.EventArgs) Handles numMaximo.ValueChanged
+        blnHayCambiosPedientesDeGrabar = True
     End Sub
 
     Private Sub numMaximo_GotFocus(sender As Object, e As System.EventArgs) Handles numMaximo.GotFocus
