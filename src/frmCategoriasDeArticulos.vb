@@ -30,8 +30,8 @@ Public Class frmCategoriasDeArticulos
 
         tblCategorias = objSql.ObtenerDatos("Select CategoriaID, Descripcion, PctjeUtilidad From CategoriasDeArticulos  order by CategoriaID")
 
-        objDataView = New DataView(tblCategorias)
-        DataGridView1.DataSource = objDataView
+        objDataView.Table.Clear()
+        objDataView.Table.Merge(tblCategorias)
         DataGridView1.Refresh()
 
         ' Edit and delete state is recomputed because a reload can leave the grid empty.
@@ -70,6 +70,7 @@ Public Class frmCategoriasDeArticulos
             myDataGridView.Columns(intCol).Width = IIf(intCol = 0, 100, 150)
         Next intCol
 
+        If myDataGridView.ColumnCount >= 3 Then
         myDataGridView.Columns(0).Width = 100
         myDataGridView.Columns(0).HeaderText = "Categoría"
 
@@ -81,6 +82,7 @@ Public Class frmCategoriasDeArticulos
         myDataGridView.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         ' Two decimals, so 15 shows as 15.00 under a culture using a period separator.
         myDataGridView.Columns(2).DefaultCellStyle.Format = "N2"
+        End If
 
         '++++++++++++++++++++
         Call HabilitarDesabilitarPantalla()
