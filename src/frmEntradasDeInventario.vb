@@ -87,7 +87,7 @@ Public Class frmEntradasDeInventario
 
         Dim objTable As DataTable
 
-        ' With no rows nothing is sent, so detail already stored for this lot is left as it is.
+        ' With no rows nothing is sent, and detail already stored for this lot is deleted.
         If dgvDetalleDeTrans.Rows.Count > 0 Then
             objTable = New DataTable
             For Each column As DataGridViewColumn In dgvDetalleDeTrans.Columns
@@ -113,6 +113,8 @@ Public Class frmEntradasDeInventario
                                  row.Cells("TipoDeTransaccion").Value)
             Next
             modTransInventarioHdr.GrabarDatosDetalleTransaccion(objTable, Trim(txtNoDeLote.Text))
+        Else
+            BorrarDetalleDeEntradaDeInv(txtNoDeLote.Text)
         End If
 
     End Sub
@@ -715,6 +717,9 @@ Public Class frmEntradasDeInventario
         intResultado = MsgBox("¿Actualizar Costo de Entrada como Costo Actual de Articulos?", vbQuestion + vbYesNo, "Mensaje")
 
         'Primero aplicar los datos a inventarios
+        If blnHayCambiosPedientesDeGrabar Then
+            GuardarCambios()
+        End If
 
         modInventarios.AplicarEntradaDeInventario(txtNoDeLote.Text)
 
