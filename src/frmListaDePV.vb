@@ -169,7 +169,7 @@ Public Class frmListaDePV
             ' For example, with "Que contenga" and the text ab, the filter is Nombre Like '%ab%';
             ' with "Que empiece con" it is Nombre Like 'ab%'. Empty text gives Like '%%', which
             ' keeps every row whose value is not null.
-            strFiltro = Trim(cboBuscarPor.Text) & " Like '" & strTipoDeBusqueda & Replace(Trim(txtTextoABuscar.Text), "'", "''") & "%'"
+            strFiltro = "[" & Replace(Trim(cboBuscarPor.Text), "]", "\]") & "] Like '" & strTipoDeBusqueda & Replace(Trim(txtTextoABuscar.Text), "'", "''") & "%'"
         ElseIf strTipoDeDato = "System.DateTime" Then
             strFiltro = ""
             strTipoDeBusqueda = ""
@@ -220,8 +220,8 @@ Public Class frmListaDePV
             ' The caller gets the first two cells of the selected row, so the query must return at
             ' least two columns. With MultiSelect off and FullRowSelect on, at most one row is
             ' selected.
-            ValorDeRetorno = DataGridView1.SelectedRows(0).Cells(0).Value
-            SegundoValorDeRetorno = DataGridView1.SelectedRows(0).Cells(1).Value
+            ValorDeRetorno = Convert.ToString(DataGridView1.SelectedRows(0).Cells(0).Value)
+            SegundoValorDeRetorno = Convert.ToString(DataGridView1.SelectedRows(0).Cells(1).Value)
         Else
             ' With no rows in the view, both returned values are empty strings rather than
             ' Nothing.
@@ -319,8 +319,8 @@ Public Class frmListaDePV
                 DataGridView1.Columns(4).Width = intAnchoColumna5
             End If
         End If
-        ' The type is taken from column 0, so filtering starts enabled only when the first column
-        ' is text.
+        ' The type is taken from column 0 first; selecting a text column in the combo below then
+        ' sets it to text.
         strTipoDeDato = ObtenerTipoDeDatoDeColumna(0)
         ' This needs at least one text column in the query, or Items(0) does not exist.
         cboBuscarPor.Text = cboBuscarPor.Items(0)
@@ -379,6 +379,8 @@ Public Class frmListaDePV
     End Sub
 
     Private Sub cboBuscarPor_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboBuscarPor.SelectedIndexChanged
+        ' The combo only lists text columns, so the selected column is always text.
+        strTipoDeDato = "System.String"
         ' Clearing the text raises TextChanged, which refreshes the grid as well.
         txtTextoABuscar.Text = ""
         RefrescarGrid()
