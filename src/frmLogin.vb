@@ -39,7 +39,7 @@ Public Class frmLogin
 		blnPasswordCorrecto = True
 		If PasswordCorrecto(txtUsuario.Text, txtPassword.Text) = False Then
 			MsgBox("La contraseña es incorrecta", vbExclamation, "Aviso")
-			blnPasswordCorrecto = True
+			blnPasswordCorrecto = False
 			blnCerrarPantalla = False
 			txtPassword.Focus()
 			Exit Sub
