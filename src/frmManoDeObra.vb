@@ -67,6 +67,7 @@ Public Class frmManoDeObra
 
             ' These settings assume the SELECT's column order: 0 = ManoDeObraID, 1 = Descripcion,
             ' 2 = Costo. Reordering the query breaks the headers and the N2 format.
+            If .ColumnCount > 0 Then
             .Columns(0).Width = 150
             .Columns(0).HeaderText = "Mano de Obra ID"
 
@@ -77,6 +78,7 @@ Public Class frmManoDeObra
             .Columns(2).HeaderText = "Costo"
             .Columns(2).DefaultCellStyle.Format = "N2"
             .Columns(2).DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.BottomRight
+            End If
 
         End With
 
