@@ -219,7 +219,7 @@ Public Class frmMarcaModeloAno
             .DataSource = objDataViewAnos
             .Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             .Columns(0).HeaderText = "Año"
-            .Columns(0).Visible = False
+            .Columns(0).Visible = True
         End With
 
         Call RefrescarGridMarcas()
