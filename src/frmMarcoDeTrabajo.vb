@@ -82,7 +82,12 @@ Public Class frmMarcoDeTrabajo
     Private Sub tareaEnvioCorreos()
         modSeguimientoClientes.ObtenerDatosCorreoCliente()
         modSeguimientoClientes.EnviarCorreoSeguimiento()
-        Me.lblSegCliEstatus.Text = modSeguimientoClientes.getMensajeStatusBar
+        Dim strMensaje As String = modSeguimientoClientes.getMensajeStatusBar
+        Try
+            Me.BeginInvoke(New MethodInvoker(Sub() Me.lblSegCliEstatus.Text = strMensaje))
+        Catch ex As InvalidOperationException
+            ' The window was closed while the mail was being sent, so there is no status bar left.
+        End Try
     End Sub
 
     ''' <summary>
@@ -618,7 +623,7 @@ Public Class frmMarcoDeTrabajo
 
         ' The form decides access when it is constructed and exposes the result in
         ' blnTienePermiso. A form that is never shown is disposed here so its resources are
-        ' released at once. Only the forms shown with ShowDialog are left to the caller.
+        ' released at once. A form shown with ShowDialog is disposed here after it closes.
         Dim objCLientes As New frmCLientes
 
         If objCLientes.blnTienePermiso = False Then
@@ -627,6 +632,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objCLientes.ShowDialog()
+        objCLientes.Dispose()
 
     End Sub
 
@@ -912,9 +918,12 @@ Public Class frmMarcoDeTrabajo
 
         Try
             ' The ping runs on the UI thread, so the window stops responding until the host
-            ' answers or the call gives up. Only a thrown exception counts as no Internet access
-            ' here.
-            My.Computer.Network.Ping("www.google.com.mx")
+            ' answers or the call gives up. A thrown exception or an unanswered ping counts as no
+            ' Internet access here.
+            If My.Computer.Network.Ping("www.google.com.mx") = False Then
+                Me.lblSegCliEstatus.Text = "No hay acceso a Internet.. Sin envío de correos"
+                Exit Sub
+            End If
         Catch ex As Exception
             Me.lblSegCliEstatus.Text = "No hay acceso a Internet.. Sin envío de correos"
             Exit Sub
@@ -984,10 +993,13 @@ Public Class frmMarcoDeTrabajo
     End Sub
 
     ''' <summary>
-    ''' Removes this session's entry from the concurrent-user register. While the window stays open,
-    ''' the next timer tick writes it again through ActualizarRegistroUsuarioConcurrente.
+    ''' Removes this session's entry from the concurrent-user register when the window really closes.
+    ''' A close cancelled in frmMarcoDeTrabajo_Closing keeps the entry.
     ''' </summary>
     Private Sub frmMarcoDeTrabajo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If e.Cancel Then
+            Exit Sub
+        End If
         modUsuarios.EliminarRegistroUsuariosConcurrentes(modDatosDeSesion.strUsuarioDeSesion)
     End Sub
 
