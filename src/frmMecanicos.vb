@@ -207,6 +207,8 @@ Public Class frmMecanicos
                 If DatosValidosMecanico() Then
                     ' guardar los cambios
                     GuardarCambios()
+                Else
+                    e.Cancel = True
                 End If
             End If
 
@@ -390,6 +392,7 @@ Public Class frmMecanicos
         Else
             ' Inicializar la forma, el mecánico buscado no se ha grabado nunca.
             LimpiarPantalla()
+            blnHayCambiosPedientesDeGrabar = False
         End If
 
         txtMecanicoID.Focus()
