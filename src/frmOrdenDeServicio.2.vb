@@ -39,7 +39,7 @@ Partial Public Class frmOrdenDeServicio
         If txtClienteID.Text = "" Or
            txtPlacas.Text = "" Or
            cboMarca.SelectedItem.ToString = " Ninguna" Or
-           cboModelo.SelectedItem.ToString = "Ninguno" Or
+           cboModelo.Text = " Ninguno" Or
            txtColor.Text = "" Or
            txtDescripcionDeServicio.Text = "" Then
             ' Nothing is saved when validation fails. The user is told, and the caller gets False.
