@@ -136,7 +136,9 @@ Partial Public Class frmOrdenDeServicio
             strCarpetaApp = My.Application.Info.DirectoryPath
             ' Image.FromFile keeps the file locked until the image is disposed. This version reads
             ' from the Imagenes\Ordenes folder under the application directory.
+            Dim imgAnterior As Image = Me.picImagen.Image
             Me.picImagen.Image = Image.FromFile(strCarpetaApp & "\Imagenes\Ordenes\" & Trim(strArchivoImagenDeOS))
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         End If
     End Sub
 
@@ -154,8 +156,15 @@ Partial Public Class frmOrdenDeServicio
                 Dim imagen As FileStream
                 imagen = New FileStream("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(strarchivoImagenDeOS), FileMode.Open, FileAccess.Read)
 
-                Me.picImagen.Image = Image.FromStream(imagen)
-                imagen.Close()
+                Try
+                    Using imgArchivo As Image = Image.FromStream(imagen)
+                        Dim imgAnterior As Image = Me.picImagen.Image
+                        Me.picImagen.Image = New Bitmap(imgArchivo)
+                        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
+                    End Using
+                Finally
+                    imagen.Close()
+                End Try
 
             End If
         Catch exc As Exception
@@ -322,6 +331,8 @@ Partial Public Class frmOrdenDeServicio
         If objSql.ConectarBD Then
             objSql.AgregarModifElimDatos(strComando)
             objSql.CerrarBD()
+        Else
+            Exit Sub
         End If
 
         MsgBox("La Orden de Servicio ha sido guardada con el No. de Plantilla " & Trim(strNumPlantilla),
@@ -623,7 +634,7 @@ Partial Public Class frmOrdenDeServicio
 
             ' The shown image is released before the delete because a file loaded with FromFile
             ' stays locked. Any error, including a failed delete, is ignored without a message.
-            Me.picImagen.Image.Dispose()
+            If Me.picImagen.Image IsNot Nothing Then Me.picImagen.Image.Dispose()
             Me.picImagen.Image = Nothing
             Call File.Delete("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(strARchivo))
 
