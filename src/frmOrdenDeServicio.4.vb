@@ -391,6 +391,13 @@ Partial Public Class frmOrdenDeServicio
 
         frmVisor.ShowDialog()
 
+        Dim rptDoc As ReportDocument = TryCast(frmVisor.CrystalReportViewer1.ReportSource, ReportDocument)
+        If rptDoc IsNot Nothing Then
+            rptDoc.Close()
+            rptDoc.Dispose()
+        End If
+        frmVisor.Dispose()
+
     End Sub
 
     Private Function MostrarOrdenDeServicioEnVisorReportes(strOrdenServicioID As String) As rptOrdenServicioCli

@@ -85,6 +85,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Property
 
         ''' <summary>
+        ''' Lets go of the report's data.
+        ''' </summary>
+        Public Sub Close()
+            _datos = Nothing
+        End Sub
+
+        ''' <summary>
         ''' Declares a table of the report (the view it reads); add its fields with AddField.
         ''' </summary>
         Protected Function AddTable(ByVal strNombre As String) As Table
