@@ -17,7 +17,7 @@ Partial Public Class frmOrdenDeServicio
                 datosOs = ObtenerDatosDeOrdenDeServicioHdr(txtOrdenDeServicio.Text)
                 MostrarDatosDeOrdenDeServicio(datosOs)
 
-                strUltPlantillaEncontrada = datosOs.OrdendeServicioID
+                strUltPlantillaEncontrada = datosOs.PlantillaOSID
 
                 blnHayCambiosPedientesDeGrabar = False
             Else
@@ -128,7 +128,7 @@ Partial Public Class frmOrdenDeServicio
 
         ElseIf chkSeguimientoCte.Checked AndAlso Trim(cboSecDeSeguimiento.Text) = "Ninguno" Then
             MsgBox("Para hacer el Seguimiento del Cliente, se debe seleccionar la Secuencia de Seguimiento a aplicar", vbExclamation, "Aviso")
-            cboSigServicioEn.Focus()
+            cboSecDeSeguimiento.Focus()
 
         ElseIf OrdenTieneRecursosAsignados() = False Then
             MsgBox("Para guardar el servicio como plantilla se deben tener recursos utilizados como Refacciones, Mano de Obra y Otros Gastos", vbExclamation, "Aviso")
@@ -483,7 +483,7 @@ Partial Public Class frmOrdenDeServicio
             MsgBox("El mecánico " & Trim(strNombreDeMecanico) & " ya esta asignado a la Orden de Servicio", vbExclamation, "Aviso")
         Else
             ' An empty value means nothing was picked in the list, and nothing is inserted.
-            If Trim(frmLista.ValorDeRetorno) <> "" Then
+            If Trim(frmLista.ValorDeRetorno) <> "" AndAlso Trim(txtOrdenDeServicio.Text) <> "" Then
                 strSql = "Call spAgregarMecanicoAOrdenDeServicio('" & MySqlHelper.EscapeString(Trim(txtOrdenDeServicio.Text)) & "', '" & MySqlHelper.EscapeString(Trim(strMecanicoID)) & "', '" & MySqlHelper.EscapeString(Trim(strNombreDeMecanico)) & "')"
                 If objSql.ConectarBD Then
                     objSql.AgregarModifElimDatos(strSql)
@@ -582,7 +582,7 @@ Partial Public Class frmOrdenDeServicio
     End Sub
 
     Private Sub cmdVerImagenTamanoReal_Click(sender As System.Object, e As System.EventArgs) Handles cmdVerImagenTamanoReal.Click
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim frmVisor As frmVisorDeImagenes
 
         frmVisor = New frmVisorDeImagenes
@@ -598,6 +598,8 @@ Partial Public Class frmOrdenDeServicio
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 
