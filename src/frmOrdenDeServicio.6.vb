@@ -24,6 +24,7 @@ Partial Public Class frmOrdenDeServicio
 
     Private Sub dgvImagenes_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvImagenes.SelectionChanged
         'Muestra las imágenes al hacer click sobre la Grid de Imágenes
+        If dgvImagenes.CurrentRow Is Nothing Then Exit Sub
         MostrarImagenDeOrdenDeServicio2(CStr(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value))
     End Sub
 
@@ -97,6 +98,7 @@ Partial Public Class frmOrdenDeServicio
             frmNewFrmVerCorreos.txtTituloDeCorreo.Text = dgvCorreosDeSeguimiento.CurrentRow.Cells(6).Value
             frmNewFrmVerCorreos.ShowDialog()
         End If
+        frmNewFrmVerCorreos.Dispose()
     End Sub
 
     Private Sub dgvCorreosDeSeguimiento_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvCorreosDeSeguimiento.DoubleClick
