@@ -191,6 +191,7 @@ Public Class frmPagos
         txtLoteDePago.Text = pagoActual.PagoID
         dtpFecha.Text = CStr(pagoActual.Fecha)
         txtClienteID.Text = pagoActual.ClienteID
+        strUltimoClienteEncontrado = pagoActual.ClienteID
         lblNombreDeCliente.Text = modClientes.fnObtenerNombreCliente(pagoActual.ClienteID)
         ' Setting cboTipo can raise cboTipo_SelectedIndexChanged, which clears the advance fields
         ' and the grid and zeroes both amounts. So the type must be set before the advance fields,
@@ -553,10 +554,12 @@ Public Class frmPagos
         frmActual.NombreDeConsulta = "Aplicación de Pagos"
 
         frmActual.ShowDialog()
-        ' The returned value is used whether or not a batch was selected. An empty value clears
+        ' The returned value is used only when a batch was selected. An empty value clears
         ' the screen through txtLoteDePago_Validated.
-        txtLoteDePago.Text = frmActual.ValorDeRetorno
-        txtLoteDePago_Validated(sender, e)
+        If frmActual.AccionSeleccionada = "Seleccionar" Then
+            txtLoteDePago.Text = frmActual.ValorDeRetorno
+            txtLoteDePago_Validated(sender, e)
+        End If
 
     End Sub
     Private Sub txtLoteDePago_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoteDePago.Validated
@@ -741,8 +744,9 @@ Public Class frmPagos
         If modClientes.ExisteCLiente(txtClienteID.Text) = True Then
             datosDeCliente = modClientes.ObtenerDatosDeCliente(txtClienteID.Text)
             lblNombreDeCliente.Text = datosDeCliente.Nombre
-            ' Invoices and advances belong to one client, so choosing a client resets the type and
-            ' clears the advance fields, the grid and both amounts.
+            If txtClienteID.Text = strUltimoClienteEncontrado Then Exit Sub
+            ' Invoices and advances belong to one client, so choosing a different client resets the
+            ' type and clears the advance fields, the grid and both amounts.
             cboTipo.Text = "Pago"
             numImporteDePago.Value = 0
             numTotalAplicado.Value = 0
@@ -777,6 +781,7 @@ Public Class frmPagos
             OcultarCamposDeFormaDeIngreso()
         Else
             cboFormaIngreso.Text = "Efectivo"
+            LimpiarCamposDeAnticipo()
             OcultarCamposDeAnticipo()
             MostrarCamposDeFormaDeIngreso()
         End If
