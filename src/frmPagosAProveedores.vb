@@ -183,6 +183,7 @@ Public Class frmPagosAProveedores
             Me.txtLoteDePago.Text = .PagoID
             Me.dtpFecha.Text = .Fecha
             Me.txtProveedorID.Text = .ProveedorID
+            strUltimoProveedorEncontrado = .ProveedorID
             Me.lblNombreDeProveedor.Text = modProveedores.ObtenerNombreProveedor(.ProveedorID)
             Me.cboTipo.Text = .TipoAplicacion
             Me.txtLoteAnticipo.Text = .AnticipoID
@@ -399,7 +400,7 @@ Public Class frmPagosAProveedores
     End Sub
 
     Private Sub cmdModificarPagoAFactura_Click(sender As Object, e As EventArgs) Handles cmdModificarPagoAFactura.Click
-        Dim frmEdicionPago As New frmAgregarEditarPagoAFactura
+        Dim frmEdicionPago As New frmAgregarEditarPagoFactProv
 
         ' Modifying works on CurrentRow, so it needs at least one row.
         If Me.dgvDetalleDePagos.RowCount = 0 Then
@@ -416,7 +417,7 @@ Public Class frmPagosAProveedores
             Exit Sub
         End If
 
-        frmEdicionPago.Cliente = Me.txtProveedorID.Text
+        frmEdicionPago.Proveedor = Me.txtProveedorID.Text
         frmEdicionPago.ImporteDepago = Me.numImporteDePago.Value
         frmEdicionPago.strAccion = "Modificar"
         frmEdicionPago.Text = "Modificar Pago de Factura"
@@ -635,11 +636,11 @@ Public Class frmPagosAProveedores
         frmPV.NombreDeConsulta = "Aplicación de Pagos"
         frmPV.ShowDialog()
 
-        Me.txtLoteDePago.Text = frmPV.ValorDeRetorno
-
-        ' AccionSeleccionada is not checked here, so whatever ValorDeRetorno holds is loaded. An
-        ' empty value clears the screen through the Validated handler.
-        txtLoteDePago_Validated(sender, e)
+        ' Only a selection made in the picker is loaded. Cancelling leaves the screen as it was.
+        If frmPV.AccionSeleccionada = "Seleccionar" Then
+            Me.txtLoteDePago.Text = frmPV.ValorDeRetorno
+            txtLoteDePago_Validated(sender, e)
+        End If
 
     End Sub
 
@@ -828,15 +829,17 @@ Public Class frmPagosAProveedores
 
             bufproveedor = modProveedores.ObtenerDatosDeProveedor(Me.txtProveedorID.Text)
             Me.lblNombreDeProveedor.Text = bufproveedor.Nombre
-            Me.cboTipo.Text = "Pago"
-            Me.numImporteDePago.Value = 0
-            Me.numTotalAplicado.Value = 0
-            strUltimoProveedorEncontrado = Me.txtProveedorID.Text
+            If Me.txtProveedorID.Text <> strUltimoProveedorEncontrado Then
+                Me.cboTipo.Text = "Pago"
+                Me.numImporteDePago.Value = 0
+                Me.numTotalAplicado.Value = 0
 
-            Call LimpiarCamposDeAnticipo()
-            Me.OcultarCamposDeAnticipo()
-            LimpiarGridDePagos()
-            blnHayCambiosPedientesDeGrabar = True
+                Call LimpiarCamposDeAnticipo()
+                Me.OcultarCamposDeAnticipo()
+                LimpiarGridDePagos()
+                blnHayCambiosPedientesDeGrabar = True
+            End If
+            strUltimoProveedorEncontrado = Me.txtProveedorID.Text
         Else
             MsgBox("Cliente no existe", MsgBoxStyle.Exclamation, "Aviso")
             Me.txtProveedorID.Text = ""
