@@ -375,6 +375,7 @@ Public Class frmPasivos
         lblNombreDeCliente.Text = ""
         txtComentarios.Text = ""
         numDiasDeCredito.Value = CDec(0.0)
+        dtpVencimiento.Value = dtpFecha.Value
         txtReferencia.Text = ""
         txtLoteSalida.Text = ""
         dgvDetalleDeTrans.Rows.Clear()
@@ -565,8 +566,8 @@ Public Class frmPasivos
     Private Sub cmdAgregarPartida_Click(sender As Object, e As EventArgs) Handles cmdAgregarPartida.Click
         Dim objPartidaPasivo As New frmAgregarEditarPartidaPasivo
 
-        objPartidaPasivo.ShowDialog()
         objPartidaPasivo.Text = "Agregar Partida de Pasivo"
+        objPartidaPasivo.ShowDialog()
         If objPartidaPasivo.strResultado = "Aceptar" Then
             dgvDetalleDeTrans.Rows.Add("", "0",
                                        objPartidaPasivo.getArticuloID,
@@ -817,6 +818,7 @@ Public Class frmPasivos
         If dgvPagos.RowCount > 0 Then
             objPA.RegistroAConsultar = dgvPagos.CurrentRow.Cells(0).Value
             objPA.ShowDialog()
+            objPA.Dispose()
         End If
     End Sub
 
