@@ -37,7 +37,7 @@ Public Class frmPeriodosDeSeguimiento
     End Sub
 
     Private Sub RefrescarGrid()
-        tblPeriodosDeSeguimiento = objSql.ObtenerDatos("Select  PeriodoID, Descripcion, NumDiasEnPeriodo From PeriodosDeSeguimiento  order by PeriodoID")
+        tblPeriodosDeSeguimiento = objSql.ObtenerDatos("Select  PeriodoID, Descripcion, NumDiasEnPeriodo From PeriodosDeSeguimiento Where PeriodoID <> 'NINGUNO' order by PeriodoID")
         objDataView = New DataView(tblPeriodosDeSeguimiento)
         DataGridView1.DataSource = objDataView
         DataGridView1.Refresh()
@@ -82,18 +82,20 @@ Public Class frmPeriodosDeSeguimiento
                 .Columns(intColIterator).Width =
                     IIf(intColIterator = 0, 100, 150)
             Next intColIterator
-            .Columns(0).Width = 150
+            If .ColumnCount > 2 Then
+                .Columns(0).Width = 150
 
-            .Columns(0).HeaderText = "Periodo ID"
-            .Columns(1).Width = 300
-            .Columns(1).HeaderText = "Descripción"
-            .Columns(2).Width = 150
+                .Columns(0).HeaderText = "Periodo ID"
+                .Columns(1).Width = 300
+                .Columns(1).HeaderText = "Descripción"
+                .Columns(2).Width = 150
 
-            .Columns(2).HeaderText = "Dias en Periodo"
-            ' Whole number with group separators and no decimals, e.g. 1500 shows as "1,500" in an
-            ' en-US culture.
-            .Columns(2).DefaultCellStyle.Format = "N0"
-            .Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+                .Columns(2).HeaderText = "Dias en Periodo"
+                ' Whole number with group separators and no decimals, e.g. 1500 shows as "1,500" in an
+                ' en-US culture.
+                .Columns(2).DefaultCellStyle.Format = "N0"
+                .Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+            End If
 
 
         End With
