@@ -218,7 +218,7 @@ Public Class frmPlantillasDeOrdDeServicio
             CargarComboDeMarcas()
             cboMarca.SelectedValue = .MarcaID
             CargarComboDeModelos(.MarcaID)
-            cboModelo.Text = .ModeloID
+            cboModelo.SelectedValue = .ModeloID
             CargarComboDeAnos(.MarcaID, .ModeloID)
             cboAno.Text = .Anio
             txtDescripcionDeServicio.Text = .Descripcion
@@ -288,9 +288,10 @@ Public Class frmPlantillasDeOrdDeServicio
         End If
     End Sub
     Private Sub CopiarDatosDePlantilla(strPlantillaID As String)
-        LimpiarPantalla()
+        If Trim(strPlantillaID) = "" Then Exit Sub
 
         If ExistePlantillaOS(strPlantillaID) Then
+            LimpiarPantalla()
             Dim buferPlantillaOSHdr As ClsPlantillaOS = ObtenerDatosDePlantillaOSHdr(strPlantillaID)
             MostrarDatosDePlantillaACopiar(buferPlantillaOSHdr)
             ' The copied data has not been stored yet, so it is marked as pending.
@@ -309,10 +310,11 @@ Public Class frmPlantillasDeOrdDeServicio
 
     Private Sub frmPlantillasDeOrdDeServicio_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles _
                 Me.Closing
-        ' e.Cancel is never set, so the form closes whether or not the save goes through.
+        ' If the save does not go through, the close is cancelled so the data is kept.
         If blnHayCambiosPedientesDeGrabar Then
             If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje") = MsgBoxResult.Yes Then
                 GuardarCambios()
+                If blnHayCambiosPedientesDeGrabar Then e.Cancel = True
             End If
         End If
     End Sub
@@ -388,14 +390,17 @@ Public Class frmPlantillasDeOrdDeServicio
         frm.ShowDialog()
         txtPlantillaID.Text = frm.ValorDeRetorno
         ' Setting Text in code does not raise Validated, so the handler is called directly. An
-        ' empty return clears the screen through that path.
+        ' empty return clears a loaded template through that path.
         txtPlantillaID_Validated(sender, e)
     End Sub
 
     Private Sub txtPlantillaID_Validated(sender As Object, e As EventArgs) Handles _
                 txtPlantillaID.Validated
         If Trim(txtPlantillaID.Text) = "" Then
-            LimpiarPantalla()
+            ' A new template has no ID yet and Mono validates every box when the form closes, so
+            ' only a loaded template is cleared here.
+            If Trim(strUltPlantillaEncontrada) <> "" Then LimpiarPantalla()
+            strUltPlantillaEncontrada = ""
         Else
             If ExistePlantillaOS(txtPlantillaID.Text) Then
                 Dim buferPlantillaOSHdr As ClsPlantillaOS = ObtenerDatosDePlantillaOSHdr(txtPlantillaID.Text)
