@@ -13,6 +13,11 @@ Public Class frmQuitarRefaccionOS
     Dim blnEsCaracterPermitido As Boolean
     Public strResultado As String
 
+    Private Sub frmQuitarRefaccionOS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The caller fills in the part's warehouse, so a change away from it clears the location too.
+        strUltAlmacenEncontrado = Trim(txtAlmacen.Text)
+    End Sub
+
     Private Sub cmdPVAlmacenes_Click(sender As Object, e As EventArgs) Handles cmdPVAlmacenes.Click
         Dim frm As New frmListaDePV
 
@@ -40,6 +45,10 @@ Public Class frmQuitarRefaccionOS
 
         Else
             If modAlmacen.ExisteAlmacen(txtAlmacen.Text) Then
+                If strUltAlmacenEncontrado <> "" AndAlso strUltAlmacenEncontrado <> Trim(txtAlmacen.Text) Then
+                    Me.txtLocalizacion.Text = ""
+                    Me.lblNombreLocalizacion.Text = ""
+                End If
                 strUltAlmacenEncontrado = Trim(txtAlmacen.Text)
                 If objSql.ConectarBD Then
                     ' Backslashes and single quotes are doubled so the value stays inside the
