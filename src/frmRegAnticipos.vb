@@ -45,7 +45,7 @@ Public Class frmRegAnticipos
         ' only have to check the result.
         If String.IsNullOrWhiteSpace(txtClienteID.Text) _
              Or numImporteAnticipo.Value = 0 _
-             Or Trim(cboFormaIngreso.SelectedText) = "Efectivo" And String.IsNullOrWhiteSpace(txtReferencia.Text) Then
+             Or Trim(cboFormaIngreso.Text) <> "Efectivo" And String.IsNullOrWhiteSpace(txtReferencia.Text) Then
             MsgBox("Datos incompletos, revisar", MsgBoxStyle.Exclamation, "Aviso")
             Return False
         Else
@@ -100,6 +100,7 @@ Public Class frmRegAnticipos
         lblNombreDeCliente.Text = ""
         ' Setting the amount to 0 also zeroes the balance, through the ValueChanged handler.
         numImporteAnticipo.Value = 0
+        numTotalAplicado.Value = 0
         cboStatus.Text = "En Captura"
     End Sub
     Private Sub MostrarDatosDeAnticipo(ByVal buferAnticipo As ClsAnticiposClientes)
@@ -179,7 +180,14 @@ Public Class frmRegAnticipos
         End If
 
         If blnHayCambiosPedientesDeGrabar Then
-            If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje") = vbYes Then GuardarCambios()
+            If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje") = vbYes Then
+                If DatosValidosDeAnticipo() Then
+                    GuardarCambios()
+                Else
+                    e.Cancel = True
+                    Exit Sub
+                End If
+            End If
         End If
 
         ' Set last so the caller receives the number, including one assigned by the save just
@@ -225,6 +233,10 @@ Public Class frmRegAnticipos
         blnHayCambiosPedientesDeGrabar = True
     End Sub
 
+    Private Sub txtReferencia_TextChanged(sender As Object, e As EventArgs) Handles txtReferencia.TextChanged
+        blnHayCambiosPedientesDeGrabar = True
+    End Sub
+
     Private Sub numImporteAnticipo_ValueChanged(sender As Object, e As EventArgs) Handles numImporteAnticipo.ValueChanged
         ' An advance that has not been applied has a balance equal to its amount.
         numSaldoDeAnticipo.Value = numImporteAnticipo.Value
@@ -232,7 +244,7 @@ Public Class frmRegAnticipos
     End Sub
 
     Private Sub cmdGuardar_Click(sender As Object, e As EventArgs) Handles cmdGuardar.Click
-        GuardarCambios()
+        If DatosValidosDeAnticipo() Then GuardarCambios()
     End Sub
 
     Private Sub cmdPVLoteAnticipo_Click(sender As Object, e As EventArgs) Handles cmdPVLoteAnticipo.Click
@@ -372,6 +384,7 @@ Public Class frmRegAnticipos
 
     Private Sub cmdAplicar_Click(sender As Object, e As EventArgs) Handles cmdRegistrar.Click
         If DatosValidosDeAnticipo() Then
+            If blnHayCambiosPedientesDeGrabar Then GuardarCambios()
             modAnticipos.RegistrarAnticipoACliente(txtLoteDeAnticipo.Text)
             ' The record is looked up again so the screen shows the stored status and its fields
             ' are locked.
@@ -406,6 +419,7 @@ Public Class frmRegAnticipos
     End Sub
 
     Private Sub cboFormaIngreso_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFormaIngreso.SelectedIndexChanged
+        blnHayCambiosPedientesDeGrabar = True
         ' Cash takes no reference, so the field is cleared and hidden, and an empty reference is
         ' saved.
         If cboFormaIngreso.Text = "Efectivo" Then
