@@ -309,6 +309,11 @@ Public Class frmRegOtrosEgresos
     If DatosValidosDeOtrosEgresos() Then GuardarCambios()
   End Sub
 
+  Private Sub CamposEditados_Changed(sender As Object, e As EventArgs) Handles txtConcepto.TextChanged, numImporte.ValueChanged,
+    txtReferencia.TextChanged, txtObservaciones.TextChanged, cboFormaEgreso.SelectedIndexChanged, dtpFechaDeRegistro.ValueChanged
+    blnHayCambiosPedientesDeGrabar = True
+  End Sub
+
   Private Sub txtProveedorID_Validated(sender As Object, e As EventArgs) Handles txtProveedorID.Validated
     Dim bufProveedor As clsProveedor
     If Trim(txtProveedorID.Text) = "" Then
@@ -331,6 +336,7 @@ Public Class frmRegOtrosEgresos
 
   Private Sub cmdRegistrar_Click(sender As Object, e As EventArgs) Handles cmdRegistrar.Click
     If DatosValidosDeOtrosEgresos() Then
+      If blnHayCambiosPedientesDeGrabar Then GuardarCambios()
       RegistrarOtrosEgresos(txtLoteOtrosEg.Text)
       ' The lot is re-read so the screen shows the stored status and locks or unlocks the fields
       ' to match.
