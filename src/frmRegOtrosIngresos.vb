@@ -49,13 +49,15 @@ Public Class frmRegOtrosIngresos
     Private Sub GuardarCambios()
         Dim bufferOtroIng As ClsOtrosIngresos
         bufferOtroIng = LlenarBufferConValoresDeCampos()
-        ' Only a new entry goes through DatosValidosDeOtrosIngresos here. When the lote already
-        ' exists, the buffer is written as the fields stand.
+        ' Both a new entry and an existing lote go through DatosValidosDeOtrosIngresos before
+        ' they are written.
         If modOtrosIngresos.ExisteOtrosIngresos(txtLoteOtrosIng.Text) Then
-            ActualizarOtrosIngresos(bufferOtroIng)
-            MsgBox("Los datos han sido guardados", vbInformation + vbOKOnly, "Mensaje")
-            blnHayCambiosPedientesDeGrabar = False
-            HabilitarBarraDeHerramientasPara("En Captura")
+            If DatosValidosDeOtrosIngresos() Then
+                ActualizarOtrosIngresos(bufferOtroIng)
+                MsgBox("Los datos han sido guardados", vbInformation + vbOKOnly, "Mensaje")
+                blnHayCambiosPedientesDeGrabar = False
+                HabilitarBarraDeHerramientasPara("En Captura")
+            End If
         Else
             If DatosValidosDeOtrosIngresos() Then
                 ' The ID is taken only after validation passes. It is then written back to
@@ -293,6 +295,11 @@ Public Class frmRegOtrosIngresos
         GuardarCambios()
     End Sub
 
+    Private Sub CamposEditados_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConcepto.TextChanged, numImporte.ValueChanged,
+        txtReferencia.TextChanged, txtObservaciones.TextChanged, cboFormaIngreso.SelectedIndexChanged, dtpFechaDeRegistro.ValueChanged
+        blnHayCambiosPedientesDeGrabar = True
+    End Sub
+
     Private Sub txtClienteID_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtClienteID.Validated
         Dim buferCliente As clsCliente
         If Trim(txtClienteID.Text) = "" Then
@@ -303,8 +310,7 @@ Public Class frmRegOtrosIngresos
         If ExisteCLiente(txtClienteID.Text) Then
             buferCliente = modClientes.ObtenerDatosDeCliente(txtClienteID.Text)
             lblNombreDeCliente.Text = buferCliente.Nombre
-            ' Within this form, only a found customer sets the pending-changes flag. Edits to
-            ' other fields do not set it.
+            ' A found customer sets the pending-changes flag, as do edits to the other fields.
             blnHayCambiosPedientesDeGrabar = True
             strUltimoClienteEncontrado = txtClienteID.Text
         Else
@@ -317,6 +323,12 @@ Public Class frmRegOtrosIngresos
 
     Private Sub cmdRegistrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRegistrar.Click
         If DatosValidosDeOtrosIngresos() = True Then
+            If blnHayCambiosPedientesDeGrabar Then
+                GuardarCambios()
+                If blnHayCambiosPedientesDeGrabar Then
+                    Exit Sub
+                End If
+            End If
             RegistrarOtrosIngresos(txtLoteOtrosIng.Text)
             ' Reloading from the database shows the status as stored and locks the fields once it
             ' is no longer "En Captura".
@@ -346,7 +358,7 @@ Public Class frmRegOtrosIngresos
                 txtLoteOtrosIng.Focus()
                 blnHayCambiosPedientesDeGrabar = False
                 cmdBorrar.Enabled = False
-                strUltimoOtroIngEncontrado = ""
+                strUltIngresoEncontrado = ""
             End If
         End If
     End Sub
