@@ -69,11 +69,13 @@ Public Class frmRegistrarAnticiposProveedores
 
         'Si el anticipo ya existe lo actualizamos, en caso contrario, primero lo creamos.
         If ExisteAnticipoProveedor(txtLoteDeAnticipo.Text) Then
-            ActualizarAnticipoProveedor(bufferAnticipoProv)
-            MsgBox("Los datos han sido guardados", MsgBoxStyle.Information, "Mensaje")
+            If DatosValidosDeAnticipoProveedor() Then
+                ActualizarAnticipoProveedor(bufferAnticipoProv)
+                MsgBox("Los datos han sido guardados", MsgBoxStyle.Information, "Mensaje")
 
-            blnHayCambiosPedientesDeGrabar = False
-            HabilitarBarraDeHerramientasPara("En Captura")
+                blnHayCambiosPedientesDeGrabar = False
+                HabilitarBarraDeHerramientasPara("En Captura")
+            End If
         Else
             If DatosValidosDeAnticipoProveedor() Then
                 ' The number is taken only after validation passes. Writing it back to the text
@@ -197,7 +199,7 @@ Public Class frmRegistrarAnticiposProveedores
             End If
 
         End If
-        ' If the user answers yes but a new advance fails validation, nothing is saved and the
+        ' If the user answers yes but the advance fails validation, nothing is saved and the
         ' form still closes.
         If blnHayCambiosPedientesDeGrabar = True Then
             If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje") = MsgBoxResult.Yes Then
@@ -288,9 +290,11 @@ Public Class frmRegistrarAnticiposProveedores
         pv.NombreDeConsulta = "Anticipos a Proveedor"
         pv.ShowDialog()
 
-        txtLoteDeAnticipo.Text = pv.ValorDeRetorno
-        ' Assigning Text does not raise Validated, so the lookup is run explicitly.
-        txtLoteDeAnticipo_Validated(sender, e)
+        If pv.AccionSeleccionada = "Seleccionar" Then
+            txtLoteDeAnticipo.Text = pv.ValorDeRetorno
+            ' Assigning Text does not raise Validated, so the lookup is run explicitly.
+            txtLoteDeAnticipo_Validated(sender, e)
+        End If
     End Sub
 
     Private Sub txtLoteDeAnticipo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoteDeAnticipo.Validated
@@ -430,6 +434,7 @@ Public Class frmRegistrarAnticiposProveedores
     Private Sub cmdAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRegistrar.Click
         'Registrar el anticipo
         If DatosValidosDeAnticipoProveedor() Then
+            If blnHayCambiosPedientesDeGrabar = True Then GuardarCambios()
             RegistrarAnticipoAProveedor(txtLoteDeAnticipo.Text)
             ' Reloading shows the status and balance after posting and locks the screen. The
             ' toolbar is then forced to the posted state.
@@ -486,7 +491,12 @@ Public Class frmRegistrarAnticiposProveedores
             lblReferencia.Visible = True
             txtReferencia.Visible = True
         End If
+        blnHayCambiosPedientesDeGrabar = True
 
+    End Sub
+
+    Private Sub txtReferencia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtReferencia.TextChanged
+        blnHayCambiosPedientesDeGrabar = True
     End Sub
 
 
