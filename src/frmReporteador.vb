@@ -269,8 +269,8 @@ Public Class frmReporteador
 
             Select Case lvFiltro.Items.Item(i).Tag
                 Case "StringField"
-                    strFiltro = strFiltro & "'" & Trim(lvFiltro.Items.Item(i).SubItems(2).Text) & "'"
-                Case "DateTimeField"
+                    strFiltro = strFiltro & "'" & Replace(Trim(lvFiltro.Items.Item(i).SubItems(2).Text), "'", "''") & "'"
+                Case "DateTimeField", "DateField"
                     strFiltro = strFiltro & Trim(lvFiltro.Items.Item(i).SubItems(2).Text)
                 Case "NumberField"
                     strFiltro = strFiltro & Trim(lvFiltro.Items.Item(i).SubItems(2).Text)
