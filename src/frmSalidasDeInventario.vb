@@ -76,6 +76,7 @@ Public Class frmSalidasDeInventario
 
             AgregarTransInventarioHdr(transaccion)
             txtNoDeLote.Text = transaccion.ID
+            strUltTranInventarioHdrEncontrada = transaccion.ID
 
         End If
 
@@ -118,7 +119,7 @@ Public Class frmSalidasDeInventario
                                  "'" & MySqlHelper.EscapeString(Trim(.Cells("Descripcion").Value)) & "'," & _
                                  "'" & MySqlHelper.EscapeString(Trim(.Cells("AlmacenID").Value)) & "'," & _
                                  "'" & MySqlHelper.EscapeString(Trim(.Cells("LocalizacionID").Value)) & "'," & _
-                                 Trim(.Cells("Cantidad").Value) & "," & _
+                                 Str(.Cells("Cantidad").Value) & "," & _
                                  "'" & MySqlHelper.EscapeString(Trim(.Cells("UnidadDeMedidaID").Value)) & "'," & _
                                  "'" & FechaConFormatoMySQL(.Cells("FechaTrans").Value) & "'," & _
                                  Str(.Cells("CostoUnitario").Value) & "," & _
@@ -463,7 +464,11 @@ Public Class frmSalidasDeInventario
 
             If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
 
-                Call GuardarCambios()
+                If DatosValidosDeTransInventarioHdr() Then
+                    Call GuardarCambios()
+                Else
+                    e.Cancel = True
+                End If
 
             End If
 
@@ -571,6 +576,7 @@ Public Class frmSalidasDeInventario
 
             LimpiarPantalla()
             HabilitarPantalla()
+            strUltTranInventarioHdrEncontrada = ""
             Exit Sub
 
         End If
@@ -879,7 +885,14 @@ Public Class frmSalidasDeInventario
 
     Private Sub cmdAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAplicar.Click
         ' The stock check reads the lines on screen, while AplicarSalidaDeInventario receives only
-        ' the lot number.
+        ' the lot number, so pending changes are saved first.
+        If blnHayCambiosPedientesDeGrabar Then
+            If DatosValidosDeTransInventarioHdr() Then
+                GuardarCambios()
+            Else
+                Exit Sub
+            End If
+        End If
         If ExistenciasDeArticulosCorrectas() Then
             Call AplicarSalidaDeInventario(txtNoDeLote.Text)
             ' Reloads the lot so the new status locks the screen.
