@@ -70,9 +70,9 @@ Public Class frmTransferDeInventario
       For i = 0 To dgvDetalleDeTrans.RowCount - 1
         If i <= dgvDetalleDeTrans.RowCount - 1 Then
           With dgvDetalleDeTrans.Rows(i)
-            ' Str writes CostoUnitario and Importe with a period as decimal separator whatever the
-            ' regional settings. FechaTrans and FechaCreacion must still be MM/dd/yyyy text for
-            ' FechaConFormatoMySQL.
+            ' Str writes Cantidad, CostoUnitario and Importe with a period as decimal separator
+            ' whatever the regional settings. FechaTrans and FechaCreacion must still be MM/dd/yyyy
+            ' text for FechaConFormatoMySQL.
             strQuery = "Insert Into TransInventarioDet (LoteID, Referencia, ArticuloID,  Descripcion, AlmacenID, AAlmacenID, LocalizacionID, ALocalizacionID, Cantidad, UnidadDeMedidaID, FechaTrans, CostoUnitario, Importe, StatusPartida, FechaCreacion, TipoDeTransaccion, SetupID) " &
                        "Values ('" & MySqlHelper.EscapeString(Trim(Me.txtNoDeLote.Text)) & "','" &
                        MySqlHelper.EscapeString(Trim(.Cells("Referencia").Value)) & "','" &
@@ -82,7 +82,7 @@ Public Class frmTransferDeInventario
                        MySqlHelper.EscapeString(Trim(Me.txtAAlmacen.Text)) & "','" &
                        MySqlHelper.EscapeString(Trim(.Cells("DeLocalizacionID").Value)) & "','" &
                        MySqlHelper.EscapeString(Trim(.Cells("ALocalizacionID").Value)) & "'," &
-                       Trim(.Cells("Cantidad").Value) & ",'" &
+                       Str(.Cells("Cantidad").Value) & ",'" &
                        MySqlHelper.EscapeString(Trim(.Cells("UnidadDeMedidaID").Value)) & "','" &
                        FechaConFormatoMySQL(.Cells("FechaTrans").Value) & "'," &
                        Str(.Cells("CostoUnitario").Value) & "," &
@@ -376,6 +376,9 @@ Public Class frmTransferDeInventario
   End Sub
 
   Private Sub cmdGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGuardar.Click
+    If DatosValidosDeTransInventarioHdr() = False Then
+      Exit Sub
+    End If
     GuardarCambios()
 
   End Sub
@@ -406,6 +409,14 @@ Public Class frmTransferDeInventario
     busquedaPV.ConsultaDeSeleccion = "Select  LoteID, Fecha, Status, TotalCantidad, TotalImporte from TransInventarioHdr Where TipoDeLote = 'TR' Order by LoteID Desc"
     busquedaPV.NombreDeConsulta = "Transferencias de Inventario"
     busquedaPV.ShowDialog()
+    If Me.blnHayCambiosPedientesDeGrabar = True Then
+      If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
+        If DatosValidosDeTransInventarioHdr() = False Then
+          Exit Sub
+        End If
+        GuardarCambios()
+      End If
+    End If
     Me.txtNoDeLote.Text = busquedaPV.ValorDeRetorno
     ' Runs validation directly so the chosen lot loads at once. An empty return value reaches the
     ' branch that clears the screen.
@@ -797,6 +808,12 @@ Public Class frmTransferDeInventario
     ' location only.
     If ExistenciasDeArticulosCorrectas() = False Then
       Exit Sub
+    End If
+    If Me.blnHayCambiosPedientesDeGrabar = True Then
+      If DatosValidosDeTransInventarioHdr() = False Then
+        Exit Sub
+      End If
+      GuardarCambios()
     End If
     AplicarTRansferenciaDeInventario(Me.txtNoDeLote.Text)
     ' Reloads the lot so that status, totals and the locked or editable state come from the
