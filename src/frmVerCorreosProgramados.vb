@@ -202,6 +202,7 @@ Public Class frmVerCorreosProgramados
             frmA.ShowDialog()
 
         End If
+        frmA.Dispose()
     End Sub
 
     Private Sub dgvCorreosDeSeguimiento_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvCorreosDeSeguimiento.DoubleClick
@@ -214,9 +215,9 @@ Public Class frmVerCorreosProgramados
         If dgvCorreosDeSeguimiento.RowCount > 0 Then
             If MsgBox("Se eliminará el correo definitivamente, ¿desea continuar?", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, _
                       "Pregunta") = MsgBoxResult.Ok Then
-                ' The reload lists every row of the view, without the status or search filters.
+                ' The reload keeps the current status and search filters.
                 BorrarCorreoSeleccionado(dgvCorreosDeSeguimiento.CurrentRow.Cells(0).Value)
-                LlenarGridDeCorreosProgramados()
+                MostrarCorreosProgramados()
             End If
         End If
     End Sub
