@@ -23,23 +23,25 @@ Public Class frmVisorDeCorreos
                 dtDatosCorreo = objSql.ObtenerDatos("Select * From vwCorreosProgamados Where LineID = " & Trim(Str(Val(strRegistroAConsultar))))
                 objSql.CerrarBD()
             End If
-            ' If no row comes back, or the connection failed, Rows(0) throws.
-            With dtDatosCorreo.Rows(0)
-                txtTituloDeCorreo.Text = .Item("TituloCorreo")
-                txtNDias.Text = .Item("EnviarNDias")
-                cboStatus.Text = .Item("StatusDeEnvio")
-                txtInidicacionesDeEnvio.Text = .Item("DescripcionDeReferencia")
-                dtpProgParaEnviar.Value = .Item("FechaEnvio")
-                ' Origins other than "OS" or "PRG" leave subject and body empty.
-                If Microsoft.VisualBasic.Left(Trim(.Item("LoteOrigen")), 2) = "OS" Then
-                    txtAsunto.Text = SustituirCamposDeOrdDeServYClientes(.Item("AsuntoCorreo"), .Item("LoteOrigen"))
-                    lblStatus.Text = SustituirCamposDeOrdDeServYClientes(.Item("CuerpoCorreo"), .Item("LoteOrigen"))
-                End If
-                If Microsoft.VisualBasic.Left(Trim(.Item("LoteOrigen")), 3) = "PRG" Then
-                    txtAsunto.Text = SustituirCamposDeEnvioDirectoAClientes(.Item("AsuntoCorreo"), .Item("ClienteID"))
-                    lblStatus.Text = SustituirCamposDeEnvioDirectoAClientes(.Item("CuerpoCorreo"), .Item("ClienteID"))
-                End If
-            End With
+            ' If no row comes back, or the connection failed, the fields stay empty.
+            If dtDatosCorreo.Rows.Count > 0 Then
+                With dtDatosCorreo.Rows(0)
+                    txtTituloDeCorreo.Text = .Item("TituloCorreo")
+                    txtNDias.Text = .Item("EnviarNDias")
+                    cboStatus.Text = .Item("StatusDeEnvio")
+                    txtInidicacionesDeEnvio.Text = .Item("DescripcionDeReferencia")
+                    dtpProgParaEnviar.Value = .Item("FechaEnvio")
+                    ' Origins other than "OS" or "PRG" leave subject and body empty.
+                    If Microsoft.VisualBasic.Left(Trim(.Item("LoteOrigen")), 2) = "OS" Then
+                        txtAsunto.Text = SustituirCamposDeOrdDeServYClientes(.Item("AsuntoCorreo"), .Item("LoteOrigen"))
+                        lblStatus.Text = SustituirCamposDeOrdDeServYClientes(.Item("CuerpoCorreo"), .Item("LoteOrigen"))
+                    End If
+                    If Microsoft.VisualBasic.Left(Trim(.Item("LoteOrigen")), 3) = "PRG" Then
+                        txtAsunto.Text = SustituirCamposDeEnvioDirectoAClientes(.Item("AsuntoCorreo"), .Item("ClienteID"))
+                        lblStatus.Text = SustituirCamposDeEnvioDirectoAClientes(.Item("CuerpoCorreo"), .Item("ClienteID"))
+                    End If
+                End With
+            End If
         End If
     End Sub
 End Class
