@@ -195,26 +195,27 @@ Module modClientes
                     ' duplicate rows, the last one read would win.
                     For Each Registro As DataRow In dtResults.Rows
 
-                        ' Each CType expects the column to hold a value of the target type.
+                        ' Each CType expects the column to hold a value of the target type. Text
+                        ' columns use ToString, so a NULL reads as an empty string.
                         .ClienteID = CType(Registro.Item("ClienteID"), String)
-                        .Nombre = CType(Registro.Item("Nombre"), String)
-                        .Email = CType(Registro.Item("Email"), String)
-                        .RegContribuyente = CType(Registro.Item("RegContribuyente"), String)
-                        .Status = CType(Registro.Item("Status"), String)
-                        .Contacto = CType(Registro.Item("Contacto"), String)
-                        .Direccion1 = CType(Registro.Item("Direccion1"), String)
-                        .Direccion2 = CType(Registro.Item("Direccion2"), String)
-                        .Ciudad = CType(Registro.Item("Ciudad"), String)
-                        .Estado = CType(Registro.Item("Estado"), String)
-                        .CodigoPostal = CType(Registro.Item("CodigoPostal"), String)
-                        .Pais = CType(Registro.Item("Pais"), String)
-                        .Telefono1 = CType(Registro.Item("Telefono1"), String)
-                        .Telefono2 = CType(Registro.Item("Telefono2"), String)
+                        .Nombre = Registro.Item("Nombre").ToString
+                        .Email = Registro.Item("Email").ToString
+                        .RegContribuyente = Registro.Item("RegContribuyente").ToString
+                        .Status = Registro.Item("Status").ToString
+                        .Contacto = Registro.Item("Contacto").ToString
+                        .Direccion1 = Registro.Item("Direccion1").ToString
+                        .Direccion2 = Registro.Item("Direccion2").ToString
+                        .Ciudad = Registro.Item("Ciudad").ToString
+                        .Estado = Registro.Item("Estado").ToString
+                        .CodigoPostal = Registro.Item("CodigoPostal").ToString
+                        .Pais = Registro.Item("Pais").ToString
+                        .Telefono1 = Registro.Item("Telefono1").ToString
+                        .Telefono2 = Registro.Item("Telefono2").ToString
                         .PctjeDescuento = CType(Registro.Item("PctjeDescuento"), Decimal)
                         .DiasDeCredito = CType(Registro.Item("DiasDeCredito"), Integer)
                         .LimiteCredito = CType(Registro.Item("LimiteDeCredito"), Decimal)
                         .CreditoDisponible = CType(Registro.Item("CreditoDisponible"), Decimal)
-                        .Comentarios = CType(Registro.Item("Comentarios"), String)
+                        .Comentarios = Registro.Item("Comentarios").ToString
 
                     Next 'Registro
 
