@@ -66,9 +66,9 @@ Module modCxP
 
     End Sub
     Public Sub ActualizarPasivoHdr(ByRef pasivo As clsPasivo)
-        ' TotalPagos and LoteRecep are not in this SET list, so an update keeps their stored
-        ' values.
-        Dim strSql As String = "Update pasivoshdr Set Serie = '', VienedePOS = '', ProveedorID = @ProveedorID, FechaPasivo = @FechaPasivo, FechaVencimiento = @FechaVencimiento, Referencia = @Referencia, Comentarios = @Comentarios, DiasCredito = @DiasCredito,SubTotal = @SubTotal , Impuesto = @Impuesto, PctjeImpuesto = @PctjeImpuesto, DesctoPctje = @DesctoPctje, DesctoImporte = @DesctoImporte, SubTotalConDesc = @SubTotalConDesc, Total = @Total, Saldo = @Saldo, Status = @Status where NoPasivo = @NoPasivo "
+        ' Serie, VienedePOS, TotalPagos and LoteRecep are not in this SET list, so an update keeps
+        ' their stored values.
+        Dim strSql As String = "Update pasivoshdr Set ProveedorID = @ProveedorID, FechaPasivo = @FechaPasivo, FechaVencimiento = @FechaVencimiento, Referencia = @Referencia, Comentarios = @Comentarios, DiasCredito = @DiasCredito,SubTotal = @SubTotal , Impuesto = @Impuesto, PctjeImpuesto = @PctjeImpuesto, DesctoPctje = @DesctoPctje, DesctoImporte = @DesctoImporte, SubTotalConDesc = @SubTotalConDesc, Total = @Total, Saldo = @Saldo, Status = @Status where NoPasivo = @NoPasivo "
 
         listaParametros.Clear()
 
