@@ -133,6 +133,8 @@ Module modFuncionesDeUsoGeneral
             End If
         Catch ex As Exception
             myDateTime = Now()
+        Finally
+            response.Close()
         End Try
 
         Return myDateTime
