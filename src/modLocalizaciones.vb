@@ -18,20 +18,23 @@ Module modLocalizaciones
             sentencia = "Call spInsertaLoc(@LocID,@Nombre,@AlmID)"
 
             parameters = New List(Of MySql.Data.MySqlClient.MySqlParameter)
-            For Each rw As DataGridViewRow In bufferLoc.Rows
-                ' Every row needs values in the CveLoc and Nombre cells. Calling ToString on a
-                ' cell whose Value is Nothing throws and stops the loop partway, leaving earlier
-                ' rows already saved.
-                parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@LocID", rw.Cells("CveLoc").Value.ToString()))
-                parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@Nombre", rw.Cells("Nombre").Value.ToString()))
-                parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@AlmID", srtAlmID))
-                objSql.AgregarModifElimDatos(sentencia, parameters)
-                ' The list is reused across rows. Clearing it keeps each call at exactly three
-                ' parameters; otherwise it would grow by three per row.
-                parameters.Clear()
-            Next
+            Try
+                For Each rw As DataGridViewRow In bufferLoc.Rows
+                    ' Every row needs values in the CveLoc and Nombre cells. Calling ToString on a
+                    ' cell whose Value is Nothing throws and stops the loop partway, leaving earlier
+                    ' rows already saved.
+                    parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@LocID", rw.Cells("CveLoc").Value.ToString()))
+                    parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@Nombre", rw.Cells("Nombre").Value.ToString()))
+                    parameters.Add(New MySql.Data.MySqlClient.MySqlParameter("@AlmID", srtAlmID))
+                    objSql.AgregarModifElimDatos(sentencia, parameters)
+                    ' The list is reused across rows. Clearing it keeps each call at exactly three
+                    ' parameters; otherwise it would grow by three per row.
+                    parameters.Clear()
+                Next
 
-            objSql.CerrarBD()
+            Finally
+                objSql.CerrarBD()
+            End Try
         End If
 
     End Sub
