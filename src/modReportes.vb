@@ -21,6 +21,7 @@ Module modReportes
         objReporteador.SetNombreReporte(strNombreReporte)
         objReporteador.SetQueryReporte(strQuery)
         objReporteador.ShowDialog()
+        objReporteador.Dispose()
         objReporteador = Nothing
     End Sub
 End Module
