@@ -171,35 +171,38 @@ Module modTransInventarioHdr
 
         If objSql.ConectarBD Then
 
-            objSql.AgregarModifElimDatos(strSqlDelete, ParametroDelete)
+            Try
+                objSql.AgregarModifElimDatos(strSqlDelete, ParametroDelete)
 
-            For Each partida As DataRow In detalleTransaaccion.Rows
+                For Each partida As DataRow In detalleTransaaccion.Rows
 
-                listaParametros.Clear()
-                listaParametros.Add(New MySqlParameter("@LoteID", strIDTrans))
-                listaParametros.Add(New MySqlParameter("@Referencia", partida.Item("Referencia")))
-                listaParametros.Add(New MySqlParameter("@ArticuloID", partida.Item("ArticuloID")))
-                listaParametros.Add(New MySqlParameter("@Descripcion", partida.Item("Descripcion")))
-                listaParametros.Add(New MySqlParameter("@AlmacenID", partida.Item("AlmacenID")))
-                listaParametros.Add(New MySqlParameter("@LocalizacionID", partida.Item("LocalizacionID")))
-                listaParametros.Add(New MySqlParameter("@Cantidad", partida.Item("Cantidad")))
-                listaParametros.Add(New MySqlParameter("@UnidadDeMedidaID", partida.Item("UnidadDeMedidaID")))
-                listaParametros.Add(New MySqlParameter("@FechaTrans", CDate(partida.Item("FechaTrans").ToString)))
-                listaParametros.Add(New MySqlParameter("@CostoUnitario", partida.Item("CostoUnitario")))
-                listaParametros.Add(New MySqlParameter("@Importe", partida.Item("Importe")))
-                listaParametros.Add(New MySqlParameter("@Observaciones", partida.Item("Observaciones")))
-                listaParametros.Add(New MySqlParameter("@StatusPartida", partida.Item("StatusPartida")))
-                listaParametros.Add(New MySqlParameter("@FechaCreacion", CDate(partida.Item("FechaCreacion").ToString)))
-                listaParametros.Add(New MySqlParameter("@TipoDeTransaccion", partida.Item("TipoDeTransaccion")))
-                listaParametros.Add(New MySqlParameter("@SetupID", "CSM"))
+                    listaParametros.Clear()
+                    listaParametros.Add(New MySqlParameter("@LoteID", strIDTrans))
+                    listaParametros.Add(New MySqlParameter("@Referencia", partida.Item("Referencia")))
+                    listaParametros.Add(New MySqlParameter("@ArticuloID", partida.Item("ArticuloID")))
+                    listaParametros.Add(New MySqlParameter("@Descripcion", partida.Item("Descripcion")))
+                    listaParametros.Add(New MySqlParameter("@AlmacenID", partida.Item("AlmacenID")))
+                    listaParametros.Add(New MySqlParameter("@LocalizacionID", partida.Item("LocalizacionID")))
+                    listaParametros.Add(New MySqlParameter("@Cantidad", partida.Item("Cantidad")))
+                    listaParametros.Add(New MySqlParameter("@UnidadDeMedidaID", partida.Item("UnidadDeMedidaID")))
+                    listaParametros.Add(New MySqlParameter("@FechaTrans", CDate(partida.Item("FechaTrans").ToString)))
+                    listaParametros.Add(New MySqlParameter("@CostoUnitario", partida.Item("CostoUnitario")))
+                    listaParametros.Add(New MySqlParameter("@Importe", partida.Item("Importe")))
+                    listaParametros.Add(New MySqlParameter("@Observaciones", partida.Item("Observaciones")))
+                    listaParametros.Add(New MySqlParameter("@StatusPartida", partida.Item("StatusPartida")))
+                    listaParametros.Add(New MySqlParameter("@FechaCreacion", CDate(partida.Item("FechaCreacion").ToString)))
+                    listaParametros.Add(New MySqlParameter("@TipoDeTransaccion", partida.Item("TipoDeTransaccion")))
+                    listaParametros.Add(New MySqlParameter("@SetupID", "CSM"))
 
-                listaParametros(8).MySqlDbType = MySqlDbType.Date
-                listaParametros(13).MySqlDbType = MySqlDbType.Date
+                    listaParametros(8).MySqlDbType = MySqlDbType.Date
+                    listaParametros(13).MySqlDbType = MySqlDbType.Date
 
-                objSql.AgregarModifElimDatos(strSqlInsert, listaParametros)
+                    objSql.AgregarModifElimDatos(strSqlInsert, listaParametros)
 
-            Next
-            objSql.CerrarBD()
+                Next
+            Finally
+                objSql.CerrarBD()
+            End Try
         End If
 
     End Sub
