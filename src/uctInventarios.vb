@@ -11,6 +11,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdCategoriasDeArticulos_Click(sender As Object, e As EventArgs) Handles cmdCategoriasDeArticulos.Click
@@ -20,6 +21,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -32,6 +34,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdAlmacenesDeArticulos_Click(sender As Object, e As EventArgs) Handles cmdAlmacenesDeArticulos.Click
@@ -41,6 +44,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdEntradas_Click(sender As Object, e As EventArgs) Handles cmdEntradas.Click
@@ -50,6 +54,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdTransferencias_Click(sender As Object, e As EventArgs) Handles cmdTransferencias.Click
@@ -59,6 +64,7 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdSalidas_Click(sender As Object, e As EventArgs) Handles cmdSalidas.Click
@@ -68,5 +74,6 @@ Public Class uctInventarios
             Return
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 End Class
