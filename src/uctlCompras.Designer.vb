@@ -91,8 +91,8 @@ Partial Class uctlCompras
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
         Me.Name = "uctlCompras"
         Me.Size = New System.Drawing.Size(994, 476)
         Me.Panel1.ResumeLayout(False)
