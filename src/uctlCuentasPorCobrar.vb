@@ -219,15 +219,15 @@ Public Class uctlCuentasPorCobrar
             NoDiasTranscurridos = rowDato.Item("DiasTtranscurridos")
             Status = rowDato.Item("Status")
             ClienteID = rowDato.Item("ClienteID")
-            NombreCliente = rowDato.Item("Nombre")
+            NombreCliente = rowDato.Item("Nombre").ToString()
             Importe = rowDato.Item("Total")
             Saldo = rowDato.Item("Saldo")
             ' Values under 0.01, including negatives, show and add up as zero. This uses the same
             ' 0.01 cut as the Pagadas and Con Saldo filters, so a 0.004 residue counts as paid
             ' everywhere.
             If Saldo < 0.01 Then Saldo = 0
-            Referencia = rowDato.Item("Referencia")
-            Comentarios = rowDato.Item("Comentarios")
+            Referencia = rowDato.Item("Referencia").ToString()
+            Comentarios = rowDato.Item("Comentarios").ToString()
             dgvFacturas.Rows.Add(NoFactura, FechaFactura, NoDiasTranscurridos,
                                  Status, ClienteID, NombreCliente,
                                  Importe, Saldo, Referencia, Comentarios)
@@ -402,10 +402,10 @@ Public Class uctlCuentasPorCobrar
     End Sub
 
     Private Sub dgvFacturas_DoubleClick(sender As Object, e As EventArgs) Handles dgvFacturas.DoubleClick
-        Dim OrdenDeServicio As New frmOrdenDeServicio()
+        Dim Factura As New frmFactura()
 
-        If Not OrdenDeServicio.blnTienePermiso() Then
-            OrdenDeServicio.Dispose() 'Nos deshacemos de la instancia del formulario
+        If Not Factura.blnTienePermiso() Then
+            Factura.Dispose() 'Nos deshacemos de la instancia del formulario
             Exit Sub
         End If
 
