@@ -60,15 +60,15 @@ Public Class uctlCuentasPorPagar
             intDiasTranscurridos = objCurrentRow.Item("DiasTtranscurridos")
             strStatusIDActual = objCurrentRow.Item("Status")
             strIDActual = objCurrentRow.Item("ProveedorID")
-            strNombreActual = objCurrentRow.Item("Nombre")
+            strNombreActual = objCurrentRow.Item("Nombre").ToString()
             strImporteActual = objCurrentRow.Item("Total")
             strSaldoActual = objCurrentRow.Item("Saldo")
 
             'Avoid small value amount to show on the screen
             If strSaldoActual < 0.01 Then strSaldoActual = 0
 
-            strReferenciaActual = objCurrentRow.Item("Referencia")
-            strComentariosActual = objCurrentRow.Item("Comentarios")
+            strReferenciaActual = objCurrentRow.Item("Referencia").ToString()
+            strComentariosActual = objCurrentRow.Item("Comentarios").ToString()
 
             'Ahora visualizarlo
             dgvPasivos.Rows.Add(strPasivoIDActual, strFechaActual, intDiasTranscurridos, strStatusIDActual, strIDActual, strNombreActual, strImporteActual, strSaldoActual, strReferenciaActual, strComentariosActual)
@@ -186,6 +186,7 @@ Public Class uctlCuentasPorPagar
         frmABC.RegistroAConsultar = dgvPasivos.CurrentRow.Cells(0).Value
 
         frmABC.ShowDialog()
+        frmABC.Dispose()
 
     End Sub
 
@@ -371,6 +372,7 @@ Public Class uctlCuentasPorPagar
             frmABC.Dispose()
             Exit Sub
         End If
+        frmABC.Dispose()
 
         VerPasivoSeleccionada()
         MostrarPasivosSegunFiltro()
