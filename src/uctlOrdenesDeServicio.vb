@@ -52,16 +52,16 @@ Public Class uctlOrdenesDeServicio
             objSql.CerrarBD()
 
             For Each dr In dt.Rows
-                strOrdenDeServicioID = dr("OrdenDeServicioID")
-                strFechaDeIngreso = dr("FechaDeIngreso")
-                strStatus = dr("Status")
-                strDescripDeServicio = dr("DescripDeServicio")
-                strNombre = dr("Nombre")
-                strPlacas = dr("Placas")
-                strMarca = dr("Marca")
-                strModelo = dr("Modelo")
-                strAno = dr("Ano")
-                strColor = dr("Color")
+                strOrdenDeServicioID = If(IsDBNull(dr("OrdenDeServicioID")), "", dr("OrdenDeServicioID"))
+                strFechaDeIngreso = If(IsDBNull(dr("FechaDeIngreso")), "", dr("FechaDeIngreso"))
+                strStatus = If(IsDBNull(dr("Status")), "", dr("Status"))
+                strDescripDeServicio = If(IsDBNull(dr("DescripDeServicio")), "", dr("DescripDeServicio"))
+                strNombre = If(IsDBNull(dr("Nombre")), "", dr("Nombre"))
+                strPlacas = If(IsDBNull(dr("Placas")), "", dr("Placas"))
+                strMarca = If(IsDBNull(dr("Marca")), "", dr("Marca"))
+                strModelo = If(IsDBNull(dr("Modelo")), "", dr("Modelo"))
+                strAno = If(IsDBNull(dr("Ano")), "", dr("Ano"))
+                strColor = If(IsDBNull(dr("Color")), "", dr("Color"))
 
                 ' The argument order follows the grid's column order (ID, date, status, plates,
                 ' make, model, year, colour, customer, service), not the order of the Select.
@@ -158,6 +158,7 @@ Public Class uctlOrdenesDeServicio
         Dim frmOrdenDeServicio1 As New frmOrdenDeServicio
         frmOrdenDeServicio1.RegistroAConsultar = dgvOrdenesDeServicio.CurrentRow.Cells(0).Value
         frmOrdenDeServicio1.ShowDialog()
+        frmOrdenDeServicio1.Dispose()
 
     End Sub
 
@@ -295,6 +296,7 @@ Public Class uctlOrdenesDeServicio
             Exit Sub
         End If
 
+        objfrmOrdenDeServicio.Dispose()
         VerOrdenDeServicioSeleccionada()
         MostrarOrdenesDeServicio_NuevaVersion()
     End Sub
@@ -370,12 +372,14 @@ Public Class uctlOrdenesDeServicio
             Exit Sub
         End If
 
+        objfrmOrdenDeServicio.Dispose()
         VerOrdenDeServicioSeleccionada()
         MostrarOrdenesDeServicio_NuevaVersion()
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Application.EnableVisualStyles()
+        If IO.File.Exists("C:\Respaldo\ImagenesCSM.zip") Then IO.File.Delete("C:\Respaldo\ImagenesCSM.zip")
         ZipFile.CreateFromDirectory("C:\Imagenes", "C:\Respaldo\ImagenesCSM.zip", CompressionLevel.Optimal, False)
     End Sub
 
