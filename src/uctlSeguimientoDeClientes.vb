@@ -80,6 +80,7 @@ Public Class uctlSeguimientoDeClientes
         Dim strTituloCorreo As String
         Dim strTituloSecuencia As String
         Dim strTipoSecuencia As String
+        If dgvCorreos.CurrentRow Is Nothing OrElse dgvSecuencias.CurrentRow Is Nothing Then Exit Sub
         strTituloCorreo = dgvCorreos.CurrentRow.Cells(1).Value
         strTituloSecuencia = dgvSecuencias.CurrentRow.Cells(1).Value
         strTipoSecuencia = ObtenerTipoSecuencia(dgvSecuencias.CurrentRow.Cells(0).Value)
@@ -204,6 +205,7 @@ Public Class uctlSeguimientoDeClientes
 
     Private Sub dgvCorreos_SelectionChanged(sender As Object, e As EventArgs) Handles dgvCorreos.SelectionChanged
         Dim strTipoSecuencia As String
+        If dgvCorreos.CurrentRow Is Nothing Then Exit Sub
         strTipoSecuencia = ObtenerTipoSecuencia(dgvSecuencias.CurrentRow.Cells(0).Value)
         LlenarComboCampos(tscboCampo, strTipoSecuencia)
         ' Requires LlenarComboCampos to have added at least one field for this sequence type.
