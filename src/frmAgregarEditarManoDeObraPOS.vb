@@ -100,7 +100,7 @@ Public Class frmAgregarEditarManoDeObraPOS
             txtDescripcion.Text = qManoDeObra.Descripcion
             numCostoUnitario.Value = qManoDeObra.Costo
             ' For example, cost 300.00 × quantity 2.50 gives 750.00. A product above the
-            ' 999,999,999 maximum makes the Value assignment throw.
+            ' 999,999,999 maximum has already been refused by the ValueChanged handlers.
             numImporte.Value = qManoDeObra.Costo * numCantidad.Value
             numCantidad.Focus()
             numCantidad.Select()
@@ -120,6 +120,12 @@ Public Class frmAgregarEditarManoDeObraPOS
     End Sub
 
     Private Sub numCantidad_ValueChanged(sender As Object, e As EventArgs) Handles numCantidad.ValueChanged
+        ' A product above the 999,999,999 Maximum is refused and the quantity is reset to zero.
+        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
         numImporte.Value = numCostoUnitario.Value * numCantidad.Value
     End Sub
 
@@ -135,6 +141,11 @@ Public Class frmAgregarEditarManoDeObraPOS
     End Sub
 
     Private Sub numCostoUnitario_ValueChanged(sender As Object, e As EventArgs) Handles numCostoUnitario.ValueChanged
+        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
         numImporte.Value = numCostoUnitario.Value * numCantidad.Value
     End Sub
 

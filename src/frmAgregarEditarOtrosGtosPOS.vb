@@ -96,11 +96,22 @@ Public Class frmAgregarEditarOtrosGtosPOS
 
     Private Sub numCantidad_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numCantidad.ValueChanged
         ' Both handlers recompute the amount so it follows either input, e.g. 2.50 × 40.00 =
-        ' 100.00. A product above Maximum 999,999,999 throws on assignment.
+        ' 100.00. A product above Maximum 999,999,999 is refused and the quantity is reset to
+        ' zero.
+        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
         numImporte.Value = numCostoUnitario.Value * numCantidad.Value
     End Sub
 
     Private Sub numCostoUnitario_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numCostoUnitario.ValueChanged
+        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
         numImporte.Value = numCostoUnitario.Value * numCantidad.Value
     End Sub
 

@@ -388,6 +388,12 @@ Public Class frmAgregarEditarRefaccionOS
             numCantidad.Value = 0
             numImporte.Value = 0
             numCantidad.Focus()
+        ElseIf numCantidad.Value * numPrecioUntario.Value > numImporte.Maximum Then
+            ' A product above the 999,999,999 Maximum is refused and the quantity is reset to zero.
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            numImporte.Value = 0
+            numCantidad.Focus()
         Else
             ' For example, 3 units at 125.50 give an amount of 376.50.
             numImporte.Value = numCantidad.Value * numPrecioUntario.Value
@@ -405,13 +411,19 @@ Public Class frmAgregarEditarRefaccionOS
             intResp = MsgBox("EL precio unitario asignado es menor al costo unitario, desea continuar", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Advertencia")
         End If
 
-        If intResp = MsgBoxResult.Yes Then
-            numImporte.Value = numCantidad.Value * numPrecioUntario.Value
-        Else
+        If intResp <> MsgBoxResult.Yes Then
             ' Answering No puts the price back to the unit cost.
             numPrecioUntario.Value = numCostoUnitario.Value
-            numImporte.Value = numCantidad.Value * numPrecioUntario.Value
         End If
+
+        ' A product above the 999,999,999 Maximum is refused and the quantity is reset to zero.
+        If numCantidad.Value * numPrecioUntario.Value > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            numImporte.Value = 0
+            Exit Sub
+        End If
+        numImporte.Value = numCantidad.Value * numPrecioUntario.Value
     End Sub
 
 #End Region

@@ -38,7 +38,7 @@ Partial Public Class frmOrdenDeServicio
     Private Function DatosValidosDeOrdenDeServicio() As Boolean
         If txtClienteID.Text = "" Or
            txtPlacas.Text = "" Or
-           cboMarca.SelectedItem.ToString = " Ninguna" Or
+           cboMarca.Text = " Ninguna" Or
            cboModelo.Text = " Ninguno" Or
            txtColor.Text = "" Or
            txtDescripcionDeServicio.Text = "" Then

@@ -592,7 +592,9 @@ Partial Public Class frmOrdenDeServicio
                 ' This must be the same folder the images are copied into when added, joined with
                 ' the file name stored for the image.
                 fs = New FileStream("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(CStr(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value)), FileMode.Open, FileAccess.Read)
-                frmVisor.picImagen.Image = (Image.FromStream(fs))
+                Using imgArchivo As Image = Image.FromStream(fs)
+                    frmVisor.picImagen.Image = New Bitmap(imgArchivo)
+                End Using
                 fs.Close()
                 frmVisor.ShowDialog()
             End If
@@ -600,6 +602,7 @@ Partial Public Class frmOrdenDeServicio
             MsgBox(ex.Message)
         Finally
             If fs IsNot Nothing Then fs.Close()
+            frmVisor.Dispose()
         End Try
     End Sub
 

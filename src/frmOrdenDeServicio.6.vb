@@ -136,6 +136,7 @@ Partial Public Class frmOrdenDeServicio
         If newFrmTipoImpresion.getRespuesta Then
             ImprimirOrdenServicioFormato(newFrmTipoImpresion.getOpcion)
         End If
+        newFrmTipoImpresion.Dispose()
     End Sub
 
     Private Sub cmdVerFactura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVerFactura.Click
@@ -152,6 +153,7 @@ Partial Public Class frmOrdenDeServicio
                 newfrmFacturas.RegistroAConsultar = txtFacturaID.Text
                 newfrmFacturas.ShowDialog()
             End If
+            newfrmFacturas.Dispose()
         End If
     End Sub
 
@@ -167,6 +169,7 @@ Partial Public Class frmOrdenDeServicio
                 objfrmPagos.ClienteQuePaga = txtClienteID.Text
                 objfrmPagos.ShowDialog()
             End If
+            objfrmPagos.Dispose()
             'Actualizar total de pagos
             Dim objOrdenDeServicio As clsOrdenServicio
             objOrdenDeServicio = ObtenerDatosDeOrdenDeServicioHdr(txtOrdenDeServicio.Text)
@@ -191,6 +194,7 @@ Partial Public Class frmOrdenDeServicio
             newfrmPagos.RegistroAConsultar = dgvPagosAplicados.CurrentRow.Cells(0).Value
             newfrmPagos.ShowDialog()
         End If
+        newfrmPagos.Dispose()
     End Sub
 
     Private Sub dgvPagosAplicados_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPagosAplicados.DoubleClick
@@ -317,6 +321,7 @@ Partial Public Class frmOrdenDeServicio
             ' The client ID is trimmed before it is passed on.
             newfrmCLientes.RegistroAConsultar = Trim(txtClienteID.Text)
             newfrmCLientes.ShowDialog()
+            newfrmCLientes.Dispose()
         End If
     End Sub
 
@@ -329,6 +334,7 @@ Partial Public Class frmOrdenDeServicio
             End If
             newfrmVehiculos.RegistroAConsultar = txtVehiculoID.Text
             newfrmVehiculos.ShowDialog()
+            newfrmVehiculos.Dispose()
         End If
     End Sub
 

@@ -388,9 +388,10 @@ Public Class frmPlantillasDeOrdDeServicio
         frm.ConsultaDeSeleccion = "Select  PlantillaID, Nombre, Marca, Modelo, Ano from vwPlantillasOS"
         frm.NombreDeConsulta = "PLantillas de Ordenes de Servicio"
         frm.ShowDialog()
+        ' Cancelling the list returns an empty value, and the screen is left as it is.
+        If Trim(frm.ValorDeRetorno) = "" Then Exit Sub
         txtPlantillaID.Text = frm.ValorDeRetorno
-        ' Setting Text in code does not raise Validated, so the handler is called directly. An
-        ' empty return clears a loaded template through that path.
+        ' Setting Text in code does not raise Validated, so the handler is called directly.
         txtPlantillaID_Validated(sender, e)
     End Sub
 

@@ -211,6 +211,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objFrmOrdenDeServicio.ShowDialog()
+        objFrmOrdenDeServicio.Dispose()
         ' Reload so a newly saved order appears.
         MostrarOrdenesDeServicio_NuevaVersion()
     End Sub
@@ -225,6 +226,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objFrmClientes.ShowDialog()
+        objFrmClientes.Dispose()
     End Sub
 
     Private Sub cmdMarcaModeloColor_Click(sender As Object, e As EventArgs) Handles cmdMarcaModeloColor.Click
@@ -236,6 +238,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objFrmMarcaModeloAno.ShowDialog()
+        objFrmMarcaModeloAno.Dispose()
     End Sub
 
     Private Sub cmdVehiculos_Click(sender As Object, e As EventArgs) Handles cmdVehiculos.Click
@@ -247,6 +250,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objfrmVehiculos.ShowDialog()
+        objfrmVehiculos.Dispose()
     End Sub
 
     Private Sub cmdMecanicos_Click_1(sender As Object, e As EventArgs) Handles cmdMecanicos.Click
@@ -258,6 +262,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objfrmMecanicos.ShowDialog()
+        objfrmMecanicos.Dispose()
     End Sub
 
     Private Sub cmdManoDeObra_Click(sender As Object, e As EventArgs) Handles cmdManoDeObra.Click
@@ -269,6 +274,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objfrmTipoDeManoDeObra.ShowDialog()
+        objfrmTipoDeManoDeObra.Dispose()
     End Sub
 
     Private Sub cmdPlantillas_Click(sender As Object, e As EventArgs) Handles cmdPlantillas.Click
@@ -280,6 +286,7 @@ Public Class uctlOrdenesDeServicio
         End If
 
         objfrmPlantillas.ShowDialog()
+        objfrmPlantillas.Dispose()
     End Sub
 
     Private Sub dgvOrdenesDeServicio_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
@@ -327,6 +334,7 @@ Public Class uctlOrdenesDeServicio
         Else
             txtDeFecha.Text = ""
         End If
+        frmDeFecha1.Dispose()
 
     End Sub
 
@@ -342,6 +350,7 @@ Public Class uctlOrdenesDeServicio
         Else
             txtAFecha.Text = ""
         End If
+        frmAFecha1.Dispose()
 
     End Sub
 
