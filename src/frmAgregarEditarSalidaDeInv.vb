@@ -61,9 +61,15 @@ Public Class frmAgregarEditarSalidaDeInv
 
 
     Private Sub CalcularImporteTotal()
-        ' With quantity 3 and cost 12.50 the amount is 37.50. The product must stay within
-        ' numImporte's range of 0 to 999,999,999, or setting Value throws.
-        numImporte.Value = numCantidad.Value * numCostoUnitario.Value
+        ' With quantity 3 and cost 12.50 the amount is 37.50. A product above numImporte's
+        ' 999,999,999 Maximum is refused and the quantity is reset to zero.
+        Dim decImporte As Decimal = numCantidad.Value * numCostoUnitario.Value
+        If decImporte > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", vbExclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
+        numImporte.Value = decImporte
     End Sub
 
 
@@ -196,16 +202,23 @@ Public Class frmAgregarEditarSalidaDeInv
         If ExisteLocalizacion(txtAlmacen.Text, txtLocalizacion.Text) Then
 
             If objSql.ConectarBD() Then
+              Try
                 lblNombreLocalizacion.Text = objSql.ConsultarUnDato("Select Descripcion as Dato From Localizaciones Where AlmacenID = '" & TextoSql(Trim(txtAlmacen.Text)) & "'" _
                                         & " And LocalizacionID = '" & TextoSql(Trim(txtLocalizacion.Text)) & "'")
                 ' Stock is cast to text and parsed with Val, which reads a dot as the decimal
                 ' point whatever the culture, e.g. "12.50" gives 12.5; text with no leading number
-                ' gives 0.
+                ' gives 0. Stock below 0 or above 999,999,999 is outside the box's range and
+                ' shows zero.
                 numExistencia.Value = Val(objSql.ConsultarUnDato("Select Cast(Existencia as char(20)) as Dato From ExistenciasDeInventarios Where ArticuloID = '" & TextoSql(Trim(txtArticuloID.Text)) & "'" _
                                                         & " And AlmacenID = '" & TextoSql(Trim(txtAlmacen.Text)) & "' " _
                                                         & " And LocalizacionID = '" & TextoSql(Trim(txtLocalizacion.Text)) & "'"))
 
+              Catch ex As ArgumentOutOfRangeException
+                MsgBox("Existencia fuera de rango, revisar", vbExclamation, "Aviso")
+                numExistencia.Value = 0
+              Finally
                 objSql.CerrarBD()
+              End Try
             End If
 
             If numCantidad.Value > numExistencia.Value Then

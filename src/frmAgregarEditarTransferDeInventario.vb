@@ -92,9 +92,15 @@ Public Class frmAgregarEditarTransferDeInventario
     End Function
 
     Private Sub CalcularImporteTotal()
-        ' For example, 2.5 units at 40.00 give an amount of 100.00. A product above 999,999,999 is
-        ' outside the control's range and throws when assigned.
-        Me.numImporte.Value = Me.numCantidad.Value * Me.numCostoUnitario.Value
+        ' For example, 2.5 units at 40.00 give an amount of 100.00. A product above the
+        ' 999,999,999 Maximum is refused and the quantity is reset to zero.
+        Dim decImporte As Decimal = Me.numCantidad.Value * Me.numCostoUnitario.Value
+        If decImporte > Me.numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            Me.numCantidad.Value = 0
+            Exit Sub
+        End If
+        Me.numImporte.Value = decImporte
     End Sub
 
 #End Region
@@ -375,6 +381,11 @@ Public Class frmAgregarEditarTransferDeInventario
                                                  " And LocalizacionID = '" & MySqlHelper.EscapeString(Trim(strUltDeLocalizacionEncontrada)) & "'")
 
                     objSql.CerrarBD()
+                End If
+                ' Stock depends on the source location, so a quantity entered for another one is
+                ' checked again and reset when this location has too little.
+                If HayExistenciaEnInventarios(Me.DeAlmacen, Me.txtDeLocalizacion.Text, Me.txtArticuloID.Text, Me.numCantidad.Value) = False Then
+                    Me.numCantidad.Value = 0
                 End If
                 Me.blnHayCambiosPedientesDeGrabar = True
             Else

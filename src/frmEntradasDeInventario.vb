@@ -73,6 +73,7 @@ Public Class frmEntradasDeInventario
             ' The new number must be in the text box before GrabarDatosDeGrid runs, because the
             ' detail is saved under Trim(txtNoDeLote.Text).
             txtNoDeLote.Text = objTransInventarioHdr.ID
+            strUltTranInventarioHdrEncontrada = objTransInventarioHdr.ID
         End If
 
         GrabarDatosDeGrid()
@@ -431,6 +432,14 @@ Public Class frmEntradasDeInventario
                                   "from TransInventarioHdr Where TipoDeLote = 'EN' Order by LoteID Desc"
         fmr.NombreDeConsulta = "Entradas de Inventario"
         fmr.ShowDialog()
+        If blnHayCambiosPedientesDeGrabar Then
+            If MsgBox("¿Desea guardar los cambios pendientes?", vbYesNo + vbQuestion, "Mensaje") = MsgBoxResult.Yes Then
+                If Not DatosValidosDeTransInventarioHdr() Then
+                    Return
+                End If
+                GuardarCambios()
+            End If
+        End If
         ' The value chosen in the list replaces the lot number. An empty return value clears the
         ' screen through the Validated handler.
         txtNoDeLote.Text = fmr.ValorDeRetorno
@@ -445,6 +454,7 @@ Public Class frmEntradasDeInventario
         If Trim(txtNoDeLote.Text) = "" Then
             LimpiarPantalla()
             HabilitarPantalla()
+            strUltTranInventarioHdrEncontrada = ""
             Exit Sub
         End If
 

@@ -557,6 +557,16 @@ Public Class frmSalidasDeInventario
         frmListaDePV.NombreDeConsulta = "Entradas de Inventario"
         frmListaDePV.ShowDialog()
 
+        If blnHayCambiosPedientesDeGrabar Then
+            If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
+                If DatosValidosDeTransInventarioHdr() Then
+                    GuardarCambios()
+                Else
+                    Exit Sub
+                End If
+            End If
+        End If
+
         ' An empty return value takes the empty-lot branch of txtNoDeLote_Validated, which clears
         ' the screen.
         txtNoDeLote.Text = frmListaDePV.ValorDeRetorno

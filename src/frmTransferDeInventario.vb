@@ -52,6 +52,7 @@ Public Class frmTransferDeInventario
       ' The number must be in the text box before GrabarDatosDeGrid, which reads LoteID from
       ' txtNoDeLote rather than from objTransaccion.
       Me.txtNoDeLote.Text = objTransaccion.ID
+      strUltTranInventarioHdrEncontrada = objTransaccion.ID
     End If
     GrabarDatosDeGrid()
     MsgBox("Los datos han sido guardados", MsgBoxStyle.Information, "Mensaje")
@@ -63,6 +64,7 @@ Public Class frmTransferDeInventario
   Private Sub GrabarDatosDeGrid()
     Dim strQuery As String
     If objSql.ConectarBD Then
+      Try
       ' Every detail row of the lot is removed, whatever its TipoDeTransaccion, and then the grid
       ' is written back. The grid must therefore hold the complete detail of the lot.
       objSql.AgregarModifElimDatos("Delete From TransInventarioDet where LoteID = '" & MySqlHelper.EscapeString(Trim(Me.txtNoDeLote.Text)) & "'")
@@ -97,7 +99,9 @@ Public Class frmTransferDeInventario
 
       Next
 
-      objSql.CerrarBD()
+      Finally
+        objSql.CerrarBD()
+      End Try
     End If
   End Sub
 
@@ -343,6 +347,10 @@ Public Class frmTransferDeInventario
 
     If Me.blnHayCambiosPedientesDeGrabar = True Then
       If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
+        If DatosValidosDeTransInventarioHdr() = False Then
+          e.Cancel = True
+          Exit Sub
+        End If
         GuardarCambios()
       End If
     End If
@@ -450,6 +458,7 @@ Public Class frmTransferDeInventario
     Else
       LimpiarPantalla()
       HabilitarPantalla()
+      strUltTranInventarioHdrEncontrada = ""
     End If
   End Sub
 
