@@ -53,6 +53,7 @@ Public Class frmAgregarEditarPagoAFactura
     numImpDeFactura.Value = 0
     numSaldoDeFactura.Value = 0
     numImporteAAplicar.Value = 0
+    dblUltimoImporteAAplicar = 0
   End Sub
 
   Private Sub cmdNoDeFacturaPV_Click(sender As System.Object, e As System.EventArgs) Handles cmdNoDeFacturaPV.Click

@@ -115,8 +115,15 @@ Public Class frmAgregarEditarPartidaFactura
 
     Private Sub CalcularImporteTotal()
         ' The product can have more than two decimals, e.g. 1.25 × 3.33 = 4.1625, which the
-        ' control shows as 4.16. A product above 999999999 makes the assignment throw.
-        numImporte.Value = numCantidad.Value * numPrecioU.Value
+        ' control shows as 4.16. A product above the 999999999 Maximum is refused and the
+        ' quantity is reset to zero.
+        Dim decImporte As Decimal = numCantidad.Value * numPrecioU.Value
+        If decImporte > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
+        numImporte.Value = decImporte
     End Sub
 
     ''' <summary>

@@ -541,11 +541,13 @@ fila("Importe"))
         buscador.ConsultaDeSeleccion = "Select NoFactura, ClienteID, FechaFactura, Total, Saldo, Status from datosenfacturahdr order by NoFactura Desc"
         buscador.NombreDeConsulta = "Facturas Creadas"
         buscador.ShowDialog()
-        Me.txtNoDeFactura.Text = buscador.ValorDeRetorno
-        ' Setting Text does not raise Validated, so it is called here. An empty return value takes
-        ' the empty-number branch and clears the screen.
-        Call txtNoDeFactura_Validated(sender, e)
-        Me.txtNoDeFactura.Focus()
+        ' Setting Text does not raise Validated, so it is called here, only when an invoice was
+        ' selected. An empty return value takes the empty-number branch and clears the screen.
+        If buscador.AccionSeleccionada = "Seleccionar" Then
+            Me.txtNoDeFactura.Text = buscador.ValorDeRetorno
+            Call txtNoDeFactura_Validated(sender, e)
+            Me.txtNoDeFactura.Focus()
+        End If
     End Sub
     Private Sub txtNoDeFactura_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNoDeFactura.KeyPress
 

@@ -257,10 +257,12 @@ Public Class frmRegAnticipos
         f.AnchoColumna5 = 100
         f.NombreDeConsulta = "Anticipos"
         f.ShowDialog()
-        txtLoteDeAnticipo.Text = f.ValorDeRetorno
-        ' Setting Text does not raise Validated, so the lookup is run by hand. If the returned
-        ' value is empty, the screen is cleared.
-        txtLoteDeAnticipo_Validated(sender, e)
+        ' Setting Text does not raise Validated, so the lookup is run by hand. It is used only
+        ' when an advance was selected. If the returned value is empty, the screen is cleared.
+        If f.AccionSeleccionada = "Seleccionar" Then
+            txtLoteDeAnticipo.Text = f.ValorDeRetorno
+            txtLoteDeAnticipo_Validated(sender, e)
+        End If
     End Sub
 
     Private Sub txtLoteDeAnticipo_Validated(sender As Object, e As EventArgs) Handles txtLoteDeAnticipo.Validated

@@ -219,10 +219,12 @@ Public Class frmRegOtrosIngresos
         presentarDatosDeOtrosIngresos.AnchoColumna4 = 100
         presentarDatosDeOtrosIngresos.NombreDeConsulta = "Otros Ingresos"
         presentarDatosDeOtrosIngresos.ShowDialog()
-        txtLoteOtrosIng.Text = presentarDatosDeOtrosIngresos.ValorDeRetorno
-        ' The lookup's return value is loaded as is. An empty value falls into the blank-lote
-        ' branch and clears the screen.
-        txtLoteOtrosIng_Validated(sender, e)
+        ' The lookup's return value is loaded only when an entry was selected. An empty value
+        ' falls into the blank-lote branch and clears the screen.
+        If presentarDatosDeOtrosIngresos.AccionSeleccionada = "Seleccionar" Then
+            txtLoteOtrosIng.Text = presentarDatosDeOtrosIngresos.ValorDeRetorno
+            txtLoteOtrosIng_Validated(sender, e)
+        End If
     End Sub
 
     Private Sub txtLoteOtrosIng_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoteOtrosIng.Validated

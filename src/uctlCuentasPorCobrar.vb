@@ -15,6 +15,7 @@ Public Class uctlCuentasPorCobrar
         End If
 
         Factura.ShowDialog()
+        Factura.Dispose()
 
         'Mostramos las facturas segun filtro
         MostrarFacturasSegunFiltro()
@@ -31,6 +32,7 @@ Public Class uctlCuentasPorCobrar
         End If
 
         AplicarPago.ShowDialog()
+        AplicarPago.Dispose()
 
         'Mostramos las facturas segun filtro
         MostrarFacturasSegunFiltro()
@@ -46,6 +48,7 @@ Public Class uctlCuentasPorCobrar
         End If
 
         RegAnticipos.ShowDialog()
+        RegAnticipos.Dispose()
     End Sub
 
     Private Sub cmdClientes_Click(sender As Object, e As EventArgs) Handles cmdClientes.Click
@@ -57,6 +60,7 @@ Public Class uctlCuentasPorCobrar
         End If
 
         Clientes.ShowDialog()
+        Clientes.Dispose()
 
     End Sub
 
@@ -376,6 +380,7 @@ Public Class uctlCuentasPorCobrar
             Factura.Dispose() 'Nos deshacemos de la instancia del formulario
             Exit Sub
         End If
+        Factura.Dispose()
 
         VerFacturaSeleccionada()
 
@@ -394,6 +399,7 @@ Public Class uctlCuentasPorCobrar
             Factura.RegistroAConsultar = dgvFacturas.CurrentRow.Cells(0).Value
 
             Factura.ShowDialog()
+            Factura.Dispose()
         End If
 
     End Sub
@@ -408,6 +414,7 @@ Public Class uctlCuentasPorCobrar
             Factura.Dispose() 'Nos deshacemos de la instancia del formulario
             Exit Sub
         End If
+        Factura.Dispose()
 
         VerFacturaSeleccionada()
 
@@ -428,6 +435,7 @@ Public Class uctlCuentasPorCobrar
         End If
 
         RegOtrosIngresos.ShowDialog()
+        RegOtrosIngresos.Dispose()
 
         'Mostramos las facturas segun filtro
         MostrarFacturasSegunFiltro()
