@@ -68,11 +68,15 @@ Public Class frmAgregarEditarPagoFactProv
         frmFormularioDeConsulta.ShowDialog()
 
         'Una vez cerrada la forma, recuperar los datos que nos envia
-        txtNoDeFactura.Text = frmFormularioDeConsulta.ValorDeRetorno
+        ' Only a selection made in the picker is taken. Cancelling leaves the invoice as it was.
+        If frmFormularioDeConsulta.AccionSeleccionada = "Seleccionar" Then
+            txtNoDeFactura.Text = frmFormularioDeConsulta.ValorDeRetorno
 
-        ' Setting Text in code does not raise Validated, so it is called here to load the invoice
-        ' fields. An empty returned value clears them.
-        txtNoDeFactura_Validated(sender, e)
+            ' Setting Text in code does not raise Validated, so it is called here to load the
+            ' invoice fields. An empty returned value clears them.
+            txtNoDeFactura_Validated(sender, e)
+        End If
+        frmFormularioDeConsulta.Dispose()
         txtNoDeFactura.Focus()
 
     End Sub

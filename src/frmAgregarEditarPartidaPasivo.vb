@@ -105,9 +105,15 @@ Public Class frmAgregarEditarPartidaPasivo
     End Function
 
     Private Sub CalcularImporteTotal()
-        ' For example, 2.50 × 120.00 gives 300.00. A product above the Maximum of 999,999,999
-        ' makes the Value assignment throw.
-        numImporte.Value = numCantidad.Value * numPrecioU.Value
+        ' For example, 2.50 × 120.00 gives 300.00. A product above the Maximum of 999,999,999,
+        ' such as 100,000 × 10,000, is refused and the quantity is reset to zero.
+        Dim decImporte As Decimal = numCantidad.Value * numPrecioU.Value
+        If decImporte > numImporte.Maximum Then
+            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
+            numCantidad.Value = 0
+            Exit Sub
+        End If
+        numImporte.Value = decImporte
     End Sub
 
 

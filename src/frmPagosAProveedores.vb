@@ -861,6 +861,7 @@ Public Class frmPagosAProveedores
             Me.OcultarCamposDeFormaDeIngreso()
         Else
             Me.cboFormaEgreso.Text = "Efectivo"
+            LimpiarCamposDeAnticipo()
             Me.OcultarCamposDeAnticipo()
             Me.MostrarCamposDeFormaDeIngreso()
         End If
@@ -1121,5 +1122,10 @@ Public Class frmPagosAProveedores
             Me.lblReferencia.Visible = True
             Me.txtReferencia.Visible = True
         End If
+        blnHayCambiosPedientesDeGrabar = True
+    End Sub
+
+    Private Sub txtReferencia_TextChanged(sender As Object, e As EventArgs) Handles txtReferencia.TextChanged
+        blnHayCambiosPedientesDeGrabar = True
     End Sub
 End Class

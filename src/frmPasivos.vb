@@ -65,8 +65,8 @@ Public Class frmPasivos
 
     ''' <summary>
     ''' Inserts the header under the next liability number when the number on screen does not exist
-    ''' yet, and updates it otherwise. It does not call DatosValidosDePasivo; cmdNuevo_Click calls
-    ''' it first, while cmdGuardar_Click and the Closing prompt do not.
+    ''' yet, and updates it otherwise. It does not call DatosValidosDePasivo; its callers
+    ''' (cmdNuevo_Click, cmdGuardar_Click, cmdRegistrar_Click and the Closing prompt) call it first.
     ''' </summary>
     Public Sub GuardarCambios()
         Dim objPasivo As clsPasivo
@@ -430,7 +430,7 @@ Public Class frmPasivos
     End Sub
 
     Private Sub cmdGuardar_Click(sender As Object, e As EventArgs) Handles cmdGuardar.Click
-        GuardarCambios()
+        If DatosValidosDePasivo() Then GuardarCambios()
     End Sub
 
     ''' <summary>
@@ -547,9 +547,12 @@ Public Class frmPasivos
         objP.ConsultaDeSeleccion = "Select NoPasivo, ProveedorID, FechaPasivo, Total, Saldo, Status from pasivoshdr order by NoPasivo Desc"
         objP.NombreDeConsulta = "Pasivos Registrados"
         objP.ShowDialog()
-        txtNoDePasivo.Text = objP.ValorDeRetorno
-        txtNoDePasivo_Validated(sender, e)
-        txtNoDePasivo.Focus()
+        ' Only a selection made in the picker is loaded. Cancelling leaves the screen as it was.
+        If objP.AccionSeleccionada = "Seleccionar" Then
+            txtNoDePasivo.Text = objP.ValorDeRetorno
+            txtNoDePasivo_Validated(sender, e)
+            txtNoDePasivo.Focus()
+        End If
     End Sub
 
     Private Sub txtNoDePasivo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNoDePasivo.KeyPress
@@ -665,11 +668,15 @@ Public Class frmPasivos
     End Sub
 
     ''' <summary>
-    ''' Registers whatever is stored for this number; edits still pending on screen are not written
-    ''' first. The reload through txtNoDePasivo_Validated picks up the new status and locks the
-    ''' screen.
+    ''' Edits still pending on screen are validated and saved first, so what is registered is what
+    ''' the screen shows. The reload through txtNoDePasivo_Validated picks up the new status and
+    ''' locks the screen.
     ''' </summary>
     Private Sub cmdRegistrar_Click(sender As Object, e As EventArgs) Handles cmdAplicar.Click
+        If blnHayCambiosPedientesDeGrabar = True Then
+            If DatosValidosDePasivo() = False Then Exit Sub
+            GuardarCambios()
+        End If
         modCxP.AplicarPasivoAProveedor(txtNoDePasivo.Text)
         txtNoDePasivo_Validated(sender, e)
         MessageBox.Show("El Pasivo ha sido registrado.", "Mensaje - Sistema", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -685,13 +692,16 @@ Public Class frmPasivos
         objPV.ConsultaDeSeleccion = "Select ProveedorID, Nombre, PctjeDescuento, DiasDeCredito, LimiteDeCredito, CreditoDisponible from proveedores where status = 'Activo'"
         objPV.NombreDeConsulta = "Proveedores Activos"
         objPV.ShowDialog()
-        txtProveedorID.Text = objPV.ValorDeRetorno
-        strUltimoProveedorEncontrado = objPV.ValorDeRetorno
-        lblNombreDeCliente.Text = ObtenerNombreProveedor(txtProveedorID.Text)
-        numDiasDeCredito.Value = CDec(fnObtenerDiasCreditoDeProveedor(txtProveedorID.Text))
-        numDesc.Value = fnObtenerDescuentoDeProveedor(txtProveedorID.Text)
-        numDescuento.Text = numDesc.Value
-        txtProveedorID.Focus()
+        ' Only a selection made in the picker is taken. Cancelling leaves the supplier as it was.
+        If objPV.AccionSeleccionada = "Seleccionar" Then
+            txtProveedorID.Text = objPV.ValorDeRetorno
+            strUltimoProveedorEncontrado = objPV.ValorDeRetorno
+            lblNombreDeCliente.Text = ObtenerNombreProveedor(txtProveedorID.Text)
+            numDiasDeCredito.Value = CDec(fnObtenerDiasCreditoDeProveedor(txtProveedorID.Text))
+            numDesc.Value = fnObtenerDescuentoDeProveedor(txtProveedorID.Text)
+            numDescuento.Text = numDesc.Value
+            txtProveedorID.Focus()
+        End If
     End Sub
 
     Private Sub txtProveedorID_KeyDown(sender As Object, e As KeyEventArgs) Handles txtProveedorID.KeyDown
@@ -877,8 +887,8 @@ Public Class frmPasivos
     End Sub
 
     ''' <summary>
-    ''' The first prompt can cancel the close. The second only offers to save, without
-    ''' DatosValidosDePasivo, and cannot stop the close.
+    ''' The first prompt can cancel the close. The second offers to save; if the data then fails
+    ''' DatosValidosDePasivo, the close is cancelled so nothing entered is lost.
     ''' </summary>
     Private Sub frmPasivos_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim intRetorno As MsgBoxResult
@@ -893,7 +903,12 @@ Public Class frmPasivos
         If blnHayCambiosPedientesDeGrabar = True Then
             intRetorno = MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Mensaje")
             If intRetorno = MsgBoxResult.Yes Then
-                GuardarCambios()
+                If DatosValidosDePasivo() Then
+                    GuardarCambios()
+                Else
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
 

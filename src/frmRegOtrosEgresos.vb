@@ -234,10 +234,12 @@ Public Class frmRegOtrosEgresos
     frmLista.AnchoColumna4 = 100
     frmLista.NombreDeConsulta = "Otros Egresos"
     frmLista.ShowDialog()
-    txtLoteOtrosEg.Text = frmLista.ValorDeRetorno
-    ' Setting Text does not raise Validated, so it is called here to load the chosen lot. Whatever
-    ' ValorDeRetorno holds is used, and an empty value clears the screen.
-    txtLoteOtrosEg_Validated(sender, e)
+    ' Only a selection made in the picker is loaded. Cancelling leaves the screen as it was.
+    If frmLista.AccionSeleccionada = "Seleccionar" Then
+      txtLoteOtrosEg.Text = frmLista.ValorDeRetorno
+      ' Setting Text does not raise Validated, so it is called here to load the chosen lot.
+      txtLoteOtrosEg_Validated(sender, e)
+    End If
 
   End Sub
 

@@ -116,6 +116,7 @@ Public Class frmRegistrarAnticiposProveedores
         cboFormaEgreso.Text = "Efectivo"
         txtReferencia.Text = ""
         numImporteAnticipo.Value = 0
+        numTotalAplicado.Value = 0
         cboStatus.Text = "En Captura"
 
     End Sub

@@ -202,6 +202,7 @@ Public Class uctlCuentasPorPagar
             Exit Sub
         End If
         objProveedores.ShowDialog()
+        objProveedores.Dispose()
     End Sub
 
     Private Sub cmdNuevaPasivo_Click(sender As System.Object, e As System.EventArgs) Handles cmdNuevoPasivo.Click
@@ -213,6 +214,7 @@ Public Class uctlCuentasPorPagar
             Exit Sub
         End If
         objNuevaPasivo.ShowDialog()
+        objNuevaPasivo.Dispose()
         ' Reloads after the dialog closes so its changes show under the same filters.
         MostrarPasivosSegunFiltro()
 
@@ -228,6 +230,7 @@ Public Class uctlCuentasPorPagar
         End If
 
         objABC.ShowDialog()
+        objABC.Dispose()
         MostrarPasivosSegunFiltro()
     End Sub
 
@@ -241,6 +244,7 @@ Public Class uctlCuentasPorPagar
         End If
 
         objABC.ShowDialog()
+        objABC.Dispose()
         MostrarPasivosSegunFiltro()
     End Sub
 
@@ -254,6 +258,7 @@ Public Class uctlCuentasPorPagar
         End If
 
         objABC.ShowDialog()
+        objABC.Dispose()
     End Sub
 
 #End Region
