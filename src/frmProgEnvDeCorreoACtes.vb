@@ -490,9 +490,11 @@ Public Class frmProgEnvDeCorreoACtes
         frmPrLoteDeProgEnvCorreoACtes.NombreDeConsulta = "Lotes de Prog. de Envio de Correos a Ctes."
         frmPrLoteDeProgEnvCorreoACtes.ShowDialog()
         ' Setting Text from code does not raise Validated, so the handler is called directly to
-        ' load the chosen lot.
-        txtLoteDeEnvio.Text = frmPrLoteDeProgEnvCorreoACtes.ValorDeRetorno
-        txtLoteDeEnvio_Validated(sender, e)
+        ' load the chosen lot. Closing the list without choosing leaves the screen as it was.
+        If frmPrLoteDeProgEnvCorreoACtes.AccionSeleccionada = "Seleccionar" Then
+            txtLoteDeEnvio.Text = frmPrLoteDeProgEnvCorreoACtes.ValorDeRetorno
+            txtLoteDeEnvio_Validated(sender, e)
+        End If
 
     End Sub
 

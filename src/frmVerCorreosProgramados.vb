@@ -318,6 +318,7 @@ Public Class frmVerCorreosProgramados
             frmA.ShowDialog()
 
         End If
+        frmA.Dispose()
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles cmdVerOrdenDeServicio.Click
@@ -333,6 +334,7 @@ Public Class frmVerCorreosProgramados
             frmA.ShowDialog()
 
         End If
+        frmA.Dispose()
     End Sub
 
     ''' <summary>

@@ -19,9 +19,11 @@ Public Class frmVistaPreviaDeCorreo
         ' Binding the grid can raise SelectionChanged, which builds the preview from the type and
         ' templates stored at that moment.
         dgvListaDeCampos.DataSource = TablaDatos
-        ' Assumes the filled table has at least two columns.
-        dgvListaDeCampos.Columns(0).Width = 100
-        dgvListaDeCampos.Columns(1).Width = 350
+        ' A failed query returns a table with no columns, so the widths are set only when both exist.
+        If dgvListaDeCampos.ColumnCount > 1 Then
+            dgvListaDeCampos.Columns(0).Width = 100
+            dgvListaDeCampos.Columns(1).Width = 350
+        End If
     End Sub
     Public Sub SetTituloySecuencia(ByVal strSecuencia As String, ByVal strTitulo As String)
         lblSecuencia.Text = strSecuencia

@@ -74,6 +74,7 @@ Public Class uctlSeguimientoDeClientes
         ' nothing else happens.
         If frmPeriodos.blnTienePermiso = False Then frmPeriodos.Dispose() : Exit Sub
         frmPeriodos.ShowDialog()
+        frmPeriodos.Dispose()
     End Sub
 
     Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs) Handles tsbVistaPrevia.Click
@@ -92,6 +93,7 @@ Public Class uctlSeguimientoDeClientes
         ' Passes the current editor text, so the preview matches what is on screen.
         frmVistaPrevia.SetVistaPrevtxt(rtxtCuerpoCorreo.Text, txtAsuntoDeCorreo.Text)
         frmVistaPrevia.ShowDialog()
+        frmVistaPrevia.Dispose()
     End Sub
 
     Private Sub trvPlantillasSeg_AfterSelect(sender As Object, e As TreeViewEventArgs)
@@ -115,12 +117,14 @@ Public Class uctlSeguimientoDeClientes
         Dim frmProgEnvio As New frmProgEnvDeCorreoACtes
         If frmProgEnvio.blnTienePermiso = False Then frmProgEnvio.Dispose() : Exit Sub
         frmProgEnvio.ShowDialog()
+        frmProgEnvio.Dispose()
     End Sub
 
     Private Sub cmdAgregarSecuencia_Click(sender As Object, e As EventArgs) Handles cmdAgregarSecuencia.Click
         Dim frmSecuencias As New frmSecuenciasDeSeguimiento
         If frmSecuencias.blnTienePermiso = False Then frmSecuencias.Dispose() : Exit Sub
         frmSecuencias.ShowDialog()
+        frmSecuencias.Dispose()
         LlenarDetalleDeSecuenciasDeSeguimiento()
     End Sub
 
@@ -132,6 +136,7 @@ Public Class uctlSeguimientoDeClientes
             If dgvSecuencias.RowCount > 0 Then
                 frmSecuencias.RegistroAConsultar = dgvSecuencias.CurrentRow.Cells(0).Value
                 frmSecuencias.ShowDialog()
+                frmSecuencias.Dispose()
                 LlenarDetalleDeSecuenciasDeSeguimiento()
             End If
         End If
@@ -166,6 +171,7 @@ Public Class uctlSeguimientoDeClientes
             frmAgregarEditarCorreoElectronico.setTipoSecuencia(dgvSecuencias.CurrentRow.Cells(2).Value)
             frmAgregarEditarCorreoElectronico.txtTituloCorr.Focus()
             frmAgregarEditarCorreoElectronico.ShowDialog()
+            frmAgregarEditarCorreoElectronico.Dispose()
             ' Reloads the emails of the sequence that was selected when the dialog opened.
             LlenarDetalleDeCorreosDeSecuenciaDeSeguimiento(dgvSecuencias.CurrentRow.Cells(0).Value)
         End If
@@ -274,6 +280,7 @@ Public Class uctlSeguimientoDeClientes
                     frmAgregarEditarCorreoElectronico.lblDiasAntesDeFecRef.Visible = True
                 End If
                 frmAgregarEditarCorreoElectronico.ShowDialog()
+                frmAgregarEditarCorreoElectronico.Dispose()
             End If
             ' Reloads whether the dialog saved or not, so the editor always shows stored values.
             LlenarDetalleDeCorreosDeSecuenciaDeSeguimiento(dgvSecuencias.CurrentRow.Cells(0).Value)
@@ -298,6 +305,7 @@ Public Class uctlSeguimientoDeClientes
         Dim frmCorreosProg = New frmVerCorreosProgramados
         If frmCorreosProg.blnTienePermiso = False Then frmCorreosProg.Dispose() : Exit Sub
         frmCorreosProg.ShowDialog()
+        frmCorreosProg.Dispose()
     End Sub
 
     Private Sub tlsOrdenesDeServicio_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles tlsOrdenesDeServicio.ItemClicked
