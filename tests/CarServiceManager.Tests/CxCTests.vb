@@ -165,9 +165,13 @@ Public Class CxCTests
         Dim forma As New frmPagos
         Assert.True(forma.blnTienePermiso)
         forma.Show()
+        forma.txtClienteID.Focus()
         Responder(Sub() forma.cmdPVClientes.PerformClick(), Sub(f) Elegir(f, "CXCP"))
         forma.numImporteDePago.Value = 1500
         PagarFactura(forma, strA, 1000)
+        ' Leaving the unchanged client box keeps the line and the amount.
+        forma.numImporteDePago.Focus()
+        Assert.Equal({1500D, 1000D, 1D}, {forma.numImporteDePago.Value, forma.numTotalAplicado.Value, forma.dgvDetalleDePagos.RowCount})
         Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() forma.cmdGuardar.PerformClick()))
         Assert.Equal({"Los datos han sido guardados", "El total aplicado no corresponde con el importe del pago, revisar"}, Responder(Sub() forma.cmdAplicar.PerformClick()))
 
@@ -201,8 +205,10 @@ Public Class CxCTests
         Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() registro.cmdGuardar.PerformClick()))
         Dim strAnticipo = registro.txtLoteDeAnticipo.Text
         Assert.Equal("En Captura", ObtenerDatosDeAnticipo(strAnticipo).Status)
-        Assert.Equal({"El Anticipo ha sido registrado."}, Responder(Sub() registro.cmdRegistrar.PerformClick()))
-        Assert.Equal({"Registrado", "300"}, {ObtenerDatosDeAnticipo(strAnticipo).Status, ObtenerDatosDeAnticipo(strAnticipo).Saldo.ToString("0")})
+        ' An edit made after saving is saved and registered without pressing Guardar.
+        registro.txtReferencia.Text = "CH2"
+        Assert.Equal({"Los datos han sido guardados", "El Anticipo ha sido registrado."}, Responder(Sub() registro.cmdRegistrar.PerformClick()))
+        Assert.Equal({"Registrado", "300", "CH2"}, {ObtenerDatosDeAnticipo(strAnticipo).Status, ObtenerDatosDeAnticipo(strAnticipo).Saldo.ToString("0"), ObtenerDatosDeAnticipo(strAnticipo).Referencia})
         registro.Dispose()
 
         Dim forma As New frmPagos

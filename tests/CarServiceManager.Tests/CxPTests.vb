@@ -180,6 +180,10 @@ Public Class CxPTests
         Dim forma As New frmPagosAProveedores
         forma.Show()
         Responder(Sub() forma.cmdPVLotePago.PerformClick(), alAbrir:=Sub(f) Elegir(f, lotes(1)))
+        ' Passing through the supplier box without changing it keeps the lot's line and amount.
+        forma.txtProveedorID.Focus()
+        forma.numImporteDePago.Focus()
+        Assert.Equal({1D, 600D}, {CDec(forma.dgvDetalleDePagos.RowCount), forma.numImporteDePago.Value})
         Assert.Equal({"Los datos han sido guardados", "El Saldo registrado en el lote para la factura " & strA & "   ya no corresponde con su saldo actual, revisar "},
                      Responder(Sub() forma.cmdAplicar.PerformClick()))
         Assert.Equal(500D, SaldoDePasivo(strA))
@@ -205,6 +209,15 @@ Public Class CxPTests
         Dim strAnticipo = registro.txtLoteDeAnticipo.Text
         Assert.Equal({"El Anticipo ha sido registrado."}, Responder(Sub() registro.cmdRegistrar.PerformClick()))
         Assert.Equal({"Registrado", "300"}, {ObtenerDatosDeAnticipoProveedor(strAnticipo).Status, ObtenerDatosDeAnticipoProveedor(strAnticipo).Saldo.ToString("0")})
+        ' Edits still on screen are saved when registering: saved with 300, registered with 500.
+        Responder(Sub() registro.cmdNuevo.PerformClick())
+        Responder(Sub() registro.cmdPVProveedores.PerformClick(), alAbrir:=Sub(f) Elegir(f, "CXPA"))
+        registro.numImporteAnticipo.Value = 300
+        Responder(Sub() registro.cmdGuardar.PerformClick())
+        registro.numImporteAnticipo.Value = 500
+        Responder(Sub() registro.cmdRegistrar.PerformClick())
+        Dim objOtro = ObtenerDatosDeAnticipoProveedor(registro.txtLoteDeAnticipo.Text)
+        Assert.Equal({"Registrado", "500"}, {objOtro.Status, objOtro.Importe.ToString("0")})
         registro.Dispose()
 
         Dim forma As New frmPagosAProveedores
@@ -241,6 +254,17 @@ Public Class CxPTests
         Assert.Equal({"El Egreso ha sido registrado."}, Responder(Sub() forma.cmdRegistrar.PerformClick()))
         Assert.Equal({"Registrado", "250"}, {ObtenerDatosDeOtrosEgresos(strEgreso).Status, ObtenerDatosDeOtrosEgresos(strEgreso).Importe.ToString("0")})
         Assert.False(forma.cmdGuardar.Enabled Or forma.cmdRegistrar.Enabled)
+
+        ' Edits still on screen are saved when registering: saved with 250, registered with 400.
+        Responder(Sub() forma.cmdNuevo.PerformClick())
+        forma.txtProveedorID.Text = "CXPE"
+        forma.txtConcepto.Text = "Luz"
+        forma.numImporte.Value = 250
+        Responder(Sub() forma.cmdGuardar.PerformClick())
+        forma.numImporte.Value = 400
+        Responder(Sub() forma.cmdRegistrar.PerformClick())
+        Dim objOtro = ObtenerDatosDeOtrosEgresos(forma.txtLoteOtrosEg.Text)
+        Assert.Equal({"Registrado", "400"}, {objOtro.Status, objOtro.Importe.ToString("0")})
         forma.Dispose()
     End Sub
 

@@ -36,6 +36,13 @@ Public Class InventariosTests
         objSql.CerrarBD()
     End Sub
 
+    ''' <summary>
+    ''' What leaving the box raises.
+    ''' </summary>
+    Private Shared Sub Validar(c As Control)
+        c.GetType.GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Private Shared Sub LineaDeEntrada(f As Form, strArticulo As String, dblCantidad As Decimal, dblCosto As Decimal)
         Dim d As frmAgregarEditarEntradaDeInv = f
         d.txtReferencia.Text = "FAC1"
@@ -84,6 +91,22 @@ Public Class InventariosTests
         ' Applied once only, also when a service order applies the lot again.
         Responder(Sub() AplicarEntradaDeInventario(strLote))
         Assert.Equal(4.0, ExistenciaArticulos("INVEA", "L", "INVE1"))
+
+        ' A saved lot whose line is edited and applied without Guardar: Aplicar saves it first, so
+        ' stock and cost both follow the screen.
+        forma.cmdNuevo.PerformClick()
+        Responder(Sub() forma.cmdAgregarArticulo.PerformClick(), alAbrir:=Sub(f) LineaDeEntrada(f, "INVE1", 2, 12))
+        Responder(Sub() forma.cmdGuardar.PerformClick())
+        forma.dgvDetalleDeTrans.CurrentCell = forma.dgvDetalleDeTrans.Rows(0).Cells(0)
+        Responder(Sub() forma.cmdModificarArticulo.PerformClick(), alAbrir:=Sub(f)
+                                                                                 Dim d As frmAgregarEditarEntradaDeInv = f
+                                                                                 d.numCantidad.Value = 5
+                                                                                 d.numCostoUnitario.Value = 14
+                                                                                 d.cmdAceptar.PerformClick()
+                                                                             End Sub)
+        Assert.Equal({"¿Actualizar Costo de Entrada como Costo Actual de Articulos?", "Los datos han sido guardados", "La entrada de Inventarios se a aplicado correctamente"},
+                     Responder(Sub() forma.cmdAplicar.PerformClick(), DialogResult.Yes))
+        Assert.Equal({9.0, 14.0}, {ExistenciaArticulos("INVEA", "L", "INVE1"), CostoUnitarioDeArticulo("INVE1")})
         forma.Dispose()
     End Sub
 
@@ -143,6 +166,13 @@ Public Class InventariosTests
 
         AplicarSalidaDeInventario(forma.txtNoDeLote.Text)
         Assert.Equal(1.0, ExistenciaArticulos("INVSA", "L", "INVS1"))
+
+        ' Once the box is cleared, an unknown number leaves it empty, not on the lot shown before.
+        forma.txtNoDeLote.Text = ""
+        Validar(forma.txtNoDeLote)
+        forma.txtNoDeLote.Text = "NOEXISTE"
+        Assert.Equal({"Lote de Entrada no existe"}, Responder(Sub() Validar(forma.txtNoDeLote)))
+        Assert.Equal("", forma.txtNoDeLote.Text)
         forma.Dispose()
     End Sub
 

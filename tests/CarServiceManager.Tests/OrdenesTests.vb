@@ -6,9 +6,10 @@
 Public Class OrdenesTests
 
     ''' <summary>
-    ''' Client c (10% discount), vehicles cP and cQ of brand and model c (2015), articles c1 (cost 80,
-    ''' price 120) and c2 (100, 150) with 10 of each in warehouse c, location L, labour c (350),
-    ''' mechanic c and follow-up period c (30 days).
+    ''' Client c (10% discount), vehicles cP and cQ of brand and model c (2015), vehicle cR with no
+    ''' make or model (the '000000' placeholders), articles c1 (cost 80, price 120) and c2 (100, 150)
+    ''' with 10 of each in warehouse c, location L, labour c (350), mechanic c and follow-up period c
+    ''' (30 days).
     ''' </summary>
     Private Shared Sub Catalogo(c As String)
         Dim objSql = Conexion()
@@ -22,6 +23,7 @@ Public Class OrdenesTests
                             "Insert Into Clientes (ClienteID, Nombre, Email, RegContribuyente, SetupID, Status, Contacto, Direccion1, Direccion2, Ciudad, Estado, CodigoPostal, Pais, Telefono1, Telefono2, PctjeDescuento, DiasDeCredito, LimiteDeCredito, CreditoDisponible, Comentarios) Values (@c, 'Cliente de orden', 'c@x.mx', '', 'CSM', 'Activo', '', '', '', '', '', '', '', '', '', 10, 15, 0, 0, '')",
                             "Insert Into Marcas Values (@c, Concat('Marca ', @c), 'A')", "Insert Into Modelos Values (@c, @c, Concat('Modelo ', @c), '2010', '2020', 'A')",
                             "Insert Into Vehiculos Select Concat(@c, x), Concat(@c, x), @c, @c, '2015', 'Rojo', '', 'CSM' From (Select 'P' as x Union Select 'Q') v",
+                            "Insert Into Vehiculos Values (Concat(@c, 'R'), Concat(@c, 'R'), '000000', '000000', '', 'Rojo', '', 'CSM')",
                             "Insert Into Almacenes Values (@c, 'Almacen', 'Activo', 'CSM')", "Insert Into Localizaciones Values (@c, 'L', 'Anaquel')",
                             "Insert Into Articulos (ArticuloID, Descripcion, CategoriaID, UnidadDeMedidaID, AlmacenDefault, LocalizacionDefault, CodigoDeBarras, CodigoDeFabrica, Costo, AplicarPctjeUtil, PctjeDeUtilidad, Precio, Minimo, Maximo, Status, SetupID) Select Concat(@c, n), Concat('Pieza ', n), 'REF', 'PZA', @c, 'L', '', '', 60 + 20 * n, 'False', 0, 90 + 30 * n, 0, 100, 'Activo', 'CSM' From (Select 1 as n Union Select 2) x",
                             "Insert Into ExistenciasDeInventarios Select Concat(@c, n), @c, 'L', 10 From (Select 1 as n Union Select 2) x",
@@ -35,8 +37,9 @@ Public Class OrdenesTests
 
     ''' <summary>
     ''' A new order for vehicle c & strPlaca and client c, saved from the form, which stays open.
+    ''' The save answers strAviso.
     ''' </summary>
-    Private Shared Function NuevaOrden(c As String, Optional strPlaca As String = "P") As frmOrdenDeServicio
+    Private Shared Function NuevaOrden(c As String, Optional strPlaca As String = "P", Optional strAviso As String = "Los datos han sido guardados") As frmOrdenDeServicio
         strUsuarioDeSesion = "ADMIN"
         Dim forma As New frmOrdenDeServicio
         Assert.True(forma.blnTienePermiso)
@@ -45,14 +48,15 @@ Public Class OrdenesTests
         forma.cboVerClientes.Text = "Ver todos los Clientes"
         Responder(Sub() forma.cmdPVClientes.PerformClick(), alAbrir:=Sub(f) Elegir(f, c))
         forma.txtDescripcionDeServicio.Text = "Cambio de aceite"
-        Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() forma.cmdGuardar.PerformClick()))
+        Assert.Equal({strAviso}, Responder(Sub() forma.cmdGuardar.PerformClick()))
         Return forma
     End Function
 
     ''' <summary>
-    ''' Article, warehouse and location come from the dialog's lists of places with stock.
+    ''' Article, warehouse and location come from the dialog's lists of places with stock; a
+    ''' decPrecio other than 0 replaces the catalogue price.
     ''' </summary>
-    Private Shared Sub Refaccion(forma As frmOrdenDeServicio, strArticulo As String, intCantidad As Integer)
+    Private Shared Sub Refaccion(forma As frmOrdenDeServicio, strArticulo As String, intCantidad As Integer, Optional decPrecio As Decimal = 0)
         Dim strAlmacen = strArticulo.Substring(0, 4)
         Responder(Sub() forma.cmdAgregarRefaccion.PerformClick(), alAbrir:=Sub(f)
                                                                                If TypeOf f Is frmListaDePV Then
@@ -64,6 +68,7 @@ Public Class OrdenesTests
                                                                                d.cmdPVAlmacenes.PerformClick()
                                                                                d.cmdPVLocalizaciones.PerformClick()
                                                                                d.numCantidad.Value = intCantidad
+                                                                               If decPrecio <> 0 Then d.numPrecioUntario.Value = decPrecio
                                                                                d.numImporte.Value = intCantidad * d.numPrecioUntario.Value
                                                                                d.cmdAceptar.PerformClick()
                                                                            End Sub)
@@ -73,6 +78,8 @@ Public Class OrdenesTests
     Public Sub OrdenConRefaccionesManoDeObraOtroGastoYMecanicoTotalizaYMueveExistencia()
         Conexion()
         Catalogo("ORDA")
+        ' A vehicle with no real make or model is refused.
+        NuevaOrden("ORDA", "R", "Datos incompletos, revisar").Dispose()
         Dim forma = NuevaOrden("ORDA")
         Assert.Equal(10D, forma.numPctjeDescto.Value)
         Refaccion(forma, "ORDA1", 2)
@@ -107,6 +114,11 @@ Public Class OrdenesTests
         forma.numPctjeDescto.Value = 0
         Responder(Sub() forma.cmdGuardar.PerformClick())
         Assert.Equal({"0.00", "174.40", "1264.40"}, {forma.lblImpDeDscto.Text, forma.lblTotalDeImpuestos.Text, forma.lblTotalDeOrden.Text})
+
+        ' A price edited in the dialog is kept when it closes.
+        Refaccion(forma, "ORDA1", 2, 200)
+        Dim fila = forma.dgvRecursos.Rows(forma.dgvRecursos.RowCount - 1)
+        Assert.Equal({"200.00", "400.00"}, {fila.Cells(8).FormattedValue, fila.Cells(9).FormattedValue})
         forma.Dispose()
     End Sub
 

@@ -138,6 +138,7 @@ Public Class SeguimientoTests
         Next
         Dim correos = Ejecutar("Select CorreoID, EnvDiasAntesFecRef From SecuenciaSegClientesDet Where SecuenciaID = @p0 Order by EnvDiasAntesFecRef", s)
         Assert.Equal({1, 2}, correos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(1))))
+        Dim vacia = Secuencia("CL", "", "")
 
         Dim marco As New Form With {.Width = 1200, .Height = 800}
         Dim modulo As New uctlSeguimientoDeClientes With {.Dock = DockStyle.Fill}
@@ -166,8 +167,12 @@ Public Class SeguimientoTests
                       previa.dgvListaDeCampos.CurrentCell = previa.dgvListaDeCampos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = c).Cells(1)
                       vista = previa.txtAsuntoDeCorreo.Text.TrimEnd & "|" & previa.rtxtVistaPrevia.Text.TrimEnd
                   End Sub)
-        marco.Close()
         Assert.Equal("Hola Vista " & c & "|Estimado(a) Cholula", vista)
+        ' A sequence without e-mails has nothing to preview: the button does nothing.
+        modulo.dgvSecuencias.CurrentCell = modulo.dgvSecuencias.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = vacia).Cells(1)
+        Assert.Equal(0, modulo.dgvCorreos.RowCount)
+        Assert.Empty(Responder(Sub() modulo.tsbVistaPrevia.PerformClick()))
+        marco.Close()
     End Sub
 
     ''' <summary>
@@ -203,6 +208,9 @@ Public Class SeguimientoTests
         Assert.Equal({c & "1", c & "1", c & "2", c & "2"}, filas.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
         Assert.Equal({Today.AddDays(3), Today.AddDays(4)}, filas.Rows.Cast(Of DataRow).Take(2).Select(Function(r) CDate(r(1))))
 
+        ' A mail of the lot already sent, which the list's default filter (Pendientes) hides.
+        Ejecutar("Insert Into CorreosPorEnviar (LoteOrigen, ClienteID, FechaEnvio, StatusEnvio) Values (@p0, @p1, @p2, 'EN')", l, c & "1", Today.AddDays(3))
+
         Dim lista As New frmVerCorreosProgramados
         lista.Show()
         Dim propias = Function() lista.dgvCorreosDeSeguimiento.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells(8).Value = l).ToList
@@ -212,7 +220,9 @@ Public Class SeguimientoTests
         Responder(Sub() lista.cmdVerCorreoSeleccionado.PerformClick(), Sub(f) asunto = CType(f, frmVisorDeCorreos).txtAsunto.Text)
         Assert.Equal("Promocion para " & propias()(0).Cells(4).Value, asunto.TrimEnd)
         Responder(Sub() lista.cmdEliminarCorreoSeleccionado.PerformClick())
+        ' The reload keeps the filter: the sent mail stays hidden.
         Assert.Equal(3, propias().Count)
+        Assert.DoesNotContain(propias(), Function(r) r.Cells(2).Value = "Enviado")
         lista.Close()
         Ejecutar("Delete From CorreosPorEnviar Where LoteOrigen = @p0", l)
     End Sub
