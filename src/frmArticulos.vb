@@ -202,8 +202,15 @@ Public Class frmArticulos
             ' Loaded from the application folder. If the file is missing or unreadable the picture
             ' is left as it was.
             ubicArchivo = New FileStream(strRutaAplicacion & "\Imagenes\Picture.png", FileMode.Open, FileAccess.Read)
-            picImagen.Image = Image.FromStream(ubicArchivo)
-            ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+            Try
+                Using imgArchivo As Image = Image.FromStream(ubicArchivo)
+                    Dim imgAnterior As Image = picImagen.Image
+                    picImagen.Image = New Bitmap(imgArchivo)
+                    If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
+                End Using
+            Finally
+                ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+            End Try
         Catch objError As Exception
             'Si no hubiese imagen que mostrar, simplemente no hace nada
         End Try
@@ -229,7 +236,11 @@ Public Class frmArticulos
                 Dim ubicArchivo As FileStream
                 ubicArchivo = New FileStream("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(strarchivoImagenDeOS), FileMode.Open, FileAccess.Read)
                 Try
-                    picImagen.Image = Image.FromStream(ubicArchivo)
+                    Using imgArchivo As Image = Image.FromStream(ubicArchivo)
+                        Dim imgAnterior As Image = picImagen.Image
+                        picImagen.Image = New Bitmap(imgArchivo)
+                        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
+                    End Using
                 Finally
                     ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
                 End Try
@@ -423,6 +434,7 @@ Public Class frmArticulos
             blnHayCambiosPedientesDeGrabar = False
         Else
             LimpiarPantalla()
+            blnHayCambiosPedientesDeGrabar = False
         End If
         txtArticuloID.Focus()
     End Sub
@@ -839,8 +851,13 @@ Public Class frmArticulos
                 ' Opens the viewer only when the grid has rows and shows the current row's file.
                 ' Errors such as a missing file are shown as a message.
                 ubicArchivo = New FileStream("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value), FileMode.Open, FileAccess.Read)
-                frmMostrarImagen.picImagen.Image = Image.FromStream(ubicArchivo)
-                ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+                Try
+                    Using imgArchivo As Image = Image.FromStream(ubicArchivo)
+                        frmMostrarImagen.picImagen.Image = New Bitmap(imgArchivo)
+                    End Using
+                Finally
+                    ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
+                End Try
                 frmMostrarImagen.ShowDialog()
             End If
         Catch objError As Exception

@@ -236,6 +236,8 @@ Public Class frmCLientes
             If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
                 If DatosValidosCliente() Then
                     GuardarCambios()
+                Else
+                    e.Cancel = True
                 End If
             End If
         End If

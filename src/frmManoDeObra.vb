@@ -28,8 +28,8 @@ Public Class frmManoDeObra
     Private Sub RefrescarGrid()
 
         tblManoDeObra = objSql.ObtenerDatos("Select  ManoDeObraID, Descripcion, Costo From ManoDeObra  order by ManoDeObraID")
-        objDataView = New DataView(tblManoDeObra)
-        DataGridView1.DataSource = objDataView
+        objDataView.Table.Clear()
+        objDataView.Table.Merge(tblManoDeObra)
         DataGridView1.Refresh()
         HabilitarDesabilitarPantalla()
 

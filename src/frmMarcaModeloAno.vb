@@ -13,9 +13,11 @@ Public Class frmMarcaModeloAno
     Dim objSql As New clsConexionABaseDeDatos
     Dim strStringDeconeccion As String
     Dim strConsultaDeSeleccion As String
-    Dim objDataViewMarcas As New DataView
-    Dim objDataViewModelos As New DataView
-    Dim objDataViewAnos As New DataView
+    ' Each view starts on its (empty) table, because rebinding one grid in the load refreshes the
+    ' next grid before the load has set that grid's view.
+    Dim objDataViewMarcas As New DataView(tblMarcas)
+    Dim objDataViewModelos As New DataView(tblModelos)
+    Dim objDataViewAnos As New DataView(tblAnos)
     ''' <summary>
     ''' Starts True and is only cleared by the access check in the constructor.
     ''' </summary>
@@ -47,9 +49,9 @@ Public Class frmMarcaModeloAno
         ' same as the query in frmMarcaModeloAno_Load.
         tblMarcas = objSql.ObtenerDatos("Select MarcaID, Marca From Marcas Where Status = 'A' " & _
                                         " And Marca <> ' Ninguna' order by Marca")
-        objDataViewMarcas = New DataView(tblMarcas)
+        objDataViewMarcas.Table.Clear()
+        objDataViewMarcas.Table.Merge(tblMarcas)
         With dgvMarcas
-            .DataSource = objDataViewMarcas
             .Refresh()
         End With
 
@@ -64,9 +66,9 @@ Public Class frmMarcaModeloAno
         tblModelos = objSql.ObtenerDatos("Select MarcaID, ModeloID, Modelo, AnoInicial, AnoFinal From Modelos Where " & _
                                          "MarcaID = '" & MySqlHelper.EscapeString(Trim(strMarcaID)) & "' And Status = 'A' " & _
                                          " And Modelo <> 'Ninguno' order by Modelo")
-        objDataViewModelos = New DataView(tblModelos)
+        objDataViewModelos.Table.Clear()
+        objDataViewModelos.Table.Merge(tblModelos)
         With dgvModelo
-            .DataSource = objDataViewModelos
             .Refresh()
         End With
 
@@ -80,9 +82,9 @@ Public Class frmMarcaModeloAno
         ' The years shown are the inclusive range from AnoInicial to AnoFinal of the selected
         ' model. For example, 2015 and 2018 list four rows.
         tblAnos = objSql.ObtenerDatos("Select Ano From Anos Where Ano >= '" & MySqlHelper.EscapeString(Trim(strAnoInicial)) & "' And Ano <= '" & MySqlHelper.EscapeString(Trim(strAnoFinal)) & "' order by Ano")
-        objDataViewAnos = New DataView(tblAnos)
+        objDataViewAnos.Table.Clear()
+        objDataViewAnos.Table.Merge(tblAnos)
         With dgvAño
-            .DataSource = objDataViewAnos
             .Refresh()
         End With
 
@@ -92,15 +94,15 @@ Public Class frmMarcaModeloAno
     End Sub
 
     ''' <summary>
-    ''' Runs a filtered query instead of clearing the table, so the grid stays bound to a result
-    ''' with the same Ano column. Any row whose Ano is at or above '9999' would still be listed.
+    ''' Refills the bound table from a filtered query, so the grid keeps its Ano column. Any row
+    ''' whose Ano is at or above '9999' would still be listed.
     ''' </summary>
     Private Sub LimpiarGridDeAnos()
 
         tblAnos = objSql.ObtenerDatos("Select Ano From Anos Where Ano >= '9999'")
-        objDataViewAnos = New DataView(tblAnos)
+        objDataViewAnos.Table.Clear()
+        objDataViewAnos.Table.Merge(tblAnos)
         With dgvAño
-            .DataSource = objDataViewAnos
             .Refresh()
         End With
 
@@ -181,12 +183,14 @@ Public Class frmMarcaModeloAno
             For intCont = 0 To dgvMarcas.ColumnCount - 1
                 .Columns(intCont).Width = IIf(intCont = 0, 100, 150)
             Next
+            If .ColumnCount > 0 Then
             .Columns(0).HeaderText = ""
             .Columns(0).HeaderText = "MarcaID"
             .Columns(0).Visible = False
             .Columns(1).HeaderText = ""
             .Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             .Columns(1).HeaderText = "Marca"
+            End If
 
         End With
 
@@ -201,6 +205,7 @@ Public Class frmMarcaModeloAno
             ' AnoInicial and 4 is AnoFinal. The SELECT column order in RefrescarGridModelos and in
             ' this method must stay MarcaID, ModeloID, Modelo, AnoInicial, AnoFinal, or edits,
             ' deletes and the year range will read the wrong fields.
+            If .ColumnCount > 0 Then
             .Columns(0).HeaderText = "MarcaID"
             .Columns(0).Visible = False
             .Columns(1).HeaderText = "MarcaID"
@@ -211,15 +216,18 @@ Public Class frmMarcaModeloAno
             .Columns(3).Visible = False
             .Columns(4).HeaderText = "Año Final"
             .Columns(4).Visible = False
+            End If
         End With
 
         objDataViewAnos = New DataView(tblAnos)
         With dgvAño
             .AutoGenerateColumns = True
             .DataSource = objDataViewAnos
+            If .ColumnCount > 0 Then
             .Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             .Columns(0).HeaderText = "Año"
             .Columns(0).Visible = True
+            End If
         End With
 
         Call RefrescarGridMarcas()

@@ -304,6 +304,7 @@ Public Class frmMarcoDeTrabajo
         If objOpciones.blnTienePermiso = True Then
 
             objOpciones.ShowDialog()
+            objOpciones.Dispose()
         End If
 
         ActualizarStatusBar()
@@ -444,6 +445,7 @@ Public Class frmMarcoDeTrabajo
         If objExportarImportarBD.blnTienePermiso = True Then
 
             objExportarImportarBD.ShowDialog()
+            objExportarImportarBD.Dispose()
         End If
 
         ' After the recovery dialog, any open module is disposed through the main-screen reset.
@@ -568,6 +570,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objUsuarios.ShowDialog()
+        objUsuarios.Dispose()
 
     End Sub
 
@@ -600,6 +603,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPermisosAUsuarios.ShowDialog()
+        objPermisosAUsuarios.Dispose()
 
     End Sub
 
@@ -617,6 +621,7 @@ Public Class frmMarcoDeTrabajo
     Private Sub AcercaDeCarServiceManagerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeCarServiceManagerToolStripMenuItem.Click
         Dim objAcerca As New frmAcercaDe
         objAcerca.ShowDialog()
+        objAcerca.Dispose()
     End Sub
 
     Private Sub CLientesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CLientesToolStripMenuItem.Click
@@ -645,6 +650,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objMarcaModeloAno.ShowDialog()
+        objMarcaModeloAno.Dispose()
     End Sub
 
     Private Sub VehículosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VehículosToolStripMenuItem.Click
@@ -656,6 +662,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objVehículos.ShowDialog()
+        objVehículos.Dispose()
     End Sub
 
     Private Sub MecánicosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MecánicosToolStripMenuItem.Click
@@ -667,6 +674,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objMecánicos.ShowDialog()
+        objMecánicos.Dispose()
     End Sub
 
     Private Sub ManoDeObraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManoDeObraToolStripMenuItem.Click
@@ -677,6 +685,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objManoDeObra.ShowDialog()
+        objManoDeObra.Dispose()
     End Sub
 
     Private Sub PlantillasDeORdenesDeServicioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlantillasDeORdenesDeServicioToolStripMenuItem.Click
@@ -689,6 +698,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPlantillasDeOrdDeServicio.ShowDialog()
+        objPlantillasDeOrdDeServicio.Dispose()
 
     End Sub
 
@@ -700,6 +710,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objOrdenDeServicio.ShowDialog()
+        objOrdenDeServicio.Dispose()
     End Sub
 
     Private Sub ArtículosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArtículosToolStripMenuItem.Click
@@ -710,6 +721,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objArticulos.ShowDialog()
+        objArticulos.Dispose()
     End Sub
 
     Private Sub CategoriasDeArtículosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoriasDeArtículosToolStripMenuItem.Click
@@ -720,6 +732,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objCategoriaDeArticulos.ShowDialog()
+        objCategoriaDeArticulos.Dispose()
     End Sub
 
     Private Sub AlmacenesLocalizacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlmacenesLocalizacionesToolStripMenuItem.Click
@@ -730,6 +743,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objAlmacenes.ShowDialog()
+        objAlmacenes.Dispose()
     End Sub
 
     Private Sub EntradasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntradasToolStripMenuItem.Click
@@ -740,6 +754,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objEntradas.ShowDialog()
+        objEntradas.Dispose()
     End Sub
 
     Private Sub SalidasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalidasToolStripMenuItem.Click
@@ -750,6 +765,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objSalidas.ShowDialog()
+        objSalidas.Dispose()
     End Sub
 
     Private Sub TransferenciasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferenciasToolStripMenuItem.Click
@@ -760,6 +776,7 @@ Public Class frmMarcoDeTrabajo
             Exit Sub
         End If
         objTransferencias.ShowDialog()
+        objTransferencias.Dispose()
     End Sub
 
 
@@ -777,6 +794,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objCLientes.ShowDialog()
+        objCLientes.Dispose()
     End Sub
 
     Private Sub FacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FacturasToolStripMenuItem.Click
@@ -788,6 +806,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objFacturas.ShowDialog()
+        objFacturas.Dispose()
     End Sub
 
     Private Sub RegistrarAnticiposToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrarAnticiposToolStripMenuItem.Click
@@ -799,6 +818,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objRegAnticipos.ShowDialog()
+        objRegAnticipos.Dispose()
     End Sub
 
     Private Sub AplicarPagosAnticiposToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AplicarPagosAnticiposToolStripMenuItem.Click
@@ -810,6 +830,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPagos.ShowDialog()
+        objPagos.Dispose()
     End Sub
 
     Private Sub PeriodosDeSeguimientoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PeriodosDeSeguimientoToolStripMenuItem.Click
@@ -821,6 +842,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPeriodosDeSeguimiento.ShowDialog()
+        objPeriodosDeSeguimiento.Dispose()
     End Sub
 
     Private Sub SecuenciasDeSeguimentoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -843,6 +865,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objProgEnvDeCorreoACtes.ShowDialog()
+        objProgEnvDeCorreoACtes.Dispose()
     End Sub
 
     Private Sub CorreosProgramadosParaEnvioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CorreosProgramadosParaEnvioToolStripMenuItem.Click
@@ -853,6 +876,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objVerCorreos.ShowDialog()
+        objVerCorreos.Dispose()
     End Sub
 
     ''' <summary>
@@ -1013,6 +1037,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objProveedores.ShowDialog()
+        objProveedores.Dispose()
     End Sub
 
     Private Sub FacturasToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FacturasToolStripMenuItem1.Click
@@ -1024,6 +1049,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPasivos.ShowDialog()
+        objPasivos.Dispose()
     End Sub
 
     Private Sub RegistroDeAnticiposToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistroDeAnticiposToolStripMenuItem.Click
@@ -1035,6 +1061,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objRegistroAnticipos.ShowDialog()
+        objRegistroAnticipos.Dispose()
     End Sub
 
     Private Sub AplicarPagosAnticiposAProveedoresToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AplicarPagosAnticiposAProveedoresToolStripMenuItem.Click
@@ -1046,6 +1073,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objPagosProveedores.ShowDialog()
+        objPagosProveedores.Dispose()
     End Sub
 
     Private Sub RegistrarOtrosEgresosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrarOtrosEgresosToolStripMenuItem.Click
@@ -1057,6 +1085,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         objOtrosEgresos.ShowDialog()
+        objOtrosEgresos.Dispose()
     End Sub
 
     Private Sub RegistrarOtrosIngresosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrarOtrosIngresosToolStripMenuItem.Click
@@ -1068,6 +1097,7 @@ Public Class frmMarcoDeTrabajo
         End If
 
         frmOtrosIngresosAplicacion.ShowDialog()
+        frmOtrosIngresosAplicacion.Dispose()
     End Sub
 
     Private Sub IngreosVsEgresosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IngreosVsEgresosToolStripMenuItem.Click

@@ -201,6 +201,8 @@ Public Class frmProveedores
             If MsgBox("¿Desea guardar los cambios pendientes?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensaje") = MsgBoxResult.Yes Then
                 If DatosValidosProveedor() Then
                     GuardarCambios()
+                Else
+                    e.Cancel = True
                 End If
             End If
         End If

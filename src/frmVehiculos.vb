@@ -270,8 +270,9 @@ Public Class frmVehiculos
 #End Region
 #Region "Métodos del Formulario"
     ''' <summary>
-    ''' The vehicle is saved only if the user answers yes; either way the ID and plates on screen
-    ''' are handed back to the caller through ValorDeRetorno and Placas.
+    ''' The vehicle is saved only if the user answers yes and its data is complete; incomplete data
+    ''' keeps the form open. Either way the ID and plates on screen are handed back to the caller
+    ''' through ValorDeRetorno and Placas.
     ''' </summary>
     Private Sub frmVehiculos_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         'Antes de cerrar el formulario se deberían hacer las siguientes validaciones
@@ -279,7 +280,11 @@ Public Class frmVehiculos
             Dim vbrtwResp As MsgBoxResult
             vbrtwResp = MsgBox("¿Desea guardar los cambios pendientes?", vbQuestion + vbYesNo, "Mensaje")
             If vbrtwResp = vbYes Then
-                GuardarCambios()
+                If DatosValidosDeVehiculo() Then
+                    GuardarCambios()
+                Else
+                    e.Cancel = True
+                End If
             End If
         End If
         'Devolver registro
@@ -381,6 +386,7 @@ Public Class frmVehiculos
             blnHayCambiosPedientesDeGrabar = False
         Else
             LimpiarPantalla()
+            blnHayCambiosPedientesDeGrabar = False
         End If
         txtVehiculoID.Focus()
 

@@ -149,27 +149,28 @@ Module modProveedores
             objSql.CerrarBD()
         End If
         With objProveedor
-            ' CStr and CDec throw on DBNull, so every column read here must hold a value.
+            ' Text columns use ToString, so a NULL reads as an empty string. CDec throws on DBNull,
+            ' so the numeric columns must hold a value.
             For Each objFila As DataRow In objDatos.Rows
                 .ProveedorID = CStr(objFila("ProveedorID"))
-                .Nombre = CStr(objFila("Nombre"))
-                .Email = CStr(objFila("Email"))
-                .RegContribuyente = CStr(objFila("RegContribuyente"))
-                .Status = CStr(objFila("Status"))
-                .Contacto = CStr(objFila("Contacto"))
-                .Direccion = CStr(objFila("Direccion1"))
-                .Direccion2 = CStr(objFila("Direccion2"))
-                .Ciudad = CStr(objFila("Ciudad"))
-                .Estado = CStr(objFila("Estado"))
-                .CodigoPostal = CStr(objFila("CodigoPostal"))
-                .Pais = CStr(objFila("Pais"))
-                .Telefono = CStr(objFila("Telefono1"))
-                .Telefono2 = CStr(objFila("Telefono2"))
+                .Nombre = objFila("Nombre").ToString
+                .Email = objFila("Email").ToString
+                .RegContribuyente = objFila("RegContribuyente").ToString
+                .Status = objFila("Status").ToString
+                .Contacto = objFila("Contacto").ToString
+                .Direccion = objFila("Direccion1").ToString
+                .Direccion2 = objFila("Direccion2").ToString
+                .Ciudad = objFila("Ciudad").ToString
+                .Estado = objFila("Estado").ToString
+                .CodigoPostal = objFila("CodigoPostal").ToString
+                .Pais = objFila("Pais").ToString
+                .Telefono = objFila("Telefono1").ToString
+                .Telefono2 = objFila("Telefono2").ToString
                 .PctjeDecuento = CDec(objFila("PctjeDescuento"))
                 .DiasCredito = CDec(objFila("DiasDeCredito"))
                 .LimiteCredito = CDec(objFila("LimiteDeCredito"))
                 .CreditoDisponible = CDec(objFila("CreditoDisponible"))
-                .Comentarios = CStr(objFila("Comentarios"))
+                .Comentarios = objFila("Comentarios").ToString
             Next
         End With
         Return objProveedor

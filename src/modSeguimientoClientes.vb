@@ -425,9 +425,8 @@ Module modSeguimientoClientes
     End Function
 
     ''' <summary>
-    ''' The customer ID must match a row, because Rows(0) throws when none does. Fields wrapped in
-    ''' Trim must not be NULL, since a DBNull cannot be converted to String. Fields rendered with
-    ''' ToString turn NULL into an empty string.
+    ''' The customer ID must match a row, because Rows(0) throws when none does. Every field that
+    ''' can be NULL is rendered with ToString, so a NULL turns into an empty string.
     ''' </summary>
     Friend Function SustituirCamposDeClientes(strTextoOriginal As String, strClienteID As String) As String
         Dim strNuevoTexto As String
@@ -454,19 +453,19 @@ Module modSeguimientoClientes
 
             StrLinea = texto.Lines(i)
             StrLinea = StrLinea.Replace("[ClienteID]", Trim(dt.Rows(0).Item("ClienteID")))
-            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre"))))
-            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email")))
-            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente")))
-            StrLinea = StrLinea.Replace("[Status]", Trim(dt.Rows(0).Item("Status")))
-            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto")))
-            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1")))
-            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2")))
-            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad")))
-            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado")))
-            StrLinea = StrLinea.Replace("[CodigoPostal]", Trim(dt.Rows(0).Item("CodigoPostal")))
-            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais")))
-            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1")))
-            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2")))
+            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre").ToString)))
+            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email").ToString))
+            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente").ToString))
+            StrLinea = StrLinea.Replace("[Status]", Trim(dt.Rows(0).Item("Status").ToString))
+            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto").ToString))
+            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1").ToString))
+            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2").ToString))
+            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad").ToString))
+            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado").ToString))
+            StrLinea = StrLinea.Replace("[CodigoPostal]", Trim(dt.Rows(0).Item("CodigoPostal").ToString))
+            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais").ToString))
+            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1").ToString))
+            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2").ToString))
             StrLinea = StrLinea.Replace("[PctjeDescuento]", dt.Rows(0).Item("PctjeDescuento").ToString)
             StrLinea = StrLinea.Replace("[DiasDeCredito]", dt.Rows(0).Item("DiasDeCredito").ToString)
             StrLinea = StrLinea.Replace("[LimiteDeCredito]", dt.Rows(0).Item("LimiteDeCredito").ToString)
@@ -503,17 +502,17 @@ Module modSeguimientoClientes
 
             StrLinea = texto.Lines(i)
             StrLinea = StrLinea.Replace("[ClienteID]", Trim(dt.Rows(0).Item("ClienteID")))
-            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre"))))
-            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email")))
-            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente")))
-            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto")))
-            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1")))
-            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2")))
-            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad")))
-            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado")))
-            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais")))
-            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1")))
-            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2")))
+            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre").ToString)))
+            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email").ToString))
+            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente").ToString))
+            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto").ToString))
+            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1").ToString))
+            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2").ToString))
+            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad").ToString))
+            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado").ToString))
+            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais").ToString))
+            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1").ToString))
+            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2").ToString))
             StrLinea = StrLinea.Replace("[PctjeDescuento]", dt.Rows(0).Item("PctjeDescuento").ToString)
             StrLinea = StrLinea.Replace("[DiasDeCredito]", dt.Rows(0).Item("DiasDeCredito").ToString)
             StrLinea = StrLinea.Replace("[LimiteDeCredito]", dt.Rows(0).Item("LimiteDeCredito").ToString)
@@ -528,7 +527,8 @@ Module modSeguimientoClientes
 
     ''' <summary>
     ''' Fills service-order tags and customer tags from one view row. The service-order ID must
-    ''' match a row, because Rows(0) throws otherwise. Trim fields must not be NULL.
+    ''' match a row, because Rows(0) throws otherwise. Order fields wrapped in Trim without
+    ''' ToString must not be NULL; a NULL customer field turns into an empty string.
     ''' </summary>
     Friend Function SustituirCamposDeOrdDeServYClientes(strTextoOriginal As String, strOrdenDerServID As String) As String
 
@@ -580,17 +580,17 @@ Module modSeguimientoClientes
             StrLinea = StrLinea.Replace("[TotalOrdDeServicio]", dt.Rows(0).Item("TotalOrdDeServicio").ToString)
             StrLinea = StrLinea.Replace("[Saldo]", dt.Rows(0).Item("Saldo").ToString)
 
-            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre"))))
-            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email")))
-            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente")))
-            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto")))
-            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1")))
-            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2")))
-            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad")))
-            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado")))
-            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais")))
-            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1")))
-            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2")))
+            StrLinea = StrLinea.Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre").ToString)))
+            StrLinea = StrLinea.Replace("[Email]", Trim(dt.Rows(0).Item("Email").ToString))
+            StrLinea = StrLinea.Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente").ToString))
+            StrLinea = StrLinea.Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto").ToString))
+            StrLinea = StrLinea.Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1").ToString))
+            StrLinea = StrLinea.Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2").ToString))
+            StrLinea = StrLinea.Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad").ToString))
+            StrLinea = StrLinea.Replace("[Estado]", Trim(dt.Rows(0).Item("Estado").ToString))
+            StrLinea = StrLinea.Replace("[Pais]", Trim(dt.Rows(0).Item("Pais").ToString))
+            StrLinea = StrLinea.Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1").ToString))
+            StrLinea = StrLinea.Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2").ToString))
             StrLinea = StrLinea.Replace("[PctjeDescuento]", dt.Rows(0).Item("PctjeDescuento").ToString)
             StrLinea = StrLinea.Replace("[DiasDeCredito]", dt.Rows(0).Item("DiasDeCredito").ToString)
             StrLinea = StrLinea.Replace("[LimiteDeCredito]", dt.Rows(0).Item("LimiteDeCredito").ToString)
@@ -644,8 +644,9 @@ Module modSeguimientoClientes
 
     ''' <summary>
     ''' Replaces tags across the whole text at once. Unlike the line-based versions, it keeps the
-    ''' original line breaks and adds no trailing newline. The order must match a row, and Trim
-    ''' fields must not be NULL.
+    ''' original line breaks and adds no trailing newline. The order must match a row, and order
+    ''' fields wrapped in Trim without ToString must not be NULL; a NULL customer field turns into
+    ''' an empty string.
     ''' </summary>
     Friend Function SustituirCamposDeOSySeguimiento(strTextoOriginal As String, strOrdenDerServID As String) As String
 
@@ -690,17 +691,17 @@ Module modSeguimientoClientes
     .Replace("[Impuestos]", dt.Rows(0).Item("Impuestos").ToString) _
     .Replace("[TotalOrdDeServicio]", dt.Rows(0).Item("TotalOrdDeServicio").ToString) _
     .Replace("[Saldo]", dt.Rows(0).Item("Saldo").ToString) _
-    .Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre")))) _
-    .Replace("[Email]", Trim(dt.Rows(0).Item("Email"))) _
-    .Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente"))) _
-    .Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto"))) _
-    .Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1"))) _
-    .Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2"))) _
-    .Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad"))) _
-    .Replace("[Estado]", Trim(dt.Rows(0).Item("Estado"))) _
-    .Replace("[Pais]", Trim(dt.Rows(0).Item("Pais"))) _
-    .Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1"))) _
-    .Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2"))) _
+    .Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre").ToString))) _
+    .Replace("[Email]", Trim(dt.Rows(0).Item("Email").ToString)) _
+    .Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente").ToString)) _
+    .Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto").ToString)) _
+    .Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1").ToString)) _
+    .Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2").ToString)) _
+    .Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad").ToString)) _
+    .Replace("[Estado]", Trim(dt.Rows(0).Item("Estado").ToString)) _
+    .Replace("[Pais]", Trim(dt.Rows(0).Item("Pais").ToString)) _
+    .Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1").ToString)) _
+    .Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2").ToString)) _
     .Replace("[PctjeDescuento]", dt.Rows(0).Item("PctjeDescuento").ToString) _
     .Replace("[DiasDeCredito]", dt.Rows(0).Item("DiasDeCredito").ToString) _
     .Replace("[LimiteDeCredito]", dt.Rows(0).Item("LimiteDeCredito").ToString) _
@@ -725,17 +726,17 @@ Module modSeguimientoClientes
         End If
 
         Return strTextoOriginal.Replace("[ClienteID]", Trim(dt.Rows(0).Item("ClienteID"))) _
-    .Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre")))) _
-    .Replace("[Email]", Trim(dt.Rows(0).Item("Email"))) _
-    .Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente"))) _
-    .Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto"))) _
-    .Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1"))) _
-    .Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2"))) _
-    .Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad"))) _
-    .Replace("[Estado]", Trim(dt.Rows(0).Item("Estado"))) _
-    .Replace("[Pais]", Trim(dt.Rows(0).Item("Pais"))) _
-    .Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1"))) _
-    .Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2"))) _
+    .Replace("[Nombre]", Trim(Trim(dt.Rows(0).Item("Nombre").ToString))) _
+    .Replace("[Email]", Trim(dt.Rows(0).Item("Email").ToString)) _
+    .Replace("[RegContribuyente]", Trim(dt.Rows(0).Item("RegContribuyente").ToString)) _
+    .Replace("[Contacto]", Trim(dt.Rows(0).Item("Contacto").ToString)) _
+    .Replace("[Direccion1]", Trim(dt.Rows(0).Item("Direccion1").ToString)) _
+    .Replace("[Direccion2]", Trim(dt.Rows(0).Item("Direccion2").ToString)) _
+    .Replace("[Ciudad]", Trim(dt.Rows(0).Item("Ciudad").ToString)) _
+    .Replace("[Estado]", Trim(dt.Rows(0).Item("Estado").ToString)) _
+    .Replace("[Pais]", Trim(dt.Rows(0).Item("Pais").ToString)) _
+    .Replace("[Telefono1]", Trim(dt.Rows(0).Item("Telefono1").ToString)) _
+    .Replace("[Telefono2]", Trim(dt.Rows(0).Item("Telefono2").ToString)) _
     .Replace("[PctjeDescuento]", dt.Rows(0).Item("PctjeDescuento").ToString) _
     .Replace("[DiasDeCredito]", dt.Rows(0).Item("DiasDeCredito").ToString) _
     .Replace("[LimiteDeCredito]", dt.Rows(0).Item("LimiteDeCredito").ToString) _
