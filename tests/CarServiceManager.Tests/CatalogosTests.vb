@@ -130,6 +130,11 @@ Public Class CatalogosTests
         Assert.Equal({SeBorra}, Responder(Sub() forma.cmdBorrar.PerformClick()))
         Assert.False(ExisteCLiente(strClienteID))
         forma.Close()
+
+        ' A client added without e-mail and other optional data (NULL columns) still loads.
+        AgregarCliente(New clsCliente With {.ClienteID = "PRBNULOS", .Nombre = "PRB CLIENTE", .Status = "A"})
+        Assert.Equal({"PRB CLIENTE", ""}, {ObtenerDatosDeCliente("PRBNULOS").Nombre, ObtenerDatosDeCliente("PRBNULOS").Email})
+        BorrarCliente("PRBNULOS")
     End Sub
 
     <Fact>
@@ -361,6 +366,7 @@ Public Class CatalogosTests
                                                                                 captura.cmdAceptar.PerformClick()
                                                                             End Sub)
         Assert.Equal({"La Categoria debe ser de 4 letras, revisar", "Los datos han sido guardados"}, vistos)
+        Assert.Equal("Categoría", forma.DataGridView1.Columns(0).HeaderText)
         Fila(forma.DataGridView1, "PRBC")
         Responder(Sub() forma.cmdEditar.PerformClick(), alAbrir:=Sub(f)
                                                                     Dim captura As frmCapturaCategoriaArt = f
@@ -429,6 +435,13 @@ Public Class CatalogosTests
         Ejecutar("PRBA", "Delete From ExistenciasDeInventarios Where AlmacenID = @k")
         Responder(Sub() forma.cmdBorrar.PerformClick())
         Assert.False(ExisteArticulo("PRBA000001"))
+
+        ' Closed with only a description typed and Yes to saving, the form stays open and saves
+        ' nothing.
+        Dim strClaveIncompleta = SigNumDeArticulo("")
+        forma.txtDescripcion.Text = "Balata suelta"
+        Assert.Equal({"¿Desea guardar los cambios pendientes?", "Datos incompletos, revisar"}, Responder(Sub() forma.Close()))
+        Assert.False(ExisteArticulo(strClaveIncompleta))
         Responder(Sub() forma.Close(), DialogResult.No)
         Ejecutar("PRBA", limpiar)
     End Sub
@@ -469,6 +482,12 @@ Public Class CatalogosTests
         Fila(forma.dgvLocalizaciones, "L1")
         forma.cmdBorrarRecurso.PerformClick()
         Assert.False(ExisteLocalizacion("PRBW", "L1"))
+
+        ' Closed with only a name typed and Yes to saving, no warehouse without code is saved.
+        Responder(Sub() forma.cmdNuevo.PerformClick(), DialogResult.No)
+        forma.txtNombre.Text = "Bodega sin clave"
+        Assert.Equal({"¿Desea guardar los cambios pendientes?", "Datos incompletos, revisar"}, Responder(Sub() forma.Close()))
+        Assert.False(ExisteAlmacen(""))
         Responder(Sub() forma.Close(), DialogResult.No)
         Ejecutar("PRBW", limpiar)
     End Sub

@@ -326,20 +326,27 @@ Public Class InicioTests
         strUsuarioDeSesion = "ADMIN"
         Dim forma As New frmExportarImportarBD
         forma.Show()
-        Responder(AddressOf forma.btnRuta.PerformClick,
+        Dim elegir = Sub(strArchivo As String) Responder(AddressOf forma.btnRuta.PerformClick,
                   Function(dialogo)
                       Dim controles = dialogo.Controls.Cast(Of Control).ToList
                       For i = 0 To 1000
                           If i >= controles.Count Then Exit For
                           controles.AddRange(controles(i).Controls.Cast(Of Control))
                       Next
-                      controles.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strRespaldo
+                      controles.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strArchivo
                       DirectCast(dialogo.AcceptButton, Button).PerformClick()
                       Return True
                   End Function)
+        elegir(strRespaldo)
         Assert.Equal(strRespaldo, forma.txtRutaArchivo.Text)
         Assert.Contains("Proceso Finalizado", Responder(AddressOf forma.cmdRecuperarRespaldoSelecc.PerformClick))
         Assert.Equal("Cliente Respaldado", fnObtenerNombreCliente(strCliente))
+
+        ' A file that is not SQL is reported as an error, not as finished.
+        Dim strNoEsSql = Path.Combine(strCarpeta, "NoEsSQL.sql")
+        File.WriteAllText(strNoEsSql, "ESTO NO ES SQL;")
+        elegir(strNoEsSql)
+        Assert.StartsWith("Error", Responder(AddressOf forma.cmdRecuperarRespaldoSelecc.PerformClick).Single)
         forma.Dispose()
         BorrarCliente(strCliente)
         Directory.Delete(strCarpeta, True)
