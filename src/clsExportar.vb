@@ -55,22 +55,18 @@ Public Class clsExportar
         ' password or path stay inside one argument. The file name carries only the day, so a
         ' second backup on the same day writes over the first.
         strParam = ArgumentoLinea("-h" & objSql.getServidor) & " " & ArgumentoLinea("-P" & objSql.Puerto) & " " & ArgumentoLinea("-u" & objSql.getUsuario) & " " & ArgumentoLinea("-p" & objSql.getPassword) & "  --opt --routines  --databases " & ArgumentoLinea(objSql.getBaseDeDatos) & " -r " & ArgumentoLinea(strRutaRespaldo & "\" & "RespaldoCSM_" & Now.ToString("ddMMyyy") & ".sql")
-        Try
-            Dim proceso As New Process
-            proceso.StartInfo.UseShellExecute = False
-            proceso.StartInfo.WorkingDirectory = strMySQL & "bin\"
-            proceso.StartInfo.FileName = IO.Path.Combine(proceso.StartInfo.WorkingDirectory, "mysqldump.exe")
-            proceso.StartInfo.Arguments = strParam
-            proceso.StartInfo.CreateNoWindow = True
-            proceso.Start()
-            ' Blocks the calling thread until mysqldump exits. A non-zero exit code is raised as an error.
-            proceso.WaitForExit()
-            Dim codigo As Integer = proceso.ExitCode
-            proceso.Close()
-            If codigo <> 0 Then Throw New Exception("mysqldump terminó con el código " & codigo)
-        Catch ex As Exception
-            Throw
-        End Try
+        Dim proceso As New Process
+        proceso.StartInfo.UseShellExecute = False
+        proceso.StartInfo.WorkingDirectory = strMySQL & "bin\"
+        proceso.StartInfo.FileName = IO.Path.Combine(proceso.StartInfo.WorkingDirectory, "mysqldump.exe")
+        proceso.StartInfo.Arguments = strParam
+        proceso.StartInfo.CreateNoWindow = True
+        proceso.Start()
+        ' Blocks the calling thread until mysqldump exits. A non-zero exit code is raised as an error.
+        proceso.WaitForExit()
+        Dim codigo As Integer = proceso.ExitCode
+        proceso.Close()
+        If codigo <> 0 Then Throw New Exception("mysqldump terminó con el código " & codigo)
     End Sub
 
     ''' <summary>
@@ -115,41 +111,37 @@ Public Class clsExportar
         strRuta = ObtenerRutaMySQL()
 
         strParam = ArgumentoLinea("-h" & objSql.getServidor) & " " & ArgumentoLinea("-P" & objSql.Puerto) & " " & ArgumentoLinea("-u" & objSql.getUsuario) & " " & ArgumentoLinea("-p" & objSql.getPassword)
+        Dim proceso As New Process
+        proceso.StartInfo.UseShellExecute = False
+        proceso.StartInfo.WorkingDirectory = strRuta & "bin\"
+        proceso.StartInfo.FileName = IO.Path.Combine(proceso.StartInfo.WorkingDirectory, "mysql.exe")
+        proceso.StartInfo.Arguments = strParam
+        proceso.StartInfo.CreateNoWindow = True
+        proceso.StartInfo.RedirectStandardInput = True
+        proceso.Start()
+        Dim entrada As IO.StreamWriter = proceso.StandardInput
         Try
-            Dim proceso As New Process
-            proceso.StartInfo.UseShellExecute = False
-            proceso.StartInfo.WorkingDirectory = strRuta & "bin\"
-            proceso.StartInfo.FileName = IO.Path.Combine(proceso.StartInfo.WorkingDirectory, "mysql.exe")
-            proceso.StartInfo.Arguments = strParam
-            proceso.StartInfo.CreateNoWindow = True
-            proceso.StartInfo.RedirectStandardInput = True
-            proceso.Start()
-            Dim entrada As IO.StreamWriter = proceso.StandardInput
+            Using archivo As IO.FileStream = IO.File.OpenRead(strRutaArchivo)
+                ' Copies raw bytes to the base stream, so the file's encoding reaches mysql
+                ' untouched instead of being re-encoded by the StreamWriter.
+                archivo.CopyTo(entrada.BaseStream)
+            End Using
+            entrada.Flush()
+        Catch
             Try
-                Using archivo As IO.FileStream = IO.File.OpenRead(strRutaArchivo)
-                    ' Copies raw bytes to the base stream, so the file's encoding reaches mysql
-                    ' untouched instead of being re-encoded by the StreamWriter.
-                    archivo.CopyTo(entrada.BaseStream)
-                End Using
-                entrada.Flush()
-            Catch
-                Try
-                    entrada.Close()
-                Finally
-                    proceso.Close()
-                End Try
-                Throw
+                entrada.Close()
+            Finally
+                proceso.Close()
             End Try
-            ' Closing standard input lets mysql see the end of the script and exit. Without
-            ' it, WaitForExit would not return.
-            entrada.Close()
-            proceso.WaitForExit()
-            Dim codigo As Integer = proceso.ExitCode
-            proceso.Close()
-            If codigo <> 0 Then Throw New Exception("mysql terminó con el código " & codigo)
-        Catch ex As Exception
             Throw
         End Try
+        ' Closing standard input lets mysql see the end of the script and exit. Without
+        ' it, WaitForExit would not return.
+        entrada.Close()
+        proceso.WaitForExit()
+        Dim codigo As Integer = proceso.ExitCode
+        proceso.Close()
+        If codigo <> 0 Then Throw New Exception("mysql terminó con el código " & codigo)
     End Sub
 
 
