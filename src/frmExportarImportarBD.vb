@@ -27,7 +27,7 @@ Public Class frmExportarImportarBD
     Public Function blnTienePermiso() As Boolean
         Return blnpermiso
     End Function
-    Private Sub RealizarRespaldo()
+    Private Sub RealizarRecuperacion()
 
         ' An unset path is Nothing, which VB compares equal to "", so this also catches no file
         ' chosen.
@@ -62,7 +62,7 @@ Public Class frmExportarImportarBD
 
     End Sub
     Private Sub cmdRecuperarRespaldoSelecc_Click(sender As Object, e As EventArgs) Handles cmdRecuperarRespaldoSelecc.Click
-        RealizarRespaldo()
+        RealizarRecuperacion()
     End Sub
 
     Private Sub btnRuta_Click(sender As Object, e As EventArgs) Handles btnRuta.Click
