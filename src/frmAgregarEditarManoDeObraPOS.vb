@@ -141,12 +141,7 @@ Public Class frmAgregarEditarManoDeObraPOS
     End Sub
 
     Private Sub numCostoUnitario_ValueChanged(sender As Object, e As EventArgs) Handles numCostoUnitario.ValueChanged
-        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
-            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
-            numCantidad.Value = 0
-            Exit Sub
-        End If
-        numImporte.Value = numCostoUnitario.Value * numCantidad.Value
+        numCantidad_ValueChanged(sender, e)
     End Sub
 
     Private Sub numCantidad_GotFocus(sender As Object, e As EventArgs) Handles numCantidad.GotFocus

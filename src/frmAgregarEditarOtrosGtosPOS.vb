@@ -107,12 +107,7 @@ Public Class frmAgregarEditarOtrosGtosPOS
     End Sub
 
     Private Sub numCostoUnitario_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numCostoUnitario.ValueChanged
-        If numCostoUnitario.Value * numCantidad.Value > numImporte.Maximum Then
-            MsgBox("El importe excede el máximo permitido", MsgBoxStyle.Exclamation, "Aviso")
-            numCantidad.Value = 0
-            Exit Sub
-        End If
-        numImporte.Value = numCostoUnitario.Value * numCantidad.Value
+        numCantidad_ValueChanged(sender, e)
     End Sub
 
 

@@ -196,21 +196,13 @@ Public Class frmArticulos
     End Sub
     Private Sub MostrarImagenDefault()
         Dim frmMostrarImagen As New frmVisorDeImagenes
-        Dim ubicArchivo As FileStream
         Dim strRutaAplicacion As String = My.Application.Info.DirectoryPath
         Try
             ' Loaded from the application folder. If the file is missing or unreadable the picture
             ' is left as it was.
-            ubicArchivo = New FileStream(strRutaAplicacion & "\Imagenes\Picture.png", FileMode.Open, FileAccess.Read)
-            Try
-                Using imgArchivo As Image = Image.FromStream(ubicArchivo)
-                    Dim imgAnterior As Image = picImagen.Image
-                    picImagen.Image = New Bitmap(imgArchivo)
-                    If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
-                End Using
-            Finally
-                ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
-            End Try
+            Dim imgAnterior As Image = picImagen.Image
+            picImagen.Image = CopiaDeImagen(strRutaAplicacion & "\Imagenes\Picture.png")
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         Catch objError As Exception
             'Si no hubiese imagen que mostrar, simplemente no hace nada
         End Try
@@ -233,17 +225,9 @@ Public Class frmArticulos
             ' With no image rows the picture is cleared instead of opening a file. The file name
             ' is relative to the Articulos folder.
             If dgvImagenes.RowCount > 0 Then
-                Dim ubicArchivo As FileStream
-                ubicArchivo = New FileStream("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(strarchivoImagenDeOS), FileMode.Open, FileAccess.Read)
-                Try
-                    Using imgArchivo As Image = Image.FromStream(ubicArchivo)
-                        Dim imgAnterior As Image = picImagen.Image
-                        picImagen.Image = New Bitmap(imgArchivo)
-                        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
-                    End Using
-                Finally
-                    ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
-                End Try
+                Dim imgAnterior As Image = picImagen.Image
+                picImagen.Image = CopiaDeImagen("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(strarchivoImagenDeOS))
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             Else
                 picImagen.Image = Nothing
                 picImagen.Refresh()
@@ -845,19 +829,11 @@ Public Class frmArticulos
 
     Private Sub cmdVerImagenTamanoReal_Click(sender As System.Object, e As System.EventArgs) Handles cmdVerImagenTamanoReal.Click
         Dim frmMostrarImagen As New frmVisorDeImagenes
-        Dim ubicArchivo As FileStream
         Try
             If dgvImagenes.RowCount > 0 Then
                 ' Opens the viewer only when the grid has rows and shows the current row's file.
                 ' Errors such as a missing file are shown as a message.
-                ubicArchivo = New FileStream("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value), FileMode.Open, FileAccess.Read)
-                Try
-                    Using imgArchivo As Image = Image.FromStream(ubicArchivo)
-                        frmMostrarImagen.picImagen.Image = New Bitmap(imgArchivo)
-                    End Using
-                Finally
-                    ubicArchivo.Close() ' Despuet de mostrar la imagen se cierra el archivo fisico
-                End Try
+                frmMostrarImagen.picImagen.Image = CopiaDeImagen("C:\Users\Public\ImagenesCSM\Articulos\" & Trim(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value))
                 frmMostrarImagen.ShowDialog()
             End If
         Catch objError As Exception

@@ -153,18 +153,9 @@ Partial Public Class frmOrdenDeServicio
                 strCarpetaApp = My.Application.Info.DirectoryPath
 
 
-                Dim imagen As FileStream
-                imagen = New FileStream("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(strarchivoImagenDeOS), FileMode.Open, FileAccess.Read)
-
-                Try
-                    Using imgArchivo As Image = Image.FromStream(imagen)
-                        Dim imgAnterior As Image = Me.picImagen.Image
-                        Me.picImagen.Image = New Bitmap(imgArchivo)
-                        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
-                    End Using
-                Finally
-                    imagen.Close()
-                End Try
+                Dim imgAnterior As Image = Me.picImagen.Image
+                Me.picImagen.Image = CopiaDeImagen("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(strarchivoImagenDeOS))
+                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             End If
         Catch exc As Exception

@@ -582,7 +582,6 @@ Partial Public Class frmOrdenDeServicio
     End Sub
 
     Private Sub cmdVerImagenTamanoReal_Click(sender As System.Object, e As System.EventArgs) Handles cmdVerImagenTamanoReal.Click
-        Dim fs As FileStream = Nothing
         Dim frmVisor As frmVisorDeImagenes
 
         frmVisor = New frmVisorDeImagenes
@@ -591,17 +590,12 @@ Partial Public Class frmOrdenDeServicio
             If dgvImagenes.RowCount > 0 Then
                 ' This must be the same folder the images are copied into when added, joined with
                 ' the file name stored for the image.
-                fs = New FileStream("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(CStr(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value)), FileMode.Open, FileAccess.Read)
-                Using imgArchivo As Image = Image.FromStream(fs)
-                    frmVisor.picImagen.Image = New Bitmap(imgArchivo)
-                End Using
-                fs.Close()
+                frmVisor.picImagen.Image = CopiaDeImagen("C:\Users\Public\ImagenesCSM\Ordenes\" & Trim(CStr(dgvImagenes.CurrentRow.Cells("NombreDeArchivo").Value)))
                 frmVisor.ShowDialog()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            If fs IsNot Nothing Then fs.Close()
             frmVisor.Dispose()
         End Try
     End Sub

@@ -325,12 +325,7 @@ Public Class frmRegOtrosIngresos
 
     Private Sub cmdRegistrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRegistrar.Click
         If DatosValidosDeOtrosIngresos() = True Then
-            If blnHayCambiosPedientesDeGrabar Then
-                GuardarCambios()
-                If blnHayCambiosPedientesDeGrabar Then
-                    Exit Sub
-                End If
-            End If
+            If blnHayCambiosPedientesDeGrabar Then GuardarCambios()
             RegistrarOtrosIngresos(txtLoteOtrosIng.Text)
             ' Reloading from the database shows the status as stored and locks the fields once it
             ' is no longer "En Captura".

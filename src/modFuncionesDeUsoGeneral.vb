@@ -7,6 +7,17 @@ Module modFuncionesDeUsoGeneral
     Dim lstParametros As New List(Of MySqlParameter)
 
     ''' <summary>
+    ''' Reads an image file into a copy, so the file is closed on return and the image stays valid.
+    ''' </summary>
+    Public Function CopiaDeImagen(strRuta As String) As Image
+        Using archivo As New FileStream(strRuta, FileMode.Open, FileAccess.Read)
+            Using imagen As Image = Image.FromStream(archivo)
+                Return New Bitmap(imagen)
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
     ''' KeyCode ignores Shift, so Shift+1 on the top row still counts as a digit. Both the top-row
     ''' digits and the numeric keypad digits are accepted.
     ''' </summary>
