@@ -57,4 +57,12 @@ Public Module BaseDeDatosDePrueba
         Next
         pv.cmdSeleccionar.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' What leaving a field (Validated) or choosing an item in a list (SelectionChangeCommitted)
+    ''' raises.
+    ''' </summary>
+    Public Sub Evento(c As Control, strMetodo As String)
+        c.GetType.GetMethod(strMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
 End Module

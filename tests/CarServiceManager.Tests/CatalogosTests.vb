@@ -70,14 +70,6 @@ Public Class CatalogosTests
     End Sub
 
     ''' <summary>
-    ''' What leaving a field (Validated) or choosing an item in a list (SelectionChangeCommitted)
-    ''' raises.
-    ''' </summary>
-    Private Shared Sub Evento(c As Control, strMetodo As String)
-        c.GetType.GetMethod(strMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
     ''' Runs each statement with @k standing for strClave.
     ''' </summary>
     Private Shared Sub Ejecutar(strClave As String, ParamArray sentencias() As String)

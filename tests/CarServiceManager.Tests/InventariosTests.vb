@@ -36,13 +36,6 @@ Public Class InventariosTests
         objSql.CerrarBD()
     End Sub
 
-    ''' <summary>
-    ''' What leaving the box raises.
-    ''' </summary>
-    Private Shared Sub Validar(c As Control)
-        c.GetType.GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Sub LineaDeEntrada(f As Form, strArticulo As String, dblCantidad As Decimal, dblCosto As Decimal)
         Dim d As frmAgregarEditarEntradaDeInv = f
         d.txtReferencia.Text = "FAC1"
@@ -169,9 +162,9 @@ Public Class InventariosTests
 
         ' Once the box is cleared, an unknown number leaves it empty, not on the lot shown before.
         forma.txtNoDeLote.Text = ""
-        Validar(forma.txtNoDeLote)
+        Evento(forma.txtNoDeLote, "OnValidated")
         forma.txtNoDeLote.Text = "NOEXISTE"
-        Assert.Equal({"Lote de Entrada no existe"}, Responder(Sub() Validar(forma.txtNoDeLote)))
+        Assert.Equal({"Lote de Entrada no existe"}, Responder(Sub() Evento(forma.txtNoDeLote, "OnValidated")))
         Assert.Equal("", forma.txtNoDeLote.Text)
         forma.Dispose()
     End Sub
