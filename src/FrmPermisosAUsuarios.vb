@@ -79,15 +79,15 @@ Public Class frmPermisosAUsuarios
   End Sub
 
   Private Sub GuardarCambios()
-    ' Graba el cambio en permisos
-    GrabarPermisosDeUsuario()
+    ' Graba el cambio en permisos; sin conexión no se graba nada y los cambios siguen pendientes
+    If Not GrabarPermisosDeUsuario() Then Exit Sub
 
     MsgBox("Los datos han sido guardados", vbInformation, "Mensaje")
     blnHayCambiosPedientesDeGrabar = False
 
   End Sub
 
-  Private Sub GrabarPermisosDeUsuario()
+  Private Function GrabarPermisosDeUsuario() As Boolean
 
     ' Declaracioón de variables
     Dim strSQL As String = ""
@@ -128,9 +128,11 @@ Public Class frmPermisosAUsuarios
       Next i
 
       objSql.CerrarBD()
+      Return True
     End If
+    Return False
 
-  End Sub
+  End Function
 
   Private Sub SeleccionarTodos()
     Dim i As Integer

@@ -117,9 +117,9 @@ Public Class frmAgregarEditarPagoAFactura
     ' dialog closes, and reading it again would put the amount to apply back to 0.
     If Trim(txtNoDeFactura.Text) = strUltimaFacturaEncontrada Then Exit Sub
 
-    If ExisteFacturaHdr(Trim(txtNoDeFactura.Text)) Then
-      Dim objFactura As clsFactura
-      objFactura = ObtenerDatosDeFacturaHdr(Trim(txtNoDeFactura.Text))
+    ' As in the picker, only a registered invoice of this customer is taken.
+    Dim objFactura As clsFactura = ObtenerDatosDeFacturaHdr(Trim(txtNoDeFactura.Text))
+    If ExisteFacturaHdr(Trim(txtNoDeFactura.Text)) AndAlso objFactura.ClienteID = Trim(Cliente) AndAlso objFactura.Status = "Registrada" Then
       txtReferencia.Text = objFactura.Referencia
       dtpFechaDeFactura.Value = objFactura.Fecha
       numImpDeFactura.Value = objFactura.Total

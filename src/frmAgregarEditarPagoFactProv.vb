@@ -140,10 +140,9 @@ Public Class frmAgregarEditarPagoFactProv
         ' the dialog closes, and reading it again would put the amount to apply back to 0.
         If Trim(txtNoDeFactura.Text) = strUltimaFacturaEncontrada Then Exit Sub
 
-        If ExistePasivoHdr(Trim(txtNoDeFactura.Text)) Then
-
-            Dim clsPV As clsPasivo
-            clsPV = ObtenerDatosDePasivoHdr(Trim(txtNoDeFactura.Text))
+        ' As in the picker, only a registered invoice of this supplier is taken.
+        Dim clsPV As clsPasivo = ObtenerDatosDePasivoHdr(Trim(txtNoDeFactura.Text))
+        If ExistePasivoHdr(Trim(txtNoDeFactura.Text)) AndAlso clsPV.ProveedorID = Trim(Proveedor) AndAlso clsPV.Status = "Registrada" Then
 
             txtReferencia.Text = clsPV.Referencia
             dtpFechaDeFactura.Value = clsPV.FechaPasivo

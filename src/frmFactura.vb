@@ -378,6 +378,7 @@ fila("Importe"))
     End Function
     Private Sub MostrarPagosRealizadosAFactura()
         Dim registrosDePagos As DataTable = modCxC.ObtenerPagosRealizadosAFactura(Trim(Me.txtNoDeFactura.Text))
+        Me.dgvPagos.Rows.Clear()
         If registrosDePagos.Rows.Count > 0 Then
 
             For Each fila As DataRow In registrosDePagos.Rows
@@ -667,6 +668,11 @@ fila("Importe"))
         ' True here means stock is short for some line.
         If booExiste = True Then
             Exit Sub
+        End If
+        ' Lines and fields not yet saved are saved first, so the invoice on screen is the one registered.
+        If blnHayCambiosPedientesDeGrabar = True Then
+            If DatosValidosDeFactura() = False Then Exit Sub
+            GuardarCambios()
         End If
         ' Reloading afterwards brings in the new status. When the status is no longer En Captura,
         ' the screen is locked.

@@ -632,10 +632,10 @@ Public Class frmPasivos
     Private Sub cmdEliminarPartida_Click(sender As Object, e As EventArgs) Handles cmdEliminarPartida.Click
         If MessageBox.Show("Se eliminará de forma permanente esta partida, ¿deséa continuar?", "Mensaje - Syvenia", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             If dgvDetalleDeTrans.RowCount > 0 Then
-                ' The line is deleted in the database at once, by NoFactura and ArticuloID, before
-                ' it leaves the grid. The removal therefore persists even if the user never saves.
-                ' Lines added since the last load carry an empty NoFactura.
-                modCxP.EliminarPartidaPasivo(dgvDetalleDeTrans.Item("NoFactura", dgvDetalleDeTrans.CurrentRow.Index).Value, dgvDetalleDeTrans.Item("ArticuloID", dgvDetalleDeTrans.CurrentRow.Index).Value)
+                ' The line is deleted in the database at once, by NoFactura, ArticuloID and its
+                ' IDTransaccion, before it leaves the grid. The removal therefore persists even if
+                ' the user never saves. Lines added since the last load carry an empty NoFactura.
+                modCxP.EliminarPartidaPasivo(dgvDetalleDeTrans.Item("NoFactura", dgvDetalleDeTrans.CurrentRow.Index).Value, dgvDetalleDeTrans.Item("ArticuloID", dgvDetalleDeTrans.CurrentRow.Index).Value, dgvDetalleDeTrans.Item("IDTransaccion", dgvDetalleDeTrans.CurrentRow.Index).Value)
                 dgvDetalleDeTrans.Rows.Remove(dgvDetalleDeTrans.CurrentRow)
                 If dgvDetalleDeTrans.RowCount = 0 Then
                     cmdEliminarPartida.Enabled = False

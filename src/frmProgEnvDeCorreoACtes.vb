@@ -34,7 +34,7 @@ Public Class frmProgEnvDeCorreoACtes
     End Function
     Private Function DatosValidosDeProgEnvCorreoACtesHdr() As Boolean
 
-        If cboSecDeSeguimiento.SelectedIndex = 2 Then
+        If cboSecDeSeguimiento.Text = " Ninguna" Then
             MsgBox("Datos incompletos, revisar", MsgBoxStyle.Exclamation, "Aviso")
             Return False
         Else

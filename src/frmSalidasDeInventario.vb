@@ -100,6 +100,9 @@ Public Class frmSalidasDeInventario
 
         If objSql.ConectarBD Then
 
+            ' The delete and the inserts go in one transaction: if a line fails, the stored lines stay.
+            Dim intGrabadas As Integer = 0
+            objSql.AgregarModifElimDatos("Start Transaction")
             'Eliminar todos los datos relacionados con la venta
             objSql.AgregarModifElimDatos("Delete From TransInventarioDet where LoteID = '" & MySqlHelper.EscapeString(Trim(txtNoDeLote.Text)) & "'")
 
@@ -132,12 +135,13 @@ Public Class frmSalidasDeInventario
 
                     End With
 
-                    objSql.AgregarModifElimDatos(strSQL)
+                    If objSql.AgregarModifElimDatos(strSQL) Then intGrabadas += 1
 
                 End If
 
             Next
 
+            objSql.AgregarModifElimDatos(If(intGrabadas = dgvDetalleDeTrans.RowCount, "Commit", "Rollback"))
             objSql.CerrarBD()
 
         End If

@@ -64,7 +64,10 @@ Public Class frmTransferDeInventario
   Private Sub GrabarDatosDeGrid()
     Dim strQuery As String
     If objSql.ConectarBD Then
+      ' The delete and the inserts go in one transaction: if a line fails, the stored lines stay.
+      Dim intGrabadas As Integer = 0
       Try
+      objSql.AgregarModifElimDatos("Start Transaction")
       ' Every detail row of the lot is removed, whatever its TipoDeTransaccion, and then the grid
       ' is written back. The grid must therefore hold the complete detail of the lot.
       objSql.AgregarModifElimDatos("Delete From TransInventarioDet where LoteID = '" & MySqlHelper.EscapeString(Trim(Me.txtNoDeLote.Text)) & "'")
@@ -94,12 +97,13 @@ Public Class frmTransferDeInventario
                        MySqlHelper.EscapeString(Trim(.Cells("TipoDeTransaccion").Value)) & "','" &
                        Trim("CSM") & "')"
           End With
-          objSql.AgregarModifElimDatos(strQuery)
+          If objSql.AgregarModifElimDatos(strQuery) Then intGrabadas += 1
         End If
 
       Next
 
       Finally
+        objSql.AgregarModifElimDatos(If(intGrabadas = dgvDetalleDeTrans.RowCount, "Commit", "Rollback"))
         objSql.CerrarBD()
       End Try
     End If

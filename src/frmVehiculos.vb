@@ -294,6 +294,7 @@ Public Class frmVehiculos
     End Sub
 
     Private Sub frmVehiculos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        CargarComboDeMarcas()
         If RegistroAConsultar <> "" Then
             ' A preset RegistroAConsultar is looked up exactly as if the user had typed it and
             ' left the field.
@@ -302,7 +303,6 @@ Public Class frmVehiculos
         End If
         strUltVehiculoEncontrado = ""
         txtVehiculoID.Focus()
-        CargarComboDeMarcas()
         ' Loading the combos raises SelectedIndexChanged, which sets the pending-changes flag, so
         ' it is cleared after the form has been filled.
         blnHayCambiosPedientesDeGrabar = False

@@ -217,15 +217,16 @@ Module modCxP
         End If
     End Sub
     ''' <summary>
-    ''' The match is on the pasivo number and the article, not on the line ID. If the same article
-    ''' appears on several lines, all of them are deleted.
+    ''' The match is on the pasivo number, the article and the line ID, so only that line is
+    ''' deleted when the same article appears on several lines.
     ''' </summary>
-    Public Sub EliminarPartidaPasivo(strPasivoID As String, strArticuloID As String)
-        Dim strSql As String = "Delete from pasivosdet where NoPasivo = @NoPasivo and ArticuloID = @ArticuloID"
+    Public Sub EliminarPartidaPasivo(strPasivoID As String, strArticuloID As String, intLineID As Integer)
+        Dim strSql As String = "Delete from pasivosdet where NoPasivo = @NoPasivo and ArticuloID = @ArticuloID and IDTransaccion = @IDTransaccion"
 
         listaParametros.Clear()
         listaParametros.Add(New MySqlParameter("@NoPasivo", strPasivoID))
         listaParametros.Add(New MySqlParameter("@ArticuloID", strArticuloID))
+        listaParametros.Add(New MySqlParameter("@IDTransaccion", intLineID))
 
         If objSql.ConectarBD Then
             objSql.AgregarModifElimDatos(strSql, listaParametros)

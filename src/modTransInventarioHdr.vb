@@ -171,7 +171,10 @@ Module modTransInventarioHdr
 
         If objSql.ConectarBD Then
 
+            ' The delete and the inserts go in one transaction: if a line fails, the stored lines stay.
+            Dim intGrabadas As Integer = 0
             Try
+                objSql.AgregarModifElimDatos("Start Transaction")
                 objSql.AgregarModifElimDatos(strSqlDelete, ParametroDelete)
 
                 For Each partida As DataRow In detalleTransaaccion.Rows
@@ -197,10 +200,11 @@ Module modTransInventarioHdr
                     listaParametros(8).MySqlDbType = MySqlDbType.Date
                     listaParametros(13).MySqlDbType = MySqlDbType.Date
 
-                    objSql.AgregarModifElimDatos(strSqlInsert, listaParametros)
+                    If objSql.AgregarModifElimDatos(strSqlInsert, listaParametros) Then intGrabadas += 1
 
                 Next
             Finally
+                objSql.AgregarModifElimDatos(If(intGrabadas = detalleTransaaccion.Rows.Count, "Commit", "Rollback"))
                 objSql.CerrarBD()
             End Try
         End If

@@ -263,6 +263,11 @@ Public Class AdministracionTests
         ' Unticked and saved again, the right is gone.
         strUsuarioDeSesion = "ADMIN"
         permisos.dgvPermisos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Codigo").Value = "501").Cells(0).Value = False
+        ' With no connection to the database nothing is saved, and nothing says it was.
+        Call New ClsConfiguracionBDXML().crearArchivoConfguracionXML(Servidor, "1", Base, Usuario, Clave)
+        Assert.Empty(Responder(Sub() permisos.cmdGuardar.PerformClick()))
+        Conexion()
+        Assert.True(UsuarioTieneAccesoA("PRUEBAPER", "501"))
         Responder(Sub() permisos.cmdGuardar.PerformClick())
         Assert.Equal({"No se tiene derecho de acceso"}, Responder(Sub() Assert.False(UsuarioTieneAccesoA("PRUEBAPER", "501"))))
         Assert.True(UsuarioTieneAccesoA("PRUEBAPER", "403"))

@@ -189,6 +189,11 @@ Public Class CatalogosTests
         Elegir(forma.cmdPVVehiculos, strVehiculoID)
         Assert.Equal({"PRB7001", "PRB MARCA", "2020"}, {forma.txtPlacas.Text, forma.cboMarca.Text, forma.cboAno.Text})
         Assert.Equal({"PRBVEH", "Cliente del vehículo"}, {forma.dgvOrdenesDeServicio.Rows(0).Cells(0).Value, forma.dgvOrdenesDeServicio.Rows(0).Cells(3).Value})
+        ' Opened for a given vehicle, as from an order, the form shows that vehicle.
+        Dim consulta As New frmVehiculos With {.RegistroAConsultar = strVehiculoID}
+        consulta.Show()
+        Assert.Equal({"PRB7001", "PRB MARCA", "PRB MODELO", "2020"}, {consulta.txtPlacas.Text, consulta.cboMarca.Text, consulta.cboModelo.Text, consulta.cboAno.Text})
+        consulta.Dispose()
         Assert.Equal({NoSeBorra}, Responder(Sub() forma.cmdBorrar.PerformClick()))
         Ejecutar("", "Delete From OrdenesDeServicioHdr Where OrdenDeServicioID = 'PRBVEH'")
         Assert.Equal({SeBorra}, Responder(Sub() forma.cmdBorrar.PerformClick()))

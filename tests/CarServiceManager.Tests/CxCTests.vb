@@ -155,13 +155,32 @@ Public Class CxCTests
         ' Registered once only.
         AplicarFacturaACliente(strFactura)
         Assert.Equal(6D, ConsultarExistencia("CXCFA", "L", "CXCF1"))
+
+        ' A line added after Guardar is saved before the invoice is registered.
+        forma.cmdNuevo.PerformClick()
+        forma.cmdPVClientes.Focus()
+        Responder(Sub() forma.cmdPVClientes.PerformClick(), Sub(f) Elegir(f, "CXCF"))
+        forma.txtReferencia.Text = "REF2"
+        For Each blnGuardar In {True, False}
+            Responder(Sub() forma.cmdAgregarPartida.PerformClick(), Sub(f)
+                                                                        Dim d As frmAgregarEditarPartidaFactura = f
+                                                                        d.txtDescripcion.Text = "Afinación"
+                                                                        d.numCantidad.Value = 1
+                                                                        d.numPrecioU.Value = 500
+                                                                        d.cmdAceptar.PerformClick()
+                                                                    End Sub)
+            If blnGuardar Then Responder(Sub() forma.cmdGuardar.PerformClick())
+        Next
+        Assert.True(forma.cmdAplicar.Enabled)
+        Assert.Equal({"Los datos han sido guardados", "La Factura ha sido registrada."}, Responder(Sub() forma.cmdAplicar.PerformClick()))
+        Assert.Equal({"Registrada", "2"}, {ObtenerDatosDeFacturaHdr(forma.txtNoDeFactura.Text).Status, forma.dgvDetalleDeTrans.RowCount.ToString})
         forma.Dispose()
     End Sub
 
     <Fact>
     Public Sub PagoSaldaUnaFacturaYAbonaOtraSinPagarDeMas()
         Cliente("CXCP")
-        Dim strA = Factura("CXCP", 1000), strB = Factura("CXCP", 1200)
+        Dim strA = Factura("CXCP", 1000), strB = Factura("CXCP", 1200), strOtro = Factura("CXCF", 100)
         Dim forma As New frmPagos
         Assert.True(forma.blnTienePermiso)
         forma.Show()
@@ -169,6 +188,13 @@ Public Class CxCTests
         Responder(Sub() forma.cmdPVClientes.PerformClick(), Sub(f) Elegir(f, "CXCP"))
         forma.numImporteDePago.Value = 1500
         PagarFactura(forma, strA, 1000)
+        ' Another client's invoice, typed in, is not taken.
+        Assert.Equal({"Factura no existe"}, Responder(Sub() forma.cmdAgregarPagoAFactura.PerformClick(), Sub(f)
+                                                                                                         Dim d As frmAgregarEditarPagoAFactura = f
+                                                                                                         d.txtNoDeFactura.Text = strOtro
+                                                                                                         Evento(d.txtNoDeFactura, "OnValidated")
+                                                                                                         d.cmdCancelar.PerformClick()
+                                                                                                     End Sub))
         ' Leaving the unchanged client box keeps the line and the amount.
         forma.numImporteDePago.Focus()
         Assert.Equal({1500D, 1000D, 1D}, {forma.numImporteDePago.Value, forma.numTotalAplicado.Value, forma.dgvDetalleDePagos.RowCount})
@@ -189,6 +215,16 @@ Public Class CxCTests
         AplicarPagoACliente(forma.txtLoteDePago.Text)
         Assert.Equal(700D, SaldoDeFactura(strB))
         forma.Dispose()
+
+        ' An invoice read after another lists its own payments only.
+        Dim vista As New frmFactura
+        vista.Show()
+        For Each strFactura In {strA, strB}
+            vista.txtNoDeFactura.Text = strFactura
+            Evento(vista.txtNoDeFactura, "OnValidated")
+        Next
+        Assert.Equal(1, vista.dgvPagos.RowCount)
+        vista.Dispose()
     End Sub
 
     <Fact>

@@ -105,6 +105,19 @@ Public Class CxPTests
         Responder(Sub() forma.cmdGuardar.PerformClick())
         Dim strPasivo = forma.txtNoDePasivo.Text
         Assert.Equal(2, modCxP.ObtenerDetalleDeGridPasivo(strPasivo).Rows.Count)
+        ' A second line without article, saved and then deleted, leaves the first one stored.
+        Responder(Sub() forma.cmdAgregarPartida.PerformClick(), alAbrir:=Sub(f)
+                                                                              Dim d As frmAgregarEditarPartidaPasivo = f
+                                                                              d.txtDescripcion.Text = "Flete"
+                                                                              d.numCantidad.Value = 1
+                                                                              d.numPrecioU.Value = 100
+                                                                              d.cmdAceptar.PerformClick()
+                                                                          End Sub)
+        Responder(Sub() forma.cmdGuardar.PerformClick())
+        forma.dgvDetalleDeTrans.CurrentCell = forma.dgvDetalleDeTrans.Rows(2).Cells("Descripcion")
+        Responder(Sub() forma.cmdEliminarPartida.PerformClick(), DialogResult.Yes)
+        Assert.Equal(2, modCxP.ObtenerDetalleDeGridPasivo(strPasivo).Rows.Count)
+        Responder(Sub() forma.cmdGuardar.PerformClick())
         Assert.Equal("En Captura", modCxP.ObtenerDatosDePasivoHdr(strPasivo).Status)
 
         Assert.Equal({"El Pasivo ha sido registrado."}, Responder(Sub() forma.cmdAplicar.PerformClick()))
@@ -123,13 +136,20 @@ Public Class CxPTests
     <Fact>
     Public Sub PagoSaldaUnaFacturaYAbonaOtraSinPagarDeMas()
         Proveedor("CXPP")
-        Dim strA = Pasivo("CXPP", 1000), strB = Pasivo("CXPP", 1200)
+        Dim strA = Pasivo("CXPP", 1000), strB = Pasivo("CXPP", 1200), strOtro = Pasivo("CXPF", 100)
         Dim forma As New frmPagosAProveedores
         Assert.True(forma.blnTienePermiso)
         forma.Show()
         Responder(Sub() forma.cmdPVClientes.PerformClick(), alAbrir:=Sub(f) Elegir(f, "CXPP"))
         forma.numImporteDePago.Value = 1500
         PagarFactura(forma, strA, 1000)
+        ' Another supplier's invoice, typed in, is not taken.
+        Assert.Equal({"Factura no existe"}, Responder(Sub() forma.cmdAgregarPagoAFactura.PerformClick(), alAbrir:=Sub(f)
+                                                                                                                  Dim d As frmAgregarEditarPagoFactProv = f
+                                                                                                                  d.txtNoDeFactura.Text = strOtro
+                                                                                                                  Evento(d.txtNoDeFactura, "OnValidated")
+                                                                                                                  d.cmdCancelar.PerformClick()
+                                                                                                              End Sub))
 
         ' More than the invoice's balance is refused and the amount goes back.
         Dim decQueda As Decimal

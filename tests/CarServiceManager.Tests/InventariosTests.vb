@@ -61,6 +61,11 @@ Public Class InventariosTests
         Assert.Equal({10D, 198D}, {forma.numCantidadTotal.Value, forma.numImporteTotal.Value})
         Assert.Equal({"Los datos han sido guardados"}, Responder(Sub() forma.cmdGuardar.PerformClick()))
         Dim strLote = forma.txtNoDeLote.Text
+        ' A line that can't be stored (a reference longer than its column) leaves the stored lines.
+        Dim dtLineas = ObtenerDetalleDeTransaccion(strLote)
+        dtLineas.Rows(1)("Referencia") = New String("X"c, 60)
+        GrabarDatosDetalleTransaccion(dtLineas, strLote)
+        Assert.Equal({"FAC1", "FAC1"}, ObtenerDetalleDeTransaccion(strLote).Rows.Cast(Of DataRow).Select(Function(r) r("Referencia").ToString))
 
         ' Reloaded from the lot list, the second line is edited and saved again.
         forma.cmdNuevo.PerformClick()

@@ -190,8 +190,11 @@ Public Class SeguimientoTests
         Dim s = Secuencia("CL", "Promocion para [Nombre]", "Hola [Nombre] de [Ciudad]", 2, 1)
         Dim lote As New frmProgEnvDeCorreoACtes
         lote.Show()
-        lote.cboSecDeSeguimiento.SelectedValue = s
         lote.dtpFechaEspecifica.Value = Today.AddDays(5)
+        ' Nuevo with changes pending and no sequence chosen saves nothing.
+        Assert.Equal({"¿Desea guardar los cambios pendientes?", "Datos incompletos, revisar"}, BaseDeDatosDePrueba.Responder(Sub() lote.cmdNuevo.PerformClick(), DialogResult.Yes))
+        Assert.Equal("", lote.txtLoteDeEnvio.Text)
+        lote.cboSecDeSeguimiento.SelectedValue = s
         For Each fila As DataGridViewRow In lote.dgvClientesSeleccionados.Rows
             If fila.Cells(1).Value = c & "1" OrElse fila.Cells(1).Value = c & "2" Then fila.Cells(0).Value = True
         Next
