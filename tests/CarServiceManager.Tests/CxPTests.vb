@@ -89,13 +89,14 @@ Public Class CxPTests
                                                                               d.numPrecioU.Value = 100
                                                                               d.cmdAceptar.PerformClick()
                                                                           End Sub)
-        Responder(Sub() forma.cmdAgregarPartida.PerformClick(), alAbrir:=Sub(f)
-                                                                              Dim d As frmAgregarEditarPartidaPasivo = f
-                                                                              d.txtDescripcion.Text = "Flete"
-                                                                              d.numCantidad.Value = 1
-                                                                              d.numPrecioU.Value = 400
-                                                                              d.cmdAceptar.PerformClick()
-                                                                          End Sub)
+        Dim flete As Action(Of Form) = Sub(f)
+                                           Dim d As frmAgregarEditarPartidaPasivo = f
+                                           d.txtDescripcion.Text = "Flete"
+                                           d.numCantidad.Value = 1
+                                           d.numPrecioU.Value = 400
+                                           d.cmdAceptar.PerformClick()
+                                       End Sub
+        Responder(Sub() forma.cmdAgregarPartida.PerformClick(), alAbrir:=flete)
         ' 1000 less 5% is 950, and 16% on it is 152.
         Assert.Equal({"1000.00", "50.00", "950.00", "152.00", "1102.00", "1102.00"},
                      {forma.numSubTotal.Text, forma.lblImporteDeDesc.Text, forma.numSubtotalConDescto.Text, forma.numImpuesto.Text, forma.numTotal.Text, forma.numSaldo.Text})
@@ -106,13 +107,7 @@ Public Class CxPTests
         Dim strPasivo = forma.txtNoDePasivo.Text
         Assert.Equal(2, modCxP.ObtenerDetalleDeGridPasivo(strPasivo).Rows.Count)
         ' A second line without article, saved and then deleted, leaves the first one stored.
-        Responder(Sub() forma.cmdAgregarPartida.PerformClick(), alAbrir:=Sub(f)
-                                                                              Dim d As frmAgregarEditarPartidaPasivo = f
-                                                                              d.txtDescripcion.Text = "Flete"
-                                                                              d.numCantidad.Value = 1
-                                                                              d.numPrecioU.Value = 100
-                                                                              d.cmdAceptar.PerformClick()
-                                                                          End Sub)
+        Responder(Sub() forma.cmdAgregarPartida.PerformClick(), alAbrir:=flete)
         Responder(Sub() forma.cmdGuardar.PerformClick())
         forma.dgvDetalleDeTrans.CurrentCell = forma.dgvDetalleDeTrans.Rows(2).Cells("Descripcion")
         Responder(Sub() forma.cmdEliminarPartida.PerformClick(), DialogResult.Yes)
